@@ -1,0 +1,54 @@
+Partial Class Hauptfenster
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents RButtonGitter_rot As System.Windows.Forms.RadioButton
+    Friend WithEvents SymbolartRMLabelTwo As System.Windows.Forms.Label
+    Friend WithEvents LabelSymbolartRM As System.Windows.Forms.Label
+    Friend WithEvents LabelSymbolartNC As System.Windows.Forms.Label
+    Friend WithEvents SymbolartNCLabelTwo As System.Windows.Forms.Label
+    Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem5 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem6 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripMenuItem7 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem9 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem10 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem11 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem12 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem13 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem14 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SymbolartTALabelTwo As System.Windows.Forms.Label
+    Friend WithEvents LabelSymbolartTa As System.Windows.Forms.Label
+    Friend WithEvents ToolStripMenuItem15 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem8 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ImageListSymbolTyp As System.Windows.Forms.ImageList
+    Friend WithEvents RButtonUR As System.Windows.Forms.RadioButton
+    Friend WithEvents RButtonUL As System.Windows.Forms.RadioButton
+    Friend WithEvents RButtonOR As System.Windows.Forms.RadioButton
+    Friend WithEvents TabPageMA4 As System.Windows.Forms.TabPage
+    Friend WithEvents PBoxMA4_28 As System.Windows.Forms.PictureBox
+    Friend WithEvents PBoxMA4_12 As System.Windows.Forms.PictureBox
+    Friend WithEvents PBoxMA4_24 As System.Windows.Forms.PictureBox
+    Friend WithEvents PBoxMA4_16 As System.Windows.Forms.PictureBox
+    Friend WithEvents PBoxMA4_20 As System.Windows.Forms.PictureBox
+    Friend WithEvents PBoxOriginal4 As System.Windows.Forms.PictureBox
+    Friend WithEvents LabelSymbolartMA4_2 As System.Windows.Forms.Label
+    Friend WithEvents LabelSymbolartMA4 As System.Windows.Forms.Label
+    Friend WithEvents ToolStripMenuItem16 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem17 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Button1_einfügen As System.Windows.Forms.Button
+    Friend WithEvents ToolTip2 As System.Windows.Forms.ToolTip
+    Friend WithEvents ImageListTooltip As System.Windows.Forms.ImageList
+    Friend WithEvents LabelSymbolartRM2_2 As System.Windows.Forms.Label
+    Friend WithEvents LabelSymbolartRM2 As System.Windows.Forms.Label
+    Friend WithEvents ToolStripMenuItem18 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem19 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolTip3 As System.Windows.Forms.ToolTip
+    Friend WithEvents PictureBox_Zwischenablage As System.Windows.Forms.PictureBox
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents TS_Button_BzS As System.Windows.Forms.ToolStripButton
+End Class

@@ -1,0 +1,53 @@
+Partial Class Hauptfenster
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents DGV_Sondersymbole As System.Windows.Forms.DataGridView
+    Friend WithEvents DGV_Template As System.Windows.Forms.DataGridView
+    Friend WithEvents Button_Refresh As System.Windows.Forms.Button
+    Friend WithEvents DGV_FlexZeichnen As System.Windows.Forms.DataGridView
+    Friend WithEvents ImageListFlex As ImageList
+    Friend WithEvents SplitContainer2 As SplitContainer
+    Friend WithEvents GroupBox5 As GroupBox
+    Friend WithEvents GroupBox6 As GroupBox
+    Friend WithEvents Label19 As Label
+    Friend WithEvents Label18 As Label
+    Friend WithEvents Label17 As Label
+    Friend WithEvents DGV_Flex As DataGridView
+    Friend WithEvents Panel1 As Panel
+    Friend WithEvents Column7 As DataGridViewImageColumn
+    Friend WithEvents Column8 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewImageColumn3 As DataGridViewImageColumn
+    Friend WithEvents DataGridViewTextBoxColumn15 As DataGridViewTextBoxColumn
+    Friend WithEvents DataGridViewImageColumn4 As DataGridViewImageColumn
+    Friend WithEvents DataGridViewTextBoxColumn16 As DataGridViewTextBoxColumn
+    Friend WithEvents PanelFlexAnzeige As Panel
+    Friend WithEvents PanelSyAnzeige As Panel
+    Friend WithEvents Label20 As Label
+    Friend WithEvents TextBoxNotiz As TextBox
+    Friend WithEvents Label21 As Label
+    Friend WithEvents TextBoxKategorieanzeige As TextBox
+    Friend WithEvents GroupBoxFlex As GroupBox
+    Friend WithEvents Panel_Verschub As Panel
+    Friend WithEvents Button_rechts As Button
+    Friend WithEvents Button_oben As Button
+    Friend WithEvents Button_links As Button
+    Friend WithEvents Button_unten As Button
+    Friend WithEvents ButtonMoveDownGruppe As Button
+    Friend WithEvents ButtonMoveUpGruppe As Button
+    Friend WithEvents ButtonMoveDownRotation As Button
+    Friend WithEvents ButtonMoveUpRotation As Button
+    Friend WithEvents ButtonMoveDownSG As Button
+    Friend WithEvents ButtonMoveUpSG As Button
+    Friend WithEvents PanelRotation As Panel
+    Friend WithEvents ButtonEinfügenSG As Button
+    Friend WithEvents ButtonAusschneidenSG As Button
+    Friend WithEvents ButtonLöschenSG As Button
+    Friend WithEvents ButtonNeuSG As Button
+    Friend WithEvents ButtonFlexXYSG As Button
+    Friend WithEvents ButtonAbmessungSG As Button
+    Friend WithEvents ButtonFlexYSG As Button
+    Friend WithEvents ButtonFlexXSG As Button
+    Friend WithEvents ButtonNoFlexSG As Button
+    Friend WithEvents ButtonLöschenGruppe As Button
+    Friend WithEvents ButtonNeuGruppe As Button
+End Class
