@@ -21,9 +21,9 @@ Partial Public Class Hauptfenster
             ToolStripStatusLabel2.ToolTipText = "Es wurde noch keine Symbolgruppe geladen!"
         Else
             Dim Symbolgruppe As String = Backslash(LetzterVorlagenpfad, False)
-            ' If there is no backslash, LastIndexOf gives -1, so the whole string is kept. For
+            ' If there is no separator, LastIndexOf gives -1, so the whole string is kept. For
             ' example, "...\Gruppe" gives "Gruppe".
-            Symbolgruppe = Symbolgruppe.Substring(Symbolgruppe.LastIndexOf("\") + 1)
+            Symbolgruppe = Symbolgruppe.Substring(Symbolgruppe.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)
             ToolStripStatusLabel2.Text = "Symbolgruppe: " & Symbolgruppe
             Dim infos As String = ""
             infos = "Name: " & XMLRead(LetzteVorlage, "Einstellungen", "Symbolname", "")
@@ -43,7 +43,7 @@ Partial Public Class Hauptfenster
         ElseIf LetzteVorlage > "" And ChangeSymbol = False Then
             'Es wurde eine Symbolgruppe geladen und diese wurde bisher nicht geändert
             Dim Symbolgruppe As String = Backslash(LetzterVorlagenpfad, False)
-            Symbolgruppe = Symbolgruppe.Substring(Symbolgruppe.LastIndexOf("\") + 1)
+            Symbolgruppe = Symbolgruppe.Substring(Symbolgruppe.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)
             ToolStripStatusLabel3.Text = "Status: gespeichert"
             ToolStripStatusLabel3.ToolTipText = "Die aktuelle Symbolgruppe befindet sich im Originalzustand!"
         End If

@@ -67,7 +67,7 @@ Public Class Historie
                                     .MoveToNextAttribute()
                                     alt_group = xmlcontent
                                     alt_group = Backslash(alt_group, False)
-                                    alt_group = alt_group.Substring(alt_group.LastIndexOf("\") + 1)
+                                    alt_group = alt_group.Substring(alt_group.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)
                                     ' Strips the 4-character "SGE_" prefix and the 4-character
                                     ' ".VSG" extension. For "SGE_Signale.VSG" (15 characters) this
                                     ' gives Substring(4, 7) = "Signale".
@@ -85,7 +85,7 @@ Public Class Historie
 
                                     Dim tabelle As String = .Value
                                     tabelle = Backslash(tabelle, False)
-                                    tabelle = tabelle.Substring(tabelle.LastIndexOf("\") + 1)
+                                    tabelle = tabelle.Substring(tabelle.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)
                                     DGV_Verlauf.Rows(index).Cells(2).Value = tabelle
                                     DGV_Verlauf.Rows(index).Cells(6).Value = .Value
 
@@ -98,10 +98,10 @@ Public Class Historie
                                     tabelle = Backslash(tabelle, False)
                                     ' These two cuts drop the last two path segments, so
                                     ' "C:\WDP\Symbole\Tabelle1" becomes "C:\WDP". The path needs
-                                    ' at least two backslashes, otherwise LastIndexOf returns -1
+                                    ' at least two separators, otherwise LastIndexOf returns -1
                                     ' and Substring throws.
-                                    tabelle = tabelle.Substring(0, tabelle.LastIndexOf("\"))
-                                    tabelle = tabelle.Substring(0, tabelle.LastIndexOf("\"))
+                                    tabelle = tabelle.Substring(0, tabelle.LastIndexOf(IO.Path.DirectorySeparatorChar))
+                                    tabelle = tabelle.Substring(0, tabelle.LastIndexOf(IO.Path.DirectorySeparatorChar))
 
                                     DGV_Verlauf.Rows(index).Cells(3).Value = tabelle
 
@@ -188,7 +188,7 @@ Public Class Historie
                                     Dim tabelle As String = .Value
                                     alt_group = tabelle
                                     tabelle = Backslash(tabelle, False)
-                                    tabelle = tabelle.Substring(tabelle.LastIndexOf("\") + 1)
+                                    tabelle = tabelle.Substring(tabelle.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)
                                     DGV_Verlauf.Rows(index).Cells(2).Value = tabelle
 
                                     DGV_Verlauf.Rows(index).Cells(6).Value = .Value
@@ -200,8 +200,8 @@ Public Class Historie
 
                                     tabelle = .Value
                                     tabelle = Backslash(tabelle, False)
-                                    tabelle = tabelle.Substring(0, tabelle.LastIndexOf("\"))
-                                    tabelle = tabelle.Substring(0, tabelle.LastIndexOf("\"))
+                                    tabelle = tabelle.Substring(0, tabelle.LastIndexOf(IO.Path.DirectorySeparatorChar))
+                                    tabelle = tabelle.Substring(0, tabelle.LastIndexOf(IO.Path.DirectorySeparatorChar))
 
                                     DGV_Verlauf.Rows(index).Cells(3).Value = tabelle
 
@@ -276,7 +276,7 @@ Public Class Historie
                                     Dim tabelle As String = .Value
                                     alt_group = tabelle
                                     tabelle = Backslash(tabelle, False)
-                                    tabelle = tabelle.Substring(tabelle.LastIndexOf("\") + 1)
+                                    tabelle = tabelle.Substring(tabelle.LastIndexOf(IO.Path.DirectorySeparatorChar) + 1)
                                     DGV_Verlauf.Rows(index).Cells(2).Value = tabelle
 
                                     DGV_Verlauf.Rows(index).Cells(6).Value = .Value
@@ -288,8 +288,8 @@ Public Class Historie
 
                                     tabelle = .Value
                                     tabelle = Backslash(tabelle, False)
-                                    tabelle = tabelle.Substring(0, tabelle.LastIndexOf("\"))
-                                    tabelle = tabelle.Substring(0, tabelle.LastIndexOf("\"))
+                                    tabelle = tabelle.Substring(0, tabelle.LastIndexOf(IO.Path.DirectorySeparatorChar))
+                                    tabelle = tabelle.Substring(0, tabelle.LastIndexOf(IO.Path.DirectorySeparatorChar))
 
                                     DGV_Verlauf.Rows(index).Cells(3).Value = tabelle
 

@@ -1,0 +1,73 @@
+Imports System.IO
+
+Partial Public Class Hauptfenster
+    Inherits System.Windows.Forms.Form
+    'Partielles Formular - Programmstart, Verzeichnis des Hauptprogramms und seine Symboltabellen
+
+    Private Sub Hauptfenster_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        WDP_Verzeichnis_einlesen(XMLRead(Einstellungsdatei, "Einstellungen", "WDPordner", ""))
+    End Sub
+
+    ''' <summary>
+    ''' Prüft das Verzeichnis des Hauptprogramms, liest seine User-Symboltabellen in die Listen von
+    ''' Init und in CB_Usertabellen (Eintrag i ist Tabelle i + 1) und frischt die Anzeige auf.
+    ''' </summary>
+    Private Sub WDP_Verzeichnis_einlesen(ByVal Ordner As String)
+        WDPordner = Ordner
+        WDPVersion = WDP_Verzeichnis_gültig(Ordner)
+        WDPSymbolordner = If(WDPVersion, "Symbole", "")
+        Symboltabellen_einlesen()
+
+        CB_Usertabellen.Items.Clear()
+        For i As Integer = 1 To Anzahl_UT
+            CB_Usertabellen.Items.Add(User_Symboltabellen(i))
+        Next
+        If Anzahl_UT > 0 Then CB_Usertabellen.SelectedIndex = 0
+        Infobereich()
+    End Sub
+
+    Private Function WDP_Verzeichnis_gültig(ByVal Ordner As String) As Boolean
+        Return Ordner > "" AndAlso XMLRead(Backslash(Ordner, True) & WDPVersionsdatei, "Programm", "Version", "") = WDPErforderlicheVersion
+    End Function
+
+    Private Sub Button_Verzeichnis_Click(sender As Object, e As EventArgs) Handles Button_Verzeichnis.Click
+        FolderBrowserDialog1.Description = TE_WDP_Dialog
+        If FolderBrowserDialog1.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
+
+        Dim Ordner As String = FolderBrowserDialog1.SelectedPath
+        If Not WDP_Verzeichnis_gültig(Ordner) Then
+            MessageBox.Show(Me, TE_WDP_Dialog2 & WDPErforderlicheVersion & TE_WDP_Dialog3, TE_Programname, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+            Exit Sub
+        End If
+        XMLWrite(Einstellungsdatei, "Einstellungen", "WDPordner", Ordner)
+        WDP_Verzeichnis_einlesen(Ordner)
+    End Sub
+
+    ''' <summary>
+    ''' Erstellt eine neue User-Symboltabelle als Kopie der Quelltabelle und vermerkt das in der
+    ''' Historie (.VST, Action "creation").
+    ''' </summary>
+    Private Sub Button_Tabelle_erstellen_Click(sender As Object, e As EventArgs) Handles Button_Tabelle_erstellen.Click
+        Dim Symbolordner As String = Backslash(Backslash(WDPordner, True) & WDPSymbolordner, True)
+        Dim Quelle As String = Symbolordner & Quelltabelle
+        Dim Nummer As Integer = 1
+        Do While Directory.Exists(Symbolordner & "Tabelle" & Nummer.ToString)
+            Nummer += 1
+        Loop
+        Dim Ziel As String = Symbolordner & "Tabelle" & Nummer.ToString
+        My.Computer.FileSystem.CopyDirectory(Quelle, Ziel)
+
+        Dim Zeit As String = DateTime.Now.ToString
+        Dim Stempel As String = "_" & Zeit.Replace(".", "_").Replace(":", "_").Replace(" ", "_").Replace("/", "_").Replace("-", "_")
+        Dim Verlauf As String = Backslash(Verlaufordner, True) & "SGE_Tabelle_" & Stempel & ".VST"
+        XMLCreate(Verlauf)
+        XMLWrite(Verlauf, Ziel, "Time", Zeit)
+        XMLWrite(Verlauf, Ziel, "Action", "creation")
+        XMLWrite(Verlauf, Ziel, "Quelle", Quelle)
+
+        WDP_Verzeichnis_einlesen(WDPordner)
+        CB_Usertabellen.SelectedIndex = Array.IndexOf(Symbolpfad, Ziel) - 1
+        Infobereich()
+    End Sub
+
+End Class

@@ -1,0 +1,66 @@
+Imports System.Reflection
+
+''' <summary>
+''' Gemeinsame Hilfen der Tests: eine frische Kopie des Stand-in-Verzeichnisses, ein eigener
+''' Datenordner und das Beantworten modaler Dialoge.
+''' </summary>
+Module Testumgebung
+
+    Public ReadOnly Projektordner As String = Path.GetFullPath(Path.Combine(Path.GetDirectoryName(GetType(Testumgebung).Assembly.Location), "..", "..", "..", ".."))
+
+    ''' <summary>Legt einen neuen Datenordner und eine Kopie des Stand-in-Hauptprogramms an.</summary>
+    Public Function Neues_Hauptprogramm() As String
+        Dim Basis As String = Path.Combine(Path.GetTempPath(), "sge_test_" & Guid.NewGuid().ToString("N"))
+        Init.Datenordner = Path.Combine(Basis, "Daten")
+        Dim Ziel As String = Path.Combine(Basis, "Hauptprogramm")
+        My.Computer.FileSystem.CopyDirectory(Path.Combine(Projektordner, "stubs", "Hauptprogramm"), Ziel)
+        Return Ziel
+    End Function
+
+    ''' <summary>Öffnet das Hauptfenster so, wie der Programmstart es erzeugt.</summary>
+    Public Function Hauptfenster_starten() As Hauptfenster
+        Dim app As New Symbolgruppen_Editor2018.My.MyApplication()
+        Dim flags As BindingFlags = BindingFlags.Instance Or BindingFlags.NonPublic Or BindingFlags.Public
+        app.GetType().GetMethod("OnCreateMainForm", flags).Invoke(app, Nothing)
+        Dim form As Hauptfenster = CType(app.GetType().GetProperty("MainForm", flags).GetValue(app), Hauptfenster)
+        form.Show()
+        Application.DoEvents()
+        Return form
+    End Function
+
+    ''' <summary>
+    ''' Führt Aktion aus und beantwortet dabei jeden modalen Dialog, der sich öffnet, mit Antwort;
+    ''' gibt die Texte der beantworteten Dialoge zurück.
+    ''' </summary>
+    Public Function Mit_Dialogen(ByVal Aktion As Action, ByVal Antwort As Action(Of Form)) As List(Of String)
+        Dim Texte As New List(Of String)
+        Dim Offen As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
+        Dim t As New Timer() With {.Interval = 100}
+        AddHandler t.Tick, Sub()
+                               For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
+                                   If Not Offen.Contains(f) AndAlso f.Visible AndAlso f.Modal Then
+                                       Texte.Add(Dialogtext(f))
+                                       Antwort(f)
+                                   End If
+                               Next
+                           End Sub
+        t.Start()
+        Try
+            Aktion()
+        Finally
+            t.Dispose()
+        End Try
+        Return Texte
+    End Function
+
+    ''' <summary>Titel, Beschriftungen und Textfelder eines Dialogs (bei Mono zeichnet MessageBox ihren Text selbst).</summary>
+    Private Function Dialogtext(ByVal f As Form) As String
+        Dim Felder = f.GetType().GetFields(BindingFlags.Instance Or BindingFlags.NonPublic).Where(Function(x) x.FieldType Is GetType(String))
+        Return f.Text & " | " & String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)) & " | " & String.Join(" ", Felder.Select(Function(x) CStr(x.GetValue(f))))
+    End Function
+
+    Public Sub OK(ByVal f As Form)
+        If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.DialogResult = DialogResult.OK
+    End Sub
+
+End Module
