@@ -5,7 +5,41 @@ Partial Public Class Hauptfenster
     'Partielles Formular - Programmstart, Verzeichnis des Hauptprogramms und seine Symboltabellen
 
     Private Sub Hauptfenster_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+        Directory.CreateDirectory(Datenordner)
+        Expertenmodus = XMLRead(Einstellungsdatei, "Einstellungen", "Expertenmodus", "False") = "True"
+        NoTooltip = XMLRead(Einstellungsdatei, "Einstellungen", "NoTooltip", "False") = "True"
+        SetSkipRotateSymbolnummer()
+        blackPen = New Pen(Color.Black)
+        whitePen = New Pen(Color.White)
+        redPen = New Pen(Color.Red)
+        dashValues = {1, 2}
+        ComboBoxColor.Items.AddRange({"Standard", "Transparent", "White", "Black", "Gray"})
+        If Not NoTooltip Then
+            ToolTip1.SetToolTip(ComboBoxColor, TT_ColorBox)
+            ToolTip1.SetToolTip(TextBoxSymbolname, TT_TextBoxSymbolname & TextBoxSymbolname.MaxLength.ToString & TT_TextBoxSymbolname2)
+            ToolTip1.SetToolTip(LabelSymbolartLeer_2, TT_SymboltypLeer)
+            ToolTip1.SetToolTip(SymbolartNCLabelTwo, TT_SymbolartNC)
+            ToolTip1.SetToolTip(Label14, TT_SymboltypGesperrt)
+            ToolTip1.SetToolTip(LabelSymbolartES_2, TT_Symboltyp0)
+            ToolTip1.SetToolTip(SymbolartRMLabelTwo, TT_Symboltyp1)
+            ToolTip1.SetToolTip(LabelSymbolartMA2_2, TT_Symboltyp2)
+            ToolTip1.SetToolTip(LabelSymbolartMA3_2, TT_Symboltyp3)
+            ToolTip1.SetToolTip(SymbolartTALabelTwo, TT_Symboltyp6)
+            ToolTip1.SetToolTip(LabelSymbolartMA4_2, TT_Symboltyp7)
+            ToolTip1.SetToolTip(LabelSymbolartRM2_2, TT_Symboltyp8)
+            ToolTip1.SetToolTip(Label3, TT_Symboltyp10)
+            ToolTip2.OwnerDraw = True
+            ToolTip2.SetToolTip(LabelSymbolartEA_2, TT_Symboltyp4)
+            ToolTip2.SetToolTip(LabelSymbolartDA_2, TT_Symboltyp5)
+            ToolTip3.OwnerDraw = True
+            ToolTip3.SetToolTip(PBoxSymbolart, TT_PBoxSymbolart)
+        End If
+        Load_Ok = True
+        SymboleNeu()
         WDP_Verzeichnis_einlesen(XMLRead(Einstellungsdatei, "Einstellungen", "WDPordner", ""))
+        Refresh_LastFiles()
+        Menuleiste_Refresh()
+        Timer1.Enabled = True
     End Sub
 
     ''' <summary>

@@ -17,6 +17,7 @@ Partial Class Hauptfenster
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Hauptfenster))
         Me.ButtonLöschenRotation = New System.Windows.Forms.Button()
         Me.ButtonNeuRotation = New System.Windows.Forms.Button()
         Me.Column10 = New System.Windows.Forms.DataGridViewTextBoxColumn()
@@ -683,132 +684,83 @@ Partial Class Hauptfenster
         '
         'ContextMenuStrip1
         '
-        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem1, Me.ToolStripMenuItem2, Me.ToolStripMenuItem3, Me.ToolStripMenuItem4, Me.ToolStripMenuItem5, Me.ToolStripMenuItem6, Me.ToolStripMenuItem7, Me.ToolStripMenuItem8, Me.ToolStripMenuItem9, Me.ToolStripMenuItem10, Me.ToolStripMenuItem11, Me.ToolStripMenuItem12, Me.ToolStripMenuItem13, Me.ToolStripMenuItem14, Me.ToolStripMenuItem15, Me.ToolStripMenuItem16, Me.ToolStripMenuItem17, Me.ToolStripMenuItem18, Me.ToolStripMenuItem19, Me.ToolStripMenuItem20, Me.ToolStripMenuItem21, Me.ToolStripSeparator1, Me.ToolStripMenuItem22, Me.ToolStripMenuItem23, Me.ToolStripMenuItem24, Me.ToolStripSeparator6, Me.SondersymbolToolStripMenuItem, Me.ToolStripSeparator7, Me.AlleSymbolnummernLöschenToolStripMenuItem, Me.AlleKoordinatenLöschenToolStripMenuItem})
+        Me.ContextMenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem1, Me.ToolStripMenuItem2, Me.ToolStripMenuItem3, Me.ToolStripMenuItem4, Me.ToolStripMenuItem5, Me.ToolStripMenuItem6, Me.ToolStripMenuItem8, Me.ToolStripMenuItem9, Me.ToolStripMenuItem10, Me.ToolStripMenuItem11, Me.ToolStripSeparator1, Me.ToolStripMenuItem7, Me.ToolStripMenuItem22, Me.ToolStripMenuItem23, Me.ToolStripMenuItem24, Me.ToolStripSeparator6, Me.SondersymbolToolStripMenuItem, Me.ToolStripSeparator7, Me.AlleSymbolnummernLöschenToolStripMenuItem, Me.AlleKoordinatenLöschenToolStripMenuItem})
         Me.ContextMenuStrip1.Name = "ContextMenuStrip1"
         '
         'ToolStripMenuItem1
         '
         Me.ToolStripMenuItem1.Name = "ToolStripMenuItem1"
-        Me.ToolStripMenuItem1.Text = "Eintrag 1"
+        Me.ToolStripMenuItem1.Text = ZU_7
         '
         'ToolStripMenuItem2
         '
         Me.ToolStripMenuItem2.Name = "ToolStripMenuItem2"
-        Me.ToolStripMenuItem2.Text = "Eintrag 2"
+        Me.ToolStripMenuItem2.Text = ZU_8
         '
         'ToolStripMenuItem3
         '
         Me.ToolStripMenuItem3.Name = "ToolStripMenuItem3"
-        Me.ToolStripMenuItem3.Text = "Eintrag 3"
+        Me.ToolStripMenuItem3.Text = ZU_9
         '
         'ToolStripMenuItem4
         '
         Me.ToolStripMenuItem4.Name = "ToolStripMenuItem4"
-        Me.ToolStripMenuItem4.Text = "Eintrag 4"
+        Me.ToolStripMenuItem4.Text = ZU_10
         '
         'ToolStripMenuItem5
         '
         Me.ToolStripMenuItem5.Name = "ToolStripMenuItem5"
-        Me.ToolStripMenuItem5.Text = "Eintrag 5"
+        Me.ToolStripMenuItem5.Text = ZU_11
         '
         'ToolStripMenuItem6
         '
         Me.ToolStripMenuItem6.Name = "ToolStripMenuItem6"
-        Me.ToolStripMenuItem6.Text = "Eintrag 6"
-        '
-        'ToolStripMenuItem7
-        '
-        Me.ToolStripMenuItem7.Name = "ToolStripMenuItem7"
-        Me.ToolStripMenuItem7.Text = "Eintrag 7"
+        Me.ToolStripMenuItem6.Text = ZU_12
         '
         'ToolStripMenuItem8
         '
         Me.ToolStripMenuItem8.Name = "ToolStripMenuItem8"
-        Me.ToolStripMenuItem8.Text = "Eintrag 8"
+        Me.ToolStripMenuItem8.Text = ZU_14
         '
         'ToolStripMenuItem9
         '
         Me.ToolStripMenuItem9.Name = "ToolStripMenuItem9"
-        Me.ToolStripMenuItem9.Text = "Eintrag 9"
+        Me.ToolStripMenuItem9.Text = ZU_13
         '
         'ToolStripMenuItem10
         '
         Me.ToolStripMenuItem10.Name = "ToolStripMenuItem10"
-        Me.ToolStripMenuItem10.Text = "Eintrag 10"
+        Me.ToolStripMenuItem10.Text = ZU_15
         '
         'ToolStripMenuItem11
         '
         Me.ToolStripMenuItem11.Name = "ToolStripMenuItem11"
-        Me.ToolStripMenuItem11.Text = "Eintrag 11"
-        '
-        'ToolStripMenuItem12
-        '
-        Me.ToolStripMenuItem12.Name = "ToolStripMenuItem12"
-        Me.ToolStripMenuItem12.Text = "Eintrag 12"
-        '
-        'ToolStripMenuItem13
-        '
-        Me.ToolStripMenuItem13.Name = "ToolStripMenuItem13"
-        Me.ToolStripMenuItem13.Text = "Eintrag 13"
-        '
-        'ToolStripMenuItem14
-        '
-        Me.ToolStripMenuItem14.Name = "ToolStripMenuItem14"
-        Me.ToolStripMenuItem14.Text = "Eintrag 14"
-        '
-        'ToolStripMenuItem15
-        '
-        Me.ToolStripMenuItem15.Name = "ToolStripMenuItem15"
-        Me.ToolStripMenuItem15.Text = "Eintrag 15"
-        '
-        'ToolStripMenuItem16
-        '
-        Me.ToolStripMenuItem16.Name = "ToolStripMenuItem16"
-        Me.ToolStripMenuItem16.Text = "Eintrag 16"
-        '
-        'ToolStripMenuItem17
-        '
-        Me.ToolStripMenuItem17.Name = "ToolStripMenuItem17"
-        Me.ToolStripMenuItem17.Text = "Eintrag 17"
-        '
-        'ToolStripMenuItem18
-        '
-        Me.ToolStripMenuItem18.Name = "ToolStripMenuItem18"
-        Me.ToolStripMenuItem18.Text = "Eintrag 18"
-        '
-        'ToolStripMenuItem19
-        '
-        Me.ToolStripMenuItem19.Name = "ToolStripMenuItem19"
-        Me.ToolStripMenuItem19.Text = "Eintrag 19"
-        '
-        'ToolStripMenuItem20
-        '
-        Me.ToolStripMenuItem20.Name = "ToolStripMenuItem20"
-        Me.ToolStripMenuItem20.Text = "Eintrag 20"
-        '
-        'ToolStripMenuItem21
-        '
-        Me.ToolStripMenuItem21.Name = "ToolStripMenuItem21"
-        Me.ToolStripMenuItem21.Text = "Eintrag 21"
+        Me.ToolStripMenuItem11.Text = "gesperrt"
         '
         'ToolStripSeparator1
         '
         Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
         '
+        'ToolStripMenuItem7
+        '
+        Me.ToolStripMenuItem7.Name = "ToolStripMenuItem7"
+        Me.ToolStripMenuItem7.Text = "alle Symbole"
+        Me.ToolStripMenuItem7.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ToolStripMenuItem12, Me.ToolStripMenuItem13, Me.ToolStripMenuItem14, Me.ToolStripMenuItem15, Me.ToolStripMenuItem16, Me.ToolStripMenuItem17, Me.ToolStripMenuItem18, Me.ToolStripMenuItem19, Me.ToolStripMenuItem20, Me.ToolStripMenuItem21})
+        '
         'ToolStripMenuItem22
         '
         Me.ToolStripMenuItem22.Name = "ToolStripMenuItem22"
-        Me.ToolStripMenuItem22.Text = "Eintrag 22"
+        Me.ToolStripMenuItem22.Text = "ganze Zeile wie dieses Symbol"
         '
         'ToolStripMenuItem23
         '
         Me.ToolStripMenuItem23.Name = "ToolStripMenuItem23"
-        Me.ToolStripMenuItem23.Text = "Eintrag 23"
+        Me.ToolStripMenuItem23.Text = "ganze Spalte wie dieses Symbol"
         '
         'ToolStripMenuItem24
         '
         Me.ToolStripMenuItem24.Name = "ToolStripMenuItem24"
-        Me.ToolStripMenuItem24.Text = "Eintrag 24"
+        Me.ToolStripMenuItem24.Text = "alle Sperren aufheben"
         '
         'ToolStripSeparator6
         '
@@ -832,6 +784,56 @@ Partial Class Hauptfenster
         '
         Me.AlleKoordinatenLöschenToolStripMenuItem.Name = "AlleKoordinatenLöschenToolStripMenuItem"
         Me.AlleKoordinatenLöschenToolStripMenuItem.Text = "alle Koordinaten löschen"
+        '
+        'ToolStripMenuItem12
+        '
+        Me.ToolStripMenuItem12.Name = "ToolStripMenuItem12"
+        Me.ToolStripMenuItem12.Text = ZU_7
+        '
+        'ToolStripMenuItem13
+        '
+        Me.ToolStripMenuItem13.Name = "ToolStripMenuItem13"
+        Me.ToolStripMenuItem13.Text = ZU_8
+        '
+        'ToolStripMenuItem14
+        '
+        Me.ToolStripMenuItem14.Name = "ToolStripMenuItem14"
+        Me.ToolStripMenuItem14.Text = ZU_9
+        '
+        'ToolStripMenuItem15
+        '
+        Me.ToolStripMenuItem15.Name = "ToolStripMenuItem15"
+        Me.ToolStripMenuItem15.Text = ZU_10
+        '
+        'ToolStripMenuItem16
+        '
+        Me.ToolStripMenuItem16.Name = "ToolStripMenuItem16"
+        Me.ToolStripMenuItem16.Text = ZU_11
+        '
+        'ToolStripMenuItem17
+        '
+        Me.ToolStripMenuItem17.Name = "ToolStripMenuItem17"
+        Me.ToolStripMenuItem17.Text = ZU_12
+        '
+        'ToolStripMenuItem18
+        '
+        Me.ToolStripMenuItem18.Name = "ToolStripMenuItem18"
+        Me.ToolStripMenuItem18.Text = ZU_14
+        '
+        'ToolStripMenuItem19
+        '
+        Me.ToolStripMenuItem19.Name = "ToolStripMenuItem19"
+        Me.ToolStripMenuItem19.Text = ZU_13
+        '
+        'ToolStripMenuItem20
+        '
+        Me.ToolStripMenuItem20.Name = "ToolStripMenuItem20"
+        Me.ToolStripMenuItem20.Text = ZU_15
+        '
+        'ToolStripMenuItem21
+        '
+        Me.ToolStripMenuItem21.Name = "ToolStripMenuItem21"
+        Me.ToolStripMenuItem21.Text = "gesperrt"
         '
         'ContextMenuRotation
         '
@@ -869,18 +871,21 @@ Partial Class Hauptfenster
         Me.ImageListTooltip.ColorDepth = System.Windows.Forms.ColorDepth.Depth32Bit
         Me.ImageListTooltip.ImageSize = New System.Drawing.Size(16, 16)
         Me.ImageListTooltip.TransparentColor = System.Drawing.Color.Transparent
+        For i As Integer = 1 To 3 : Me.ImageListTooltip.Images.Add(New System.Drawing.Bitmap(16, 16)) : Next 'leere Platzhalter
         '
         'ImageListÜbertrag
         '
         Me.ImageListÜbertrag.ColorDepth = System.Windows.Forms.ColorDepth.Depth32Bit
         Me.ImageListÜbertrag.ImageSize = New System.Drawing.Size(16, 16)
         Me.ImageListÜbertrag.TransparentColor = System.Drawing.Color.Transparent
+        For i As Integer = 1 To 2 : Me.ImageListÜbertrag.Images.Add(New System.Drawing.Bitmap(16, 16)) : Next 'leere Platzhalter
         '
         'ImageListClear
         '
         Me.ImageListClear.ColorDepth = System.Windows.Forms.ColorDepth.Depth32Bit
         Me.ImageListClear.ImageSize = New System.Drawing.Size(16, 16)
         Me.ImageListClear.TransparentColor = System.Drawing.Color.Transparent
+        For i As Integer = 1 To 2 : Me.ImageListClear.Images.Add(New System.Drawing.Bitmap(16, 16)) : Next 'leere Platzhalter
         '
         'ImageListYesNoPic
         '
@@ -905,6 +910,7 @@ Partial Class Hauptfenster
         Me.ImageListTree.ColorDepth = System.Windows.Forms.ColorDepth.Depth32Bit
         Me.ImageListTree.ImageSize = New System.Drawing.Size(16, 16)
         Me.ImageListTree.TransparentColor = System.Drawing.Color.Transparent
+        For i As Integer = 1 To 20 : Me.ImageListTree.Images.Add(CStr(-i), New System.Drawing.Bitmap(16, 16)) : Next 'leere Platzhalter der Kategoriesymbole -1 bis -20
         '
         'ImageListTreeGesamt
         '
@@ -923,6 +929,7 @@ Partial Class Hauptfenster
         Me.ImageListFlex.ColorDepth = System.Windows.Forms.ColorDepth.Depth32Bit
         Me.ImageListFlex.ImageSize = New System.Drawing.Size(16, 16)
         Me.ImageListFlex.TransparentColor = System.Drawing.Color.Transparent
+        For i As Integer = 1 To 7 : Me.ImageListFlex.Images.Add(New System.Drawing.Bitmap(16, 16)) : Next 'leere Platzhalter
         '
         'Timer1
         '
@@ -1026,7 +1033,6 @@ Partial Class Hauptfenster
         Me.GroupBox4.Controls.Add(Me.Label2)
         Me.GroupBox4.Controls.Add(Me.CB_Usertabellen)
         Me.GroupBox4.Controls.Add(Me.Button_Tabelle_erstellen)
-        Me.GroupBox4.Controls.Add(Me.Label3)
         Me.GroupBox4.Dock = System.Windows.Forms.DockStyle.Top
         Me.GroupBox4.Name = "GroupBox4"
         Me.GroupBox4.Size = New System.Drawing.Size(1264, 52)
@@ -1083,14 +1089,6 @@ Partial Class Hauptfenster
         Me.Button_Tabelle_erstellen.Text = "neue Tabelle erstellen"
         Me.Button_Tabelle_erstellen.UseVisualStyleBackColor = True
         '
-        'Label3
-        '
-        Me.Label3.Location = New System.Drawing.Point(1022, 18)
-        Me.Label3.Name = "Label3"
-        Me.Label3.Size = New System.Drawing.Size(10, 20)
-        Me.Label3.TabIndex = 6
-        Me.Label3.Text = ""
-        '
         'TabControlSymbole
         '
         Me.TabControlSymbole.Controls.Add(Me.TabPageMA1)
@@ -1099,18 +1097,18 @@ Partial Class Hauptfenster
         Me.TabControlSymbole.Controls.Add(Me.TabPageMA4)
         Me.TabControlSymbole.Location = New System.Drawing.Point(6, 6)
         Me.TabControlSymbole.Name = "TabControlSymbole"
-        Me.TabControlSymbole.Size = New System.Drawing.Size(700, 540)
+        Me.TabControlSymbole.Size = New System.Drawing.Size(700, 470)
         Me.TabControlSymbole.TabIndex = 0
         '
         'TabPageMA1
         '
+        Me.TabPageMA1.Controls.Add(Me.PBoxOriginal1)
+        Me.TabPageMA1.Controls.Add(Me.PBoxMA1_28)
+        Me.TabPageMA1.Controls.Add(Me.PBoxMA1_24)
         Me.TabPageMA1.Controls.Add(Me.ButtonMA1_Load)
         Me.TabPageMA1.Controls.Add(Me.Button1_einfügen)
         Me.TabPageMA1.Controls.Add(Me.ButtonMA1_Clear)
         Me.TabPageMA1.Controls.Add(Me.Button_Load_Text1)
-        Me.TabPageMA1.Controls.Add(Me.PBoxOriginal1)
-        Me.TabPageMA1.Controls.Add(Me.PBoxMA1_28)
-        Me.TabPageMA1.Controls.Add(Me.PBoxMA1_24)
         Me.TabPageMA1.Controls.Add(Me.PBoxMA1_20)
         Me.TabPageMA1.Controls.Add(Me.PBoxMA1_16)
         Me.TabPageMA1.Controls.Add(Me.PBoxMA1_12)
@@ -1121,70 +1119,70 @@ Partial Class Hauptfenster
         Me.TabPageMA1.Text = "Bild 1"
         Me.TabPageMA1.UseVisualStyleBackColor = True
         '
-        'ButtonMA1_Load
-        '
-        Me.ButtonMA1_Load.Location = New System.Drawing.Point(6, 6)
-        Me.ButtonMA1_Load.Name = "ButtonMA1_Load"
-        Me.ButtonMA1_Load.Size = New System.Drawing.Size(80, 25)
-        Me.ButtonMA1_Load.TabIndex = 0
-        Me.ButtonMA1_Load.Text = "laden"
-        Me.ButtonMA1_Load.UseVisualStyleBackColor = True
-        '
-        'Button1_einfügen
-        '
-        Me.Button1_einfügen.Location = New System.Drawing.Point(92, 6)
-        Me.Button1_einfügen.Name = "Button1_einfügen"
-        Me.Button1_einfügen.Size = New System.Drawing.Size(80, 25)
-        Me.Button1_einfügen.TabIndex = 1
-        Me.Button1_einfügen.Text = "einfügen"
-        Me.Button1_einfügen.UseVisualStyleBackColor = True
-        '
-        'ButtonMA1_Clear
-        '
-        Me.ButtonMA1_Clear.Location = New System.Drawing.Point(178, 6)
-        Me.ButtonMA1_Clear.Name = "ButtonMA1_Clear"
-        Me.ButtonMA1_Clear.Size = New System.Drawing.Size(80, 25)
-        Me.ButtonMA1_Clear.TabIndex = 2
-        Me.ButtonMA1_Clear.Text = "entfernen"
-        Me.ButtonMA1_Clear.UseVisualStyleBackColor = True
-        '
-        'Button_Load_Text1
-        '
-        Me.Button_Load_Text1.Location = New System.Drawing.Point(264, 6)
-        Me.Button_Load_Text1.Name = "Button_Load_Text1"
-        Me.Button_Load_Text1.Size = New System.Drawing.Size(80, 25)
-        Me.Button_Load_Text1.TabIndex = 3
-        Me.Button_Load_Text1.Text = "Text"
-        Me.Button_Load_Text1.UseVisualStyleBackColor = True
-        '
         'PBoxOriginal1
         '
-        Me.PBoxOriginal1.Location = New System.Drawing.Point(350, 6)
+        Me.PBoxOriginal1.Location = New System.Drawing.Point(6, 6)
         Me.PBoxOriginal1.Name = "PBoxOriginal1"
         Me.PBoxOriginal1.Size = New System.Drawing.Size(224, 224)
-        Me.PBoxOriginal1.TabIndex = 4
+        Me.PBoxOriginal1.TabIndex = 0
         Me.PBoxOriginal1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PBoxOriginal1.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         '
         'PBoxMA1_28
         '
-        Me.PBoxMA1_28.Location = New System.Drawing.Point(6, 236)
+        Me.PBoxMA1_28.Location = New System.Drawing.Point(236, 6)
         Me.PBoxMA1_28.Name = "PBoxMA1_28"
         Me.PBoxMA1_28.Size = New System.Drawing.Size(224, 224)
-        Me.PBoxMA1_28.TabIndex = 5
+        Me.PBoxMA1_28.TabIndex = 1
         Me.PBoxMA1_28.TabStop = False
         '
         'PBoxMA1_24
         '
-        Me.PBoxMA1_24.Location = New System.Drawing.Point(236, 236)
+        Me.PBoxMA1_24.Location = New System.Drawing.Point(466, 6)
         Me.PBoxMA1_24.Name = "PBoxMA1_24"
         Me.PBoxMA1_24.Size = New System.Drawing.Size(192, 192)
-        Me.PBoxMA1_24.TabIndex = 6
+        Me.PBoxMA1_24.TabIndex = 2
         Me.PBoxMA1_24.TabStop = False
+        '
+        'ButtonMA1_Load
+        '
+        Me.ButtonMA1_Load.Location = New System.Drawing.Point(6, 236)
+        Me.ButtonMA1_Load.Name = "ButtonMA1_Load"
+        Me.ButtonMA1_Load.Size = New System.Drawing.Size(52, 25)
+        Me.ButtonMA1_Load.TabIndex = 3
+        Me.ButtonMA1_Load.Text = "laden"
+        Me.ButtonMA1_Load.UseVisualStyleBackColor = True
+        '
+        'Button1_einfügen
+        '
+        Me.Button1_einfügen.Location = New System.Drawing.Point(64, 236)
+        Me.Button1_einfügen.Name = "Button1_einfügen"
+        Me.Button1_einfügen.Size = New System.Drawing.Size(52, 25)
+        Me.Button1_einfügen.TabIndex = 4
+        Me.Button1_einfügen.Text = "einfügen"
+        Me.Button1_einfügen.UseVisualStyleBackColor = True
+        '
+        'ButtonMA1_Clear
+        '
+        Me.ButtonMA1_Clear.Location = New System.Drawing.Point(122, 236)
+        Me.ButtonMA1_Clear.Name = "ButtonMA1_Clear"
+        Me.ButtonMA1_Clear.Size = New System.Drawing.Size(52, 25)
+        Me.ButtonMA1_Clear.TabIndex = 5
+        Me.ButtonMA1_Clear.Text = "entfernen"
+        Me.ButtonMA1_Clear.UseVisualStyleBackColor = True
+        '
+        'Button_Load_Text1
+        '
+        Me.Button_Load_Text1.Location = New System.Drawing.Point(180, 236)
+        Me.Button_Load_Text1.Name = "Button_Load_Text1"
+        Me.Button_Load_Text1.Size = New System.Drawing.Size(52, 25)
+        Me.Button_Load_Text1.TabIndex = 6
+        Me.Button_Load_Text1.Text = "Text"
+        Me.Button_Load_Text1.UseVisualStyleBackColor = True
         '
         'PBoxMA1_20
         '
-        Me.PBoxMA1_20.Location = New System.Drawing.Point(434, 236)
+        Me.PBoxMA1_20.Location = New System.Drawing.Point(238, 236)
         Me.PBoxMA1_20.Name = "PBoxMA1_20"
         Me.PBoxMA1_20.Size = New System.Drawing.Size(160, 160)
         Me.PBoxMA1_20.TabIndex = 7
@@ -1192,7 +1190,7 @@ Partial Class Hauptfenster
         '
         'PBoxMA1_16
         '
-        Me.PBoxMA1_16.Location = New System.Drawing.Point(6, 466)
+        Me.PBoxMA1_16.Location = New System.Drawing.Point(404, 236)
         Me.PBoxMA1_16.Name = "PBoxMA1_16"
         Me.PBoxMA1_16.Size = New System.Drawing.Size(128, 128)
         Me.PBoxMA1_16.TabIndex = 8
@@ -1200,7 +1198,7 @@ Partial Class Hauptfenster
         '
         'PBoxMA1_12
         '
-        Me.PBoxMA1_12.Location = New System.Drawing.Point(140, 466)
+        Me.PBoxMA1_12.Location = New System.Drawing.Point(538, 236)
         Me.PBoxMA1_12.Name = "PBoxMA1_12"
         Me.PBoxMA1_12.Size = New System.Drawing.Size(96, 96)
         Me.PBoxMA1_12.TabIndex = 9
@@ -1208,13 +1206,13 @@ Partial Class Hauptfenster
         '
         'TabPageMA2
         '
+        Me.TabPageMA2.Controls.Add(Me.PBoxOriginal2)
+        Me.TabPageMA2.Controls.Add(Me.PBoxMA2_28)
+        Me.TabPageMA2.Controls.Add(Me.PBoxMA2_24)
         Me.TabPageMA2.Controls.Add(Me.ButtonMA2_Load)
         Me.TabPageMA2.Controls.Add(Me.Button2_einfügen)
         Me.TabPageMA2.Controls.Add(Me.ButtonMA2_Clear)
         Me.TabPageMA2.Controls.Add(Me.Button_Load_Text2)
-        Me.TabPageMA2.Controls.Add(Me.PBoxOriginal2)
-        Me.TabPageMA2.Controls.Add(Me.PBoxMA2_28)
-        Me.TabPageMA2.Controls.Add(Me.PBoxMA2_24)
         Me.TabPageMA2.Controls.Add(Me.PBoxMA2_20)
         Me.TabPageMA2.Controls.Add(Me.PBoxMA2_16)
         Me.TabPageMA2.Controls.Add(Me.PBoxMA2_12)
@@ -1225,70 +1223,70 @@ Partial Class Hauptfenster
         Me.TabPageMA2.Text = "Bild 2"
         Me.TabPageMA2.UseVisualStyleBackColor = True
         '
-        'ButtonMA2_Load
-        '
-        Me.ButtonMA2_Load.Location = New System.Drawing.Point(6, 6)
-        Me.ButtonMA2_Load.Name = "ButtonMA2_Load"
-        Me.ButtonMA2_Load.Size = New System.Drawing.Size(80, 25)
-        Me.ButtonMA2_Load.TabIndex = 0
-        Me.ButtonMA2_Load.Text = "laden"
-        Me.ButtonMA2_Load.UseVisualStyleBackColor = True
-        '
-        'Button2_einfügen
-        '
-        Me.Button2_einfügen.Location = New System.Drawing.Point(92, 6)
-        Me.Button2_einfügen.Name = "Button2_einfügen"
-        Me.Button2_einfügen.Size = New System.Drawing.Size(80, 25)
-        Me.Button2_einfügen.TabIndex = 1
-        Me.Button2_einfügen.Text = "einfügen"
-        Me.Button2_einfügen.UseVisualStyleBackColor = True
-        '
-        'ButtonMA2_Clear
-        '
-        Me.ButtonMA2_Clear.Location = New System.Drawing.Point(178, 6)
-        Me.ButtonMA2_Clear.Name = "ButtonMA2_Clear"
-        Me.ButtonMA2_Clear.Size = New System.Drawing.Size(80, 25)
-        Me.ButtonMA2_Clear.TabIndex = 2
-        Me.ButtonMA2_Clear.Text = "entfernen"
-        Me.ButtonMA2_Clear.UseVisualStyleBackColor = True
-        '
-        'Button_Load_Text2
-        '
-        Me.Button_Load_Text2.Location = New System.Drawing.Point(264, 6)
-        Me.Button_Load_Text2.Name = "Button_Load_Text2"
-        Me.Button_Load_Text2.Size = New System.Drawing.Size(80, 25)
-        Me.Button_Load_Text2.TabIndex = 3
-        Me.Button_Load_Text2.Text = "Text"
-        Me.Button_Load_Text2.UseVisualStyleBackColor = True
-        '
         'PBoxOriginal2
         '
-        Me.PBoxOriginal2.Location = New System.Drawing.Point(350, 6)
+        Me.PBoxOriginal2.Location = New System.Drawing.Point(6, 6)
         Me.PBoxOriginal2.Name = "PBoxOriginal2"
         Me.PBoxOriginal2.Size = New System.Drawing.Size(224, 224)
-        Me.PBoxOriginal2.TabIndex = 4
+        Me.PBoxOriginal2.TabIndex = 0
         Me.PBoxOriginal2.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PBoxOriginal2.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         '
         'PBoxMA2_28
         '
-        Me.PBoxMA2_28.Location = New System.Drawing.Point(6, 236)
+        Me.PBoxMA2_28.Location = New System.Drawing.Point(236, 6)
         Me.PBoxMA2_28.Name = "PBoxMA2_28"
         Me.PBoxMA2_28.Size = New System.Drawing.Size(224, 224)
-        Me.PBoxMA2_28.TabIndex = 5
+        Me.PBoxMA2_28.TabIndex = 1
         Me.PBoxMA2_28.TabStop = False
         '
         'PBoxMA2_24
         '
-        Me.PBoxMA2_24.Location = New System.Drawing.Point(236, 236)
+        Me.PBoxMA2_24.Location = New System.Drawing.Point(466, 6)
         Me.PBoxMA2_24.Name = "PBoxMA2_24"
         Me.PBoxMA2_24.Size = New System.Drawing.Size(192, 192)
-        Me.PBoxMA2_24.TabIndex = 6
+        Me.PBoxMA2_24.TabIndex = 2
         Me.PBoxMA2_24.TabStop = False
+        '
+        'ButtonMA2_Load
+        '
+        Me.ButtonMA2_Load.Location = New System.Drawing.Point(6, 236)
+        Me.ButtonMA2_Load.Name = "ButtonMA2_Load"
+        Me.ButtonMA2_Load.Size = New System.Drawing.Size(52, 25)
+        Me.ButtonMA2_Load.TabIndex = 3
+        Me.ButtonMA2_Load.Text = "laden"
+        Me.ButtonMA2_Load.UseVisualStyleBackColor = True
+        '
+        'Button2_einfügen
+        '
+        Me.Button2_einfügen.Location = New System.Drawing.Point(64, 236)
+        Me.Button2_einfügen.Name = "Button2_einfügen"
+        Me.Button2_einfügen.Size = New System.Drawing.Size(52, 25)
+        Me.Button2_einfügen.TabIndex = 4
+        Me.Button2_einfügen.Text = "einfügen"
+        Me.Button2_einfügen.UseVisualStyleBackColor = True
+        '
+        'ButtonMA2_Clear
+        '
+        Me.ButtonMA2_Clear.Location = New System.Drawing.Point(122, 236)
+        Me.ButtonMA2_Clear.Name = "ButtonMA2_Clear"
+        Me.ButtonMA2_Clear.Size = New System.Drawing.Size(52, 25)
+        Me.ButtonMA2_Clear.TabIndex = 5
+        Me.ButtonMA2_Clear.Text = "entfernen"
+        Me.ButtonMA2_Clear.UseVisualStyleBackColor = True
+        '
+        'Button_Load_Text2
+        '
+        Me.Button_Load_Text2.Location = New System.Drawing.Point(180, 236)
+        Me.Button_Load_Text2.Name = "Button_Load_Text2"
+        Me.Button_Load_Text2.Size = New System.Drawing.Size(52, 25)
+        Me.Button_Load_Text2.TabIndex = 6
+        Me.Button_Load_Text2.Text = "Text"
+        Me.Button_Load_Text2.UseVisualStyleBackColor = True
         '
         'PBoxMA2_20
         '
-        Me.PBoxMA2_20.Location = New System.Drawing.Point(434, 236)
+        Me.PBoxMA2_20.Location = New System.Drawing.Point(238, 236)
         Me.PBoxMA2_20.Name = "PBoxMA2_20"
         Me.PBoxMA2_20.Size = New System.Drawing.Size(160, 160)
         Me.PBoxMA2_20.TabIndex = 7
@@ -1296,7 +1294,7 @@ Partial Class Hauptfenster
         '
         'PBoxMA2_16
         '
-        Me.PBoxMA2_16.Location = New System.Drawing.Point(6, 466)
+        Me.PBoxMA2_16.Location = New System.Drawing.Point(404, 236)
         Me.PBoxMA2_16.Name = "PBoxMA2_16"
         Me.PBoxMA2_16.Size = New System.Drawing.Size(128, 128)
         Me.PBoxMA2_16.TabIndex = 8
@@ -1304,7 +1302,7 @@ Partial Class Hauptfenster
         '
         'PBoxMA2_12
         '
-        Me.PBoxMA2_12.Location = New System.Drawing.Point(140, 466)
+        Me.PBoxMA2_12.Location = New System.Drawing.Point(538, 236)
         Me.PBoxMA2_12.Name = "PBoxMA2_12"
         Me.PBoxMA2_12.Size = New System.Drawing.Size(96, 96)
         Me.PBoxMA2_12.TabIndex = 9
@@ -1312,13 +1310,13 @@ Partial Class Hauptfenster
         '
         'TabPageMA3
         '
+        Me.TabPageMA3.Controls.Add(Me.PBoxOriginal3)
+        Me.TabPageMA3.Controls.Add(Me.PBoxMA3_28)
+        Me.TabPageMA3.Controls.Add(Me.PBoxMA3_24)
         Me.TabPageMA3.Controls.Add(Me.ButtonMA3_Load)
         Me.TabPageMA3.Controls.Add(Me.Button3_einfügen)
         Me.TabPageMA3.Controls.Add(Me.ButtonMA3_Clear)
         Me.TabPageMA3.Controls.Add(Me.Button_Load_Text3)
-        Me.TabPageMA3.Controls.Add(Me.PBoxOriginal3)
-        Me.TabPageMA3.Controls.Add(Me.PBoxMA3_28)
-        Me.TabPageMA3.Controls.Add(Me.PBoxMA3_24)
         Me.TabPageMA3.Controls.Add(Me.PBoxMA3_20)
         Me.TabPageMA3.Controls.Add(Me.PBoxMA3_16)
         Me.TabPageMA3.Controls.Add(Me.PBoxMA3_12)
@@ -1329,70 +1327,70 @@ Partial Class Hauptfenster
         Me.TabPageMA3.Text = "Bild 3"
         Me.TabPageMA3.UseVisualStyleBackColor = True
         '
-        'ButtonMA3_Load
-        '
-        Me.ButtonMA3_Load.Location = New System.Drawing.Point(6, 6)
-        Me.ButtonMA3_Load.Name = "ButtonMA3_Load"
-        Me.ButtonMA3_Load.Size = New System.Drawing.Size(80, 25)
-        Me.ButtonMA3_Load.TabIndex = 0
-        Me.ButtonMA3_Load.Text = "laden"
-        Me.ButtonMA3_Load.UseVisualStyleBackColor = True
-        '
-        'Button3_einfügen
-        '
-        Me.Button3_einfügen.Location = New System.Drawing.Point(92, 6)
-        Me.Button3_einfügen.Name = "Button3_einfügen"
-        Me.Button3_einfügen.Size = New System.Drawing.Size(80, 25)
-        Me.Button3_einfügen.TabIndex = 1
-        Me.Button3_einfügen.Text = "einfügen"
-        Me.Button3_einfügen.UseVisualStyleBackColor = True
-        '
-        'ButtonMA3_Clear
-        '
-        Me.ButtonMA3_Clear.Location = New System.Drawing.Point(178, 6)
-        Me.ButtonMA3_Clear.Name = "ButtonMA3_Clear"
-        Me.ButtonMA3_Clear.Size = New System.Drawing.Size(80, 25)
-        Me.ButtonMA3_Clear.TabIndex = 2
-        Me.ButtonMA3_Clear.Text = "entfernen"
-        Me.ButtonMA3_Clear.UseVisualStyleBackColor = True
-        '
-        'Button_Load_Text3
-        '
-        Me.Button_Load_Text3.Location = New System.Drawing.Point(264, 6)
-        Me.Button_Load_Text3.Name = "Button_Load_Text3"
-        Me.Button_Load_Text3.Size = New System.Drawing.Size(80, 25)
-        Me.Button_Load_Text3.TabIndex = 3
-        Me.Button_Load_Text3.Text = "Text"
-        Me.Button_Load_Text3.UseVisualStyleBackColor = True
-        '
         'PBoxOriginal3
         '
-        Me.PBoxOriginal3.Location = New System.Drawing.Point(350, 6)
+        Me.PBoxOriginal3.Location = New System.Drawing.Point(6, 6)
         Me.PBoxOriginal3.Name = "PBoxOriginal3"
         Me.PBoxOriginal3.Size = New System.Drawing.Size(224, 224)
-        Me.PBoxOriginal3.TabIndex = 4
+        Me.PBoxOriginal3.TabIndex = 0
         Me.PBoxOriginal3.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PBoxOriginal3.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         '
         'PBoxMA3_28
         '
-        Me.PBoxMA3_28.Location = New System.Drawing.Point(6, 236)
+        Me.PBoxMA3_28.Location = New System.Drawing.Point(236, 6)
         Me.PBoxMA3_28.Name = "PBoxMA3_28"
         Me.PBoxMA3_28.Size = New System.Drawing.Size(224, 224)
-        Me.PBoxMA3_28.TabIndex = 5
+        Me.PBoxMA3_28.TabIndex = 1
         Me.PBoxMA3_28.TabStop = False
         '
         'PBoxMA3_24
         '
-        Me.PBoxMA3_24.Location = New System.Drawing.Point(236, 236)
+        Me.PBoxMA3_24.Location = New System.Drawing.Point(466, 6)
         Me.PBoxMA3_24.Name = "PBoxMA3_24"
         Me.PBoxMA3_24.Size = New System.Drawing.Size(192, 192)
-        Me.PBoxMA3_24.TabIndex = 6
+        Me.PBoxMA3_24.TabIndex = 2
         Me.PBoxMA3_24.TabStop = False
+        '
+        'ButtonMA3_Load
+        '
+        Me.ButtonMA3_Load.Location = New System.Drawing.Point(6, 236)
+        Me.ButtonMA3_Load.Name = "ButtonMA3_Load"
+        Me.ButtonMA3_Load.Size = New System.Drawing.Size(52, 25)
+        Me.ButtonMA3_Load.TabIndex = 3
+        Me.ButtonMA3_Load.Text = "laden"
+        Me.ButtonMA3_Load.UseVisualStyleBackColor = True
+        '
+        'Button3_einfügen
+        '
+        Me.Button3_einfügen.Location = New System.Drawing.Point(64, 236)
+        Me.Button3_einfügen.Name = "Button3_einfügen"
+        Me.Button3_einfügen.Size = New System.Drawing.Size(52, 25)
+        Me.Button3_einfügen.TabIndex = 4
+        Me.Button3_einfügen.Text = "einfügen"
+        Me.Button3_einfügen.UseVisualStyleBackColor = True
+        '
+        'ButtonMA3_Clear
+        '
+        Me.ButtonMA3_Clear.Location = New System.Drawing.Point(122, 236)
+        Me.ButtonMA3_Clear.Name = "ButtonMA3_Clear"
+        Me.ButtonMA3_Clear.Size = New System.Drawing.Size(52, 25)
+        Me.ButtonMA3_Clear.TabIndex = 5
+        Me.ButtonMA3_Clear.Text = "entfernen"
+        Me.ButtonMA3_Clear.UseVisualStyleBackColor = True
+        '
+        'Button_Load_Text3
+        '
+        Me.Button_Load_Text3.Location = New System.Drawing.Point(180, 236)
+        Me.Button_Load_Text3.Name = "Button_Load_Text3"
+        Me.Button_Load_Text3.Size = New System.Drawing.Size(52, 25)
+        Me.Button_Load_Text3.TabIndex = 6
+        Me.Button_Load_Text3.Text = "Text"
+        Me.Button_Load_Text3.UseVisualStyleBackColor = True
         '
         'PBoxMA3_20
         '
-        Me.PBoxMA3_20.Location = New System.Drawing.Point(434, 236)
+        Me.PBoxMA3_20.Location = New System.Drawing.Point(238, 236)
         Me.PBoxMA3_20.Name = "PBoxMA3_20"
         Me.PBoxMA3_20.Size = New System.Drawing.Size(160, 160)
         Me.PBoxMA3_20.TabIndex = 7
@@ -1400,7 +1398,7 @@ Partial Class Hauptfenster
         '
         'PBoxMA3_16
         '
-        Me.PBoxMA3_16.Location = New System.Drawing.Point(6, 466)
+        Me.PBoxMA3_16.Location = New System.Drawing.Point(404, 236)
         Me.PBoxMA3_16.Name = "PBoxMA3_16"
         Me.PBoxMA3_16.Size = New System.Drawing.Size(128, 128)
         Me.PBoxMA3_16.TabIndex = 8
@@ -1408,7 +1406,7 @@ Partial Class Hauptfenster
         '
         'PBoxMA3_12
         '
-        Me.PBoxMA3_12.Location = New System.Drawing.Point(140, 466)
+        Me.PBoxMA3_12.Location = New System.Drawing.Point(538, 236)
         Me.PBoxMA3_12.Name = "PBoxMA3_12"
         Me.PBoxMA3_12.Size = New System.Drawing.Size(96, 96)
         Me.PBoxMA3_12.TabIndex = 9
@@ -1416,13 +1414,13 @@ Partial Class Hauptfenster
         '
         'TabPageMA4
         '
+        Me.TabPageMA4.Controls.Add(Me.PBoxOriginal4)
+        Me.TabPageMA4.Controls.Add(Me.PBoxMA4_28)
+        Me.TabPageMA4.Controls.Add(Me.PBoxMA4_24)
         Me.TabPageMA4.Controls.Add(Me.ButtonMA4_Load)
         Me.TabPageMA4.Controls.Add(Me.Button4_einfügen)
         Me.TabPageMA4.Controls.Add(Me.ButtonMA4_Clear)
         Me.TabPageMA4.Controls.Add(Me.Button_Load_Text4)
-        Me.TabPageMA4.Controls.Add(Me.PBoxOriginal4)
-        Me.TabPageMA4.Controls.Add(Me.PBoxMA4_28)
-        Me.TabPageMA4.Controls.Add(Me.PBoxMA4_24)
         Me.TabPageMA4.Controls.Add(Me.PBoxMA4_20)
         Me.TabPageMA4.Controls.Add(Me.PBoxMA4_16)
         Me.TabPageMA4.Controls.Add(Me.PBoxMA4_12)
@@ -1433,70 +1431,70 @@ Partial Class Hauptfenster
         Me.TabPageMA4.Text = "Bild 4"
         Me.TabPageMA4.UseVisualStyleBackColor = True
         '
-        'ButtonMA4_Load
-        '
-        Me.ButtonMA4_Load.Location = New System.Drawing.Point(6, 6)
-        Me.ButtonMA4_Load.Name = "ButtonMA4_Load"
-        Me.ButtonMA4_Load.Size = New System.Drawing.Size(80, 25)
-        Me.ButtonMA4_Load.TabIndex = 0
-        Me.ButtonMA4_Load.Text = "laden"
-        Me.ButtonMA4_Load.UseVisualStyleBackColor = True
-        '
-        'Button4_einfügen
-        '
-        Me.Button4_einfügen.Location = New System.Drawing.Point(92, 6)
-        Me.Button4_einfügen.Name = "Button4_einfügen"
-        Me.Button4_einfügen.Size = New System.Drawing.Size(80, 25)
-        Me.Button4_einfügen.TabIndex = 1
-        Me.Button4_einfügen.Text = "einfügen"
-        Me.Button4_einfügen.UseVisualStyleBackColor = True
-        '
-        'ButtonMA4_Clear
-        '
-        Me.ButtonMA4_Clear.Location = New System.Drawing.Point(178, 6)
-        Me.ButtonMA4_Clear.Name = "ButtonMA4_Clear"
-        Me.ButtonMA4_Clear.Size = New System.Drawing.Size(80, 25)
-        Me.ButtonMA4_Clear.TabIndex = 2
-        Me.ButtonMA4_Clear.Text = "entfernen"
-        Me.ButtonMA4_Clear.UseVisualStyleBackColor = True
-        '
-        'Button_Load_Text4
-        '
-        Me.Button_Load_Text4.Location = New System.Drawing.Point(264, 6)
-        Me.Button_Load_Text4.Name = "Button_Load_Text4"
-        Me.Button_Load_Text4.Size = New System.Drawing.Size(80, 25)
-        Me.Button_Load_Text4.TabIndex = 3
-        Me.Button_Load_Text4.Text = "Text"
-        Me.Button_Load_Text4.UseVisualStyleBackColor = True
-        '
         'PBoxOriginal4
         '
-        Me.PBoxOriginal4.Location = New System.Drawing.Point(350, 6)
+        Me.PBoxOriginal4.Location = New System.Drawing.Point(6, 6)
         Me.PBoxOriginal4.Name = "PBoxOriginal4"
         Me.PBoxOriginal4.Size = New System.Drawing.Size(224, 224)
-        Me.PBoxOriginal4.TabIndex = 4
+        Me.PBoxOriginal4.TabIndex = 0
         Me.PBoxOriginal4.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
         Me.PBoxOriginal4.SizeMode = System.Windows.Forms.PictureBoxSizeMode.Zoom
         '
         'PBoxMA4_28
         '
-        Me.PBoxMA4_28.Location = New System.Drawing.Point(6, 236)
+        Me.PBoxMA4_28.Location = New System.Drawing.Point(236, 6)
         Me.PBoxMA4_28.Name = "PBoxMA4_28"
         Me.PBoxMA4_28.Size = New System.Drawing.Size(224, 224)
-        Me.PBoxMA4_28.TabIndex = 5
+        Me.PBoxMA4_28.TabIndex = 1
         Me.PBoxMA4_28.TabStop = False
         '
         'PBoxMA4_24
         '
-        Me.PBoxMA4_24.Location = New System.Drawing.Point(236, 236)
+        Me.PBoxMA4_24.Location = New System.Drawing.Point(466, 6)
         Me.PBoxMA4_24.Name = "PBoxMA4_24"
         Me.PBoxMA4_24.Size = New System.Drawing.Size(192, 192)
-        Me.PBoxMA4_24.TabIndex = 6
+        Me.PBoxMA4_24.TabIndex = 2
         Me.PBoxMA4_24.TabStop = False
+        '
+        'ButtonMA4_Load
+        '
+        Me.ButtonMA4_Load.Location = New System.Drawing.Point(6, 236)
+        Me.ButtonMA4_Load.Name = "ButtonMA4_Load"
+        Me.ButtonMA4_Load.Size = New System.Drawing.Size(52, 25)
+        Me.ButtonMA4_Load.TabIndex = 3
+        Me.ButtonMA4_Load.Text = "laden"
+        Me.ButtonMA4_Load.UseVisualStyleBackColor = True
+        '
+        'Button4_einfügen
+        '
+        Me.Button4_einfügen.Location = New System.Drawing.Point(64, 236)
+        Me.Button4_einfügen.Name = "Button4_einfügen"
+        Me.Button4_einfügen.Size = New System.Drawing.Size(52, 25)
+        Me.Button4_einfügen.TabIndex = 4
+        Me.Button4_einfügen.Text = "einfügen"
+        Me.Button4_einfügen.UseVisualStyleBackColor = True
+        '
+        'ButtonMA4_Clear
+        '
+        Me.ButtonMA4_Clear.Location = New System.Drawing.Point(122, 236)
+        Me.ButtonMA4_Clear.Name = "ButtonMA4_Clear"
+        Me.ButtonMA4_Clear.Size = New System.Drawing.Size(52, 25)
+        Me.ButtonMA4_Clear.TabIndex = 5
+        Me.ButtonMA4_Clear.Text = "entfernen"
+        Me.ButtonMA4_Clear.UseVisualStyleBackColor = True
+        '
+        'Button_Load_Text4
+        '
+        Me.Button_Load_Text4.Location = New System.Drawing.Point(180, 236)
+        Me.Button_Load_Text4.Name = "Button_Load_Text4"
+        Me.Button_Load_Text4.Size = New System.Drawing.Size(52, 25)
+        Me.Button_Load_Text4.TabIndex = 6
+        Me.Button_Load_Text4.Text = "Text"
+        Me.Button_Load_Text4.UseVisualStyleBackColor = True
         '
         'PBoxMA4_20
         '
-        Me.PBoxMA4_20.Location = New System.Drawing.Point(434, 236)
+        Me.PBoxMA4_20.Location = New System.Drawing.Point(238, 236)
         Me.PBoxMA4_20.Name = "PBoxMA4_20"
         Me.PBoxMA4_20.Size = New System.Drawing.Size(160, 160)
         Me.PBoxMA4_20.TabIndex = 7
@@ -1504,7 +1502,7 @@ Partial Class Hauptfenster
         '
         'PBoxMA4_16
         '
-        Me.PBoxMA4_16.Location = New System.Drawing.Point(6, 466)
+        Me.PBoxMA4_16.Location = New System.Drawing.Point(404, 236)
         Me.PBoxMA4_16.Name = "PBoxMA4_16"
         Me.PBoxMA4_16.Size = New System.Drawing.Size(128, 128)
         Me.PBoxMA4_16.TabIndex = 8
@@ -1512,7 +1510,7 @@ Partial Class Hauptfenster
         '
         'PBoxMA4_12
         '
-        Me.PBoxMA4_12.Location = New System.Drawing.Point(140, 466)
+        Me.PBoxMA4_12.Location = New System.Drawing.Point(538, 236)
         Me.PBoxMA4_12.Name = "PBoxMA4_12"
         Me.PBoxMA4_12.Size = New System.Drawing.Size(96, 96)
         Me.PBoxMA4_12.TabIndex = 9
@@ -1526,7 +1524,7 @@ Partial Class Hauptfenster
         Me.GroupBoxFläche.Controls.Add(Me.NumericUD_Y)
         Me.GroupBoxFläche.Location = New System.Drawing.Point(712, 6)
         Me.GroupBoxFläche.Name = "GroupBoxFläche"
-        Me.GroupBoxFläche.Size = New System.Drawing.Size(256, 46)
+        Me.GroupBoxFläche.Size = New System.Drawing.Size(260, 46)
         Me.GroupBoxFläche.TabIndex = 1
         Me.GroupBoxFläche.Text = "Symbolfläche"
         '
@@ -1573,9 +1571,9 @@ Partial Class Hauptfenster
         Me.GroupBoxAusrichtung.Controls.Add(Me.RButtonZentriert)
         Me.GroupBoxAusrichtung.Controls.Add(Me.RButtonUL)
         Me.GroupBoxAusrichtung.Controls.Add(Me.RButtonUR)
-        Me.GroupBoxAusrichtung.Location = New System.Drawing.Point(6, 552)
+        Me.GroupBoxAusrichtung.Location = New System.Drawing.Point(712, 58)
         Me.GroupBoxAusrichtung.Name = "GroupBoxAusrichtung"
-        Me.GroupBoxAusrichtung.Size = New System.Drawing.Size(492, 46)
+        Me.GroupBoxAusrichtung.Size = New System.Drawing.Size(260, 98)
         Me.GroupBoxAusrichtung.TabIndex = 2
         Me.GroupBoxAusrichtung.Text = "Ausrichtung"
         '
@@ -1600,7 +1598,7 @@ Partial Class Hauptfenster
         '
         'RButtonZentriert
         '
-        Me.RButtonZentriert.Location = New System.Drawing.Point(198, 18)
+        Me.RButtonZentriert.Location = New System.Drawing.Point(6, 44)
         Me.RButtonZentriert.Name = "RButtonZentriert"
         Me.RButtonZentriert.Size = New System.Drawing.Size(90, 20)
         Me.RButtonZentriert.TabIndex = 2
@@ -1609,7 +1607,7 @@ Partial Class Hauptfenster
         '
         'RButtonUL
         '
-        Me.RButtonUL.Location = New System.Drawing.Point(294, 18)
+        Me.RButtonUL.Location = New System.Drawing.Point(102, 44)
         Me.RButtonUL.Name = "RButtonUL"
         Me.RButtonUL.Size = New System.Drawing.Size(90, 20)
         Me.RButtonUL.TabIndex = 3
@@ -1618,7 +1616,7 @@ Partial Class Hauptfenster
         '
         'RButtonUR
         '
-        Me.RButtonUR.Location = New System.Drawing.Point(390, 18)
+        Me.RButtonUR.Location = New System.Drawing.Point(6, 70)
         Me.RButtonUR.Name = "RButtonUR"
         Me.RButtonUR.Size = New System.Drawing.Size(90, 20)
         Me.RButtonUR.TabIndex = 4
@@ -1630,9 +1628,9 @@ Partial Class Hauptfenster
         Me.GroupBoxGitter.Controls.Add(Me.RButtonGitter_Off)
         Me.GroupBoxGitter.Controls.Add(Me.RButtonGitter_Linie)
         Me.GroupBoxGitter.Controls.Add(Me.RButtonGitter_Punkte)
-        Me.GroupBoxGitter.Location = New System.Drawing.Point(504, 552)
+        Me.GroupBoxGitter.Location = New System.Drawing.Point(712, 162)
         Me.GroupBoxGitter.Name = "GroupBoxGitter"
-        Me.GroupBoxGitter.Size = New System.Drawing.Size(240, 46)
+        Me.GroupBoxGitter.Size = New System.Drawing.Size(260, 46)
         Me.GroupBoxGitter.TabIndex = 3
         Me.GroupBoxGitter.Text = "Gitter"
         '
@@ -1669,9 +1667,9 @@ Partial Class Hauptfenster
         Me.GroupBox2.Controls.Add(Me.RButtonGitter_weiss)
         Me.GroupBox2.Controls.Add(Me.RButtonGitter_schwarz)
         Me.GroupBox2.Controls.Add(Me.RButtonGitter_rot)
-        Me.GroupBox2.Location = New System.Drawing.Point(750, 552)
+        Me.GroupBox2.Location = New System.Drawing.Point(712, 214)
         Me.GroupBox2.Name = "GroupBox2"
-        Me.GroupBox2.Size = New System.Drawing.Size(240, 46)
+        Me.GroupBox2.Size = New System.Drawing.Size(260, 46)
         Me.GroupBox2.TabIndex = 4
         Me.GroupBox2.Text = "Gitterfarbe"
         '
@@ -1709,9 +1707,9 @@ Partial Class Hauptfenster
         Me.GroupBox1.Controls.Add(Me.Button_MirVertikal)
         Me.GroupBox1.Controls.Add(Me.Button_RotLinks)
         Me.GroupBox1.Controls.Add(Me.Button_RotRechts)
-        Me.GroupBox1.Location = New System.Drawing.Point(6, 604)
+        Me.GroupBox1.Location = New System.Drawing.Point(712, 266)
         Me.GroupBox1.Name = "GroupBox1"
-        Me.GroupBox1.Size = New System.Drawing.Size(356, 51)
+        Me.GroupBox1.Size = New System.Drawing.Size(260, 82)
         Me.GroupBox1.TabIndex = 5
         Me.GroupBox1.Text = "Bild bearbeiten"
         '
@@ -1744,7 +1742,7 @@ Partial Class Hauptfenster
         '
         'Button_RotRechts
         '
-        Me.Button_RotRechts.Location = New System.Drawing.Point(264, 18)
+        Me.Button_RotRechts.Location = New System.Drawing.Point(6, 49)
         Me.Button_RotRechts.Name = "Button_RotRechts"
         Me.Button_RotRechts.Size = New System.Drawing.Size(80, 25)
         Me.Button_RotRechts.TabIndex = 3
@@ -1753,7 +1751,6 @@ Partial Class Hauptfenster
         '
         'GroupBoxSymbolart
         '
-        Me.GroupBoxSymbolart.Controls.Add(Me.PBoxSymbolart)
         Me.GroupBoxSymbolart.Controls.Add(Me.LabelSymbolartLeer)
         Me.GroupBoxSymbolart.Controls.Add(Me.LabelSymbolartLeer_2)
         Me.GroupBoxSymbolart.Controls.Add(Me.LabelSymbolartNC)
@@ -1777,231 +1774,232 @@ Partial Class Hauptfenster
         Me.GroupBoxSymbolart.Controls.Add(Me.LabelSymbolartTa)
         Me.GroupBoxSymbolart.Controls.Add(Me.SymbolartTALabelTwo)
         Me.GroupBoxSymbolart.Controls.Add(Me.LabelSymbolartSperren)
-        Me.GroupBoxSymbolart.Controls.Add(Me.Label6)
-        Me.GroupBoxSymbolart.Controls.Add(Me.LabelSymbolartSS)
         Me.GroupBoxSymbolart.Controls.Add(Me.Label14)
-        Me.GroupBoxSymbolart.Location = New System.Drawing.Point(368, 604)
+        Me.GroupBoxSymbolart.Controls.Add(Me.LabelSymbolartSS)
+        Me.GroupBoxSymbolart.Controls.Add(Me.Label3)
+        Me.GroupBoxSymbolart.Controls.Add(Me.PBoxSymbolart)
+        Me.GroupBoxSymbolart.Location = New System.Drawing.Point(980, 6)
         Me.GroupBoxSymbolart.Name = "GroupBoxSymbolart"
-        Me.GroupBoxSymbolart.Size = New System.Drawing.Size(440, 382)
+        Me.GroupBoxSymbolart.Size = New System.Drawing.Size(270, 536)
         Me.GroupBoxSymbolart.TabIndex = 6
         Me.GroupBoxSymbolart.Text = "Symbolarten"
         '
-        'PBoxSymbolart
-        '
-        Me.PBoxSymbolart.Location = New System.Drawing.Point(6, 18)
-        Me.PBoxSymbolart.Name = "PBoxSymbolart"
-        Me.PBoxSymbolart.Size = New System.Drawing.Size(224, 224)
-        Me.PBoxSymbolart.TabIndex = 0
-        Me.PBoxSymbolart.TabStop = False
-        Me.PBoxSymbolart.ContextMenuStrip = Me.ContextMenuStrip1
-        '
         'LabelSymbolartLeer
         '
-        Me.LabelSymbolartLeer.Location = New System.Drawing.Point(236, 18)
+        Me.LabelSymbolartLeer.Location = New System.Drawing.Point(6, 18)
         Me.LabelSymbolartLeer.Name = "LabelSymbolartLeer"
         Me.LabelSymbolartLeer.Size = New System.Drawing.Size(16, 16)
-        Me.LabelSymbolartLeer.TabIndex = 1
+        Me.LabelSymbolartLeer.TabIndex = 0
         Me.LabelSymbolartLeer.Text = ""
         '
         'LabelSymbolartLeer_2
         '
-        Me.LabelSymbolartLeer_2.Location = New System.Drawing.Point(258, 18)
+        Me.LabelSymbolartLeer_2.Location = New System.Drawing.Point(28, 18)
         Me.LabelSymbolartLeer_2.Name = "LabelSymbolartLeer_2"
-        Me.LabelSymbolartLeer_2.Size = New System.Drawing.Size(170, 16)
-        Me.LabelSymbolartLeer_2.TabIndex = 2
+        Me.LabelSymbolartLeer_2.Size = New System.Drawing.Size(230, 16)
+        Me.LabelSymbolartLeer_2.TabIndex = 1
         Me.LabelSymbolartLeer_2.Text = "leer"
         '
         'LabelSymbolartNC
         '
-        Me.LabelSymbolartNC.Location = New System.Drawing.Point(6, 248)
+        Me.LabelSymbolartNC.Location = New System.Drawing.Point(6, 40)
         Me.LabelSymbolartNC.Name = "LabelSymbolartNC"
         Me.LabelSymbolartNC.Size = New System.Drawing.Size(16, 16)
-        Me.LabelSymbolartNC.TabIndex = 3
+        Me.LabelSymbolartNC.TabIndex = 2
         Me.LabelSymbolartNC.Text = ""
         '
         'SymbolartNCLabelTwo
         '
-        Me.SymbolartNCLabelTwo.Location = New System.Drawing.Point(28, 248)
+        Me.SymbolartNCLabelTwo.Location = New System.Drawing.Point(28, 40)
         Me.SymbolartNCLabelTwo.Name = "SymbolartNCLabelTwo"
-        Me.SymbolartNCLabelTwo.Size = New System.Drawing.Size(170, 16)
-        Me.SymbolartNCLabelTwo.TabIndex = 4
+        Me.SymbolartNCLabelTwo.Size = New System.Drawing.Size(230, 16)
+        Me.SymbolartNCLabelTwo.TabIndex = 3
         Me.SymbolartNCLabelTwo.Text = "nicht in Bearbeitung"
         '
         'LabelSymbolartES
         '
-        Me.LabelSymbolartES.Location = New System.Drawing.Point(204, 248)
+        Me.LabelSymbolartES.Location = New System.Drawing.Point(6, 62)
         Me.LabelSymbolartES.Name = "LabelSymbolartES"
         Me.LabelSymbolartES.Size = New System.Drawing.Size(16, 16)
-        Me.LabelSymbolartES.TabIndex = 5
+        Me.LabelSymbolartES.TabIndex = 4
         Me.LabelSymbolartES.Text = ""
         '
         'LabelSymbolartES_2
         '
-        Me.LabelSymbolartES_2.Location = New System.Drawing.Point(226, 248)
+        Me.LabelSymbolartES_2.Location = New System.Drawing.Point(28, 62)
         Me.LabelSymbolartES_2.Name = "LabelSymbolartES_2"
-        Me.LabelSymbolartES_2.Size = New System.Drawing.Size(170, 16)
-        Me.LabelSymbolartES_2.TabIndex = 6
+        Me.LabelSymbolartES_2.Size = New System.Drawing.Size(230, 16)
+        Me.LabelSymbolartES_2.TabIndex = 5
         Me.LabelSymbolartES_2.Text = "ES"
         '
         'LabelSymbolartRM
         '
-        Me.LabelSymbolartRM.Location = New System.Drawing.Point(402, 248)
+        Me.LabelSymbolartRM.Location = New System.Drawing.Point(6, 84)
         Me.LabelSymbolartRM.Name = "LabelSymbolartRM"
         Me.LabelSymbolartRM.Size = New System.Drawing.Size(16, 16)
-        Me.LabelSymbolartRM.TabIndex = 7
+        Me.LabelSymbolartRM.TabIndex = 6
         Me.LabelSymbolartRM.Text = ""
         '
         'SymbolartRMLabelTwo
         '
-        Me.SymbolartRMLabelTwo.Location = New System.Drawing.Point(6, 270)
+        Me.SymbolartRMLabelTwo.Location = New System.Drawing.Point(28, 84)
         Me.SymbolartRMLabelTwo.Name = "SymbolartRMLabelTwo"
-        Me.SymbolartRMLabelTwo.Size = New System.Drawing.Size(170, 16)
-        Me.SymbolartRMLabelTwo.TabIndex = 8
+        Me.SymbolartRMLabelTwo.Size = New System.Drawing.Size(230, 16)
+        Me.SymbolartRMLabelTwo.TabIndex = 7
         Me.SymbolartRMLabelTwo.Text = "RMmFS"
         '
         'LabelSymbolartRM2
         '
-        Me.LabelSymbolartRM2.Location = New System.Drawing.Point(182, 270)
+        Me.LabelSymbolartRM2.Location = New System.Drawing.Point(6, 106)
         Me.LabelSymbolartRM2.Name = "LabelSymbolartRM2"
         Me.LabelSymbolartRM2.Size = New System.Drawing.Size(16, 16)
-        Me.LabelSymbolartRM2.TabIndex = 9
+        Me.LabelSymbolartRM2.TabIndex = 8
         Me.LabelSymbolartRM2.Text = ""
         '
         'LabelSymbolartRM2_2
         '
-        Me.LabelSymbolartRM2_2.Location = New System.Drawing.Point(204, 270)
+        Me.LabelSymbolartRM2_2.Location = New System.Drawing.Point(28, 106)
         Me.LabelSymbolartRM2_2.Name = "LabelSymbolartRM2_2"
-        Me.LabelSymbolartRM2_2.Size = New System.Drawing.Size(170, 16)
-        Me.LabelSymbolartRM2_2.TabIndex = 10
+        Me.LabelSymbolartRM2_2.Size = New System.Drawing.Size(230, 16)
+        Me.LabelSymbolartRM2_2.TabIndex = 9
         Me.LabelSymbolartRM2_2.Text = "RMoFS"
         '
         'LabelSymbolartMA2
         '
-        Me.LabelSymbolartMA2.Location = New System.Drawing.Point(380, 270)
+        Me.LabelSymbolartMA2.Location = New System.Drawing.Point(6, 128)
         Me.LabelSymbolartMA2.Name = "LabelSymbolartMA2"
         Me.LabelSymbolartMA2.Size = New System.Drawing.Size(16, 16)
-        Me.LabelSymbolartMA2.TabIndex = 11
+        Me.LabelSymbolartMA2.TabIndex = 10
         Me.LabelSymbolartMA2.Text = ""
         '
         'LabelSymbolartMA2_2
         '
-        Me.LabelSymbolartMA2_2.Location = New System.Drawing.Point(6, 292)
+        Me.LabelSymbolartMA2_2.Location = New System.Drawing.Point(28, 128)
         Me.LabelSymbolartMA2_2.Name = "LabelSymbolartMA2_2"
-        Me.LabelSymbolartMA2_2.Size = New System.Drawing.Size(170, 16)
-        Me.LabelSymbolartMA2_2.TabIndex = 12
+        Me.LabelSymbolartMA2_2.Size = New System.Drawing.Size(230, 16)
+        Me.LabelSymbolartMA2_2.TabIndex = 11
         Me.LabelSymbolartMA2_2.Text = "MA2"
         '
         'LabelSymbolartMA3
         '
-        Me.LabelSymbolartMA3.Location = New System.Drawing.Point(182, 292)
+        Me.LabelSymbolartMA3.Location = New System.Drawing.Point(6, 150)
         Me.LabelSymbolartMA3.Name = "LabelSymbolartMA3"
         Me.LabelSymbolartMA3.Size = New System.Drawing.Size(16, 16)
-        Me.LabelSymbolartMA3.TabIndex = 13
+        Me.LabelSymbolartMA3.TabIndex = 12
         Me.LabelSymbolartMA3.Text = ""
         '
         'LabelSymbolartMA3_2
         '
-        Me.LabelSymbolartMA3_2.Location = New System.Drawing.Point(204, 292)
+        Me.LabelSymbolartMA3_2.Location = New System.Drawing.Point(28, 150)
         Me.LabelSymbolartMA3_2.Name = "LabelSymbolartMA3_2"
-        Me.LabelSymbolartMA3_2.Size = New System.Drawing.Size(170, 16)
-        Me.LabelSymbolartMA3_2.TabIndex = 14
+        Me.LabelSymbolartMA3_2.Size = New System.Drawing.Size(230, 16)
+        Me.LabelSymbolartMA3_2.TabIndex = 13
         Me.LabelSymbolartMA3_2.Text = "MA3"
         '
         'LabelSymbolartMA4
         '
-        Me.LabelSymbolartMA4.Location = New System.Drawing.Point(380, 292)
+        Me.LabelSymbolartMA4.Location = New System.Drawing.Point(6, 172)
         Me.LabelSymbolartMA4.Name = "LabelSymbolartMA4"
         Me.LabelSymbolartMA4.Size = New System.Drawing.Size(16, 16)
-        Me.LabelSymbolartMA4.TabIndex = 15
+        Me.LabelSymbolartMA4.TabIndex = 14
         Me.LabelSymbolartMA4.Text = ""
         '
         'LabelSymbolartMA4_2
         '
-        Me.LabelSymbolartMA4_2.Location = New System.Drawing.Point(6, 314)
+        Me.LabelSymbolartMA4_2.Location = New System.Drawing.Point(28, 172)
         Me.LabelSymbolartMA4_2.Name = "LabelSymbolartMA4_2"
-        Me.LabelSymbolartMA4_2.Size = New System.Drawing.Size(170, 16)
-        Me.LabelSymbolartMA4_2.TabIndex = 16
+        Me.LabelSymbolartMA4_2.Size = New System.Drawing.Size(230, 16)
+        Me.LabelSymbolartMA4_2.TabIndex = 15
         Me.LabelSymbolartMA4_2.Text = "MA4"
         '
         'LabelSymbolartEA
         '
-        Me.LabelSymbolartEA.Location = New System.Drawing.Point(182, 314)
+        Me.LabelSymbolartEA.Location = New System.Drawing.Point(6, 194)
         Me.LabelSymbolartEA.Name = "LabelSymbolartEA"
         Me.LabelSymbolartEA.Size = New System.Drawing.Size(16, 16)
-        Me.LabelSymbolartEA.TabIndex = 17
+        Me.LabelSymbolartEA.TabIndex = 16
         Me.LabelSymbolartEA.Text = ""
         '
         'LabelSymbolartEA_2
         '
-        Me.LabelSymbolartEA_2.Location = New System.Drawing.Point(204, 314)
+        Me.LabelSymbolartEA_2.Location = New System.Drawing.Point(28, 194)
         Me.LabelSymbolartEA_2.Name = "LabelSymbolartEA_2"
-        Me.LabelSymbolartEA_2.Size = New System.Drawing.Size(170, 16)
-        Me.LabelSymbolartEA_2.TabIndex = 18
+        Me.LabelSymbolartEA_2.Size = New System.Drawing.Size(230, 16)
+        Me.LabelSymbolartEA_2.TabIndex = 17
         Me.LabelSymbolartEA_2.Text = "EA"
         '
         'LabelSymbolartDA
         '
-        Me.LabelSymbolartDA.Location = New System.Drawing.Point(380, 314)
+        Me.LabelSymbolartDA.Location = New System.Drawing.Point(6, 216)
         Me.LabelSymbolartDA.Name = "LabelSymbolartDA"
         Me.LabelSymbolartDA.Size = New System.Drawing.Size(16, 16)
-        Me.LabelSymbolartDA.TabIndex = 19
+        Me.LabelSymbolartDA.TabIndex = 18
         Me.LabelSymbolartDA.Text = ""
         '
         'LabelSymbolartDA_2
         '
-        Me.LabelSymbolartDA_2.Location = New System.Drawing.Point(6, 336)
+        Me.LabelSymbolartDA_2.Location = New System.Drawing.Point(28, 216)
         Me.LabelSymbolartDA_2.Name = "LabelSymbolartDA_2"
-        Me.LabelSymbolartDA_2.Size = New System.Drawing.Size(170, 16)
-        Me.LabelSymbolartDA_2.TabIndex = 20
+        Me.LabelSymbolartDA_2.Size = New System.Drawing.Size(230, 16)
+        Me.LabelSymbolartDA_2.TabIndex = 19
         Me.LabelSymbolartDA_2.Text = "DA"
         '
         'LabelSymbolartTa
         '
-        Me.LabelSymbolartTa.Location = New System.Drawing.Point(182, 336)
+        Me.LabelSymbolartTa.Location = New System.Drawing.Point(6, 238)
         Me.LabelSymbolartTa.Name = "LabelSymbolartTa"
         Me.LabelSymbolartTa.Size = New System.Drawing.Size(16, 16)
-        Me.LabelSymbolartTa.TabIndex = 21
+        Me.LabelSymbolartTa.TabIndex = 20
         Me.LabelSymbolartTa.Text = ""
         '
         'SymbolartTALabelTwo
         '
-        Me.SymbolartTALabelTwo.Location = New System.Drawing.Point(204, 336)
+        Me.SymbolartTALabelTwo.Location = New System.Drawing.Point(28, 238)
         Me.SymbolartTALabelTwo.Name = "SymbolartTALabelTwo"
-        Me.SymbolartTALabelTwo.Size = New System.Drawing.Size(170, 16)
-        Me.SymbolartTALabelTwo.TabIndex = 22
+        Me.SymbolartTALabelTwo.Size = New System.Drawing.Size(230, 16)
+        Me.SymbolartTALabelTwo.TabIndex = 21
         Me.SymbolartTALabelTwo.Text = "TA"
         '
         'LabelSymbolartSperren
         '
-        Me.LabelSymbolartSperren.Location = New System.Drawing.Point(380, 336)
+        Me.LabelSymbolartSperren.Location = New System.Drawing.Point(6, 260)
         Me.LabelSymbolartSperren.Name = "LabelSymbolartSperren"
         Me.LabelSymbolartSperren.Size = New System.Drawing.Size(16, 16)
-        Me.LabelSymbolartSperren.TabIndex = 23
+        Me.LabelSymbolartSperren.TabIndex = 22
         Me.LabelSymbolartSperren.Text = ""
-        '
-        'Label6
-        '
-        Me.Label6.Location = New System.Drawing.Point(6, 358)
-        Me.Label6.Name = "Label6"
-        Me.Label6.Size = New System.Drawing.Size(170, 16)
-        Me.Label6.TabIndex = 24
-        Me.Label6.Text = "gesperrt"
-        '
-        'LabelSymbolartSS
-        '
-        Me.LabelSymbolartSS.Location = New System.Drawing.Point(182, 358)
-        Me.LabelSymbolartSS.Name = "LabelSymbolartSS"
-        Me.LabelSymbolartSS.Size = New System.Drawing.Size(16, 16)
-        Me.LabelSymbolartSS.TabIndex = 25
-        Me.LabelSymbolartSS.Text = ""
         '
         'Label14
         '
-        Me.Label14.Location = New System.Drawing.Point(204, 358)
+        Me.Label14.Location = New System.Drawing.Point(28, 260)
         Me.Label14.Name = "Label14"
-        Me.Label14.Size = New System.Drawing.Size(170, 16)
-        Me.Label14.TabIndex = 26
-        Me.Label14.Text = "Sondersymbol"
+        Me.Label14.Size = New System.Drawing.Size(230, 16)
+        Me.Label14.TabIndex = 23
+        Me.Label14.Text = "gesperrt"
+        '
+        'LabelSymbolartSS
+        '
+        Me.LabelSymbolartSS.Location = New System.Drawing.Point(6, 282)
+        Me.LabelSymbolartSS.Name = "LabelSymbolartSS"
+        Me.LabelSymbolartSS.Size = New System.Drawing.Size(16, 16)
+        Me.LabelSymbolartSS.TabIndex = 24
+        Me.LabelSymbolartSS.Text = ""
+        '
+        'Label3
+        '
+        Me.Label3.Location = New System.Drawing.Point(28, 282)
+        Me.Label3.Name = "Label3"
+        Me.Label3.Size = New System.Drawing.Size(230, 16)
+        Me.Label3.TabIndex = 25
+        Me.Label3.Text = "Sondersymbol"
+        '
+        'PBoxSymbolart
+        '
+        Me.PBoxSymbolart.Location = New System.Drawing.Point(6, 304)
+        Me.PBoxSymbolart.Name = "PBoxSymbolart"
+        Me.PBoxSymbolart.Size = New System.Drawing.Size(224, 224)
+        Me.PBoxSymbolart.TabIndex = 26
+        Me.PBoxSymbolart.TabStop = False
+        Me.PBoxSymbolart.ContextMenuStrip = Me.ContextMenuStrip1
         '
         'GroupBoxErstellen
         '
@@ -2016,9 +2014,9 @@ Partial Class Hauptfenster
         Me.GroupBoxErstellen.Controls.Add(Me.TextBoxNotiz)
         Me.GroupBoxErstellen.Controls.Add(Me.CBox_Abwahl)
         Me.GroupBoxErstellen.Controls.Add(Me.Panel_Abwahl)
-        Me.GroupBoxErstellen.Location = New System.Drawing.Point(6, 992)
+        Me.GroupBoxErstellen.Location = New System.Drawing.Point(712, 354)
         Me.GroupBoxErstellen.Name = "GroupBoxErstellen"
-        Me.GroupBoxErstellen.Size = New System.Drawing.Size(622, 131)
+        Me.GroupBoxErstellen.Size = New System.Drawing.Size(260, 299)
         Me.GroupBoxErstellen.TabIndex = 7
         Me.GroupBoxErstellen.Text = "Symbolgruppe"
         '
@@ -2032,14 +2030,15 @@ Partial Class Hauptfenster
         '
         'TextBoxSymbolname
         '
-        Me.TextBoxSymbolname.Location = New System.Drawing.Point(72, 18)
+        Me.TextBoxSymbolname.Location = New System.Drawing.Point(6, 44)
         Me.TextBoxSymbolname.Name = "TextBoxSymbolname"
         Me.TextBoxSymbolname.Size = New System.Drawing.Size(200, 20)
         Me.TextBoxSymbolname.TabIndex = 1
+        Me.TextBoxSymbolname.MaxLength = 20
         '
         'Label13
         '
-        Me.Label13.Location = New System.Drawing.Point(278, 18)
+        Me.Label13.Location = New System.Drawing.Point(6, 70)
         Me.Label13.Name = "Label13"
         Me.Label13.Size = New System.Drawing.Size(60, 20)
         Me.Label13.TabIndex = 2
@@ -2047,14 +2046,14 @@ Partial Class Hauptfenster
         '
         'CB_Kategorie
         '
-        Me.CB_Kategorie.Location = New System.Drawing.Point(344, 18)
+        Me.CB_Kategorie.Location = New System.Drawing.Point(6, 96)
         Me.CB_Kategorie.Name = "CB_Kategorie"
         Me.CB_Kategorie.Size = New System.Drawing.Size(200, 21)
         Me.CB_Kategorie.TabIndex = 3
         '
         'Label10
         '
-        Me.Label10.Location = New System.Drawing.Point(550, 18)
+        Me.Label10.Location = New System.Drawing.Point(6, 123)
         Me.Label10.Name = "Label10"
         Me.Label10.Size = New System.Drawing.Size(60, 20)
         Me.Label10.TabIndex = 4
@@ -2062,7 +2061,7 @@ Partial Class Hauptfenster
         '
         'ComboBoxColor
         '
-        Me.ComboBoxColor.Location = New System.Drawing.Point(6, 45)
+        Me.ComboBoxColor.Location = New System.Drawing.Point(72, 123)
         Me.ComboBoxColor.Name = "ComboBoxColor"
         Me.ComboBoxColor.Size = New System.Drawing.Size(140, 21)
         Me.ComboBoxColor.TabIndex = 5
@@ -2070,7 +2069,7 @@ Partial Class Hauptfenster
         '
         'Button_Standardfarbe
         '
-        Me.Button_Standardfarbe.Location = New System.Drawing.Point(152, 45)
+        Me.Button_Standardfarbe.Location = New System.Drawing.Point(6, 150)
         Me.Button_Standardfarbe.Name = "Button_Standardfarbe"
         Me.Button_Standardfarbe.Size = New System.Drawing.Size(70, 25)
         Me.Button_Standardfarbe.TabIndex = 6
@@ -2079,7 +2078,7 @@ Partial Class Hauptfenster
         '
         'Label20
         '
-        Me.Label20.Location = New System.Drawing.Point(228, 45)
+        Me.Label20.Location = New System.Drawing.Point(82, 150)
         Me.Label20.Name = "Label20"
         Me.Label20.Size = New System.Drawing.Size(60, 20)
         Me.Label20.TabIndex = 7
@@ -2087,7 +2086,7 @@ Partial Class Hauptfenster
         '
         'TextBoxNotiz
         '
-        Me.TextBoxNotiz.Location = New System.Drawing.Point(294, 45)
+        Me.TextBoxNotiz.Location = New System.Drawing.Point(6, 181)
         Me.TextBoxNotiz.Name = "TextBoxNotiz"
         Me.TextBoxNotiz.Size = New System.Drawing.Size(200, 40)
         Me.TextBoxNotiz.TabIndex = 8
@@ -2095,7 +2094,7 @@ Partial Class Hauptfenster
         '
         'CBox_Abwahl
         '
-        Me.CBox_Abwahl.Location = New System.Drawing.Point(6, 91)
+        Me.CBox_Abwahl.Location = New System.Drawing.Point(6, 227)
         Me.CBox_Abwahl.Name = "CBox_Abwahl"
         Me.CBox_Abwahl.Size = New System.Drawing.Size(260, 32)
         Me.CBox_Abwahl.TabIndex = 9
@@ -2106,22 +2105,33 @@ Partial Class Hauptfenster
         '
         'Panel_Abwahl
         '
+        Me.Panel_Abwahl.Controls.Add(Me.Label6)
         Me.Panel_Abwahl.Controls.Add(Me.TBox_Abwahl)
-        Me.Panel_Abwahl.Location = New System.Drawing.Point(272, 91)
+        Me.Panel_Abwahl.Location = New System.Drawing.Point(6, 265)
         Me.Panel_Abwahl.Name = "Panel_Abwahl"
         Me.Panel_Abwahl.Size = New System.Drawing.Size(260, 26)
         Me.Panel_Abwahl.TabIndex = 10
+        Me.Panel_Abwahl.Visible = False
+        '
+        'Label6
+        '
+        Me.Label6.Location = New System.Drawing.Point(6, 6)
+        Me.Label6.Name = "Label6"
+        Me.Label6.Size = New System.Drawing.Size(90, 20)
+        Me.Label6.TabIndex = 0
+        Me.Label6.Text = "zu speichern:"
         '
         'TBox_Abwahl
         '
-        Me.TBox_Abwahl.Location = New System.Drawing.Point(6, 6)
+        Me.TBox_Abwahl.Location = New System.Drawing.Point(102, 6)
         Me.TBox_Abwahl.Name = "TBox_Abwahl"
-        Me.TBox_Abwahl.Size = New System.Drawing.Size(200, 20)
-        Me.TBox_Abwahl.TabIndex = 0
+        Me.TBox_Abwahl.Size = New System.Drawing.Size(60, 20)
+        Me.TBox_Abwahl.TabIndex = 1
+        Me.TBox_Abwahl.ReadOnly = True
         '
         'PBox_Anzeige
         '
-        Me.PBox_Anzeige.Location = New System.Drawing.Point(634, 992)
+        Me.PBox_Anzeige.Location = New System.Drawing.Point(6, 482)
         Me.PBox_Anzeige.Name = "PBox_Anzeige"
         Me.PBox_Anzeige.Size = New System.Drawing.Size(240, 240)
         Me.PBox_Anzeige.TabIndex = 8
@@ -2130,7 +2140,7 @@ Partial Class Hauptfenster
         '
         'PictureBox_Zwischenablage
         '
-        Me.PictureBox_Zwischenablage.Location = New System.Drawing.Point(880, 992)
+        Me.PictureBox_Zwischenablage.Location = New System.Drawing.Point(6, 728)
         Me.PictureBox_Zwischenablage.Name = "PictureBox_Zwischenablage"
         Me.PictureBox_Zwischenablage.Size = New System.Drawing.Size(28, 28)
         Me.PictureBox_Zwischenablage.TabIndex = 9
@@ -2410,8 +2420,6 @@ Partial Class Hauptfenster
         Me.CheckBox_verwendeteSymbole.TabIndex = 0
         Me.CheckBox_verwendeteSymbole.Text = "im Projekt verwendete Symbole ausblenden"
         Me.CheckBox_verwendeteSymbole.UseVisualStyleBackColor = True
-        Me.CheckBox_verwendeteSymbole.Checked = True
-        Me.CheckBox_verwendeteSymbole.CheckState = System.Windows.Forms.CheckState.Checked
         '
         'CheckBox_elementareSymbole
         '
@@ -2421,8 +2429,6 @@ Partial Class Hauptfenster
         Me.CheckBox_elementareSymbole.TabIndex = 1
         Me.CheckBox_elementareSymbole.Text = "elementare Symbole ausblenden"
         Me.CheckBox_elementareSymbole.UseVisualStyleBackColor = True
-        Me.CheckBox_elementareSymbole.Checked = True
-        Me.CheckBox_elementareSymbole.CheckState = System.Windows.Forms.CheckState.Checked
         '
         'Button_Clear
         '
@@ -2509,6 +2515,7 @@ Partial Class Hauptfenster
         Me.PB_Sy0.Size = New System.Drawing.Size(28, 28)
         Me.PB_Sy0.TabIndex = 10
         Me.PB_Sy0.Visible = False
+        Me.PB_Sy0.BackgroundImage = CType(resources.GetObject("PB_Sy0.BackgroundImage"), System.Drawing.Image)
         '
         'PB_Sy1
         '
@@ -2517,6 +2524,7 @@ Partial Class Hauptfenster
         Me.PB_Sy1.Size = New System.Drawing.Size(28, 28)
         Me.PB_Sy1.TabIndex = 11
         Me.PB_Sy1.Visible = False
+        Me.PB_Sy1.BackgroundImage = CType(resources.GetObject("PB_Sy1.BackgroundImage"), System.Drawing.Image)
         '
         'PB_Sy2
         '
@@ -2525,6 +2533,7 @@ Partial Class Hauptfenster
         Me.PB_Sy2.Size = New System.Drawing.Size(28, 28)
         Me.PB_Sy2.TabIndex = 12
         Me.PB_Sy2.Visible = False
+        Me.PB_Sy2.BackgroundImage = CType(resources.GetObject("PB_Sy2.BackgroundImage"), System.Drawing.Image)
         '
         'PB_Sy3
         '
@@ -2533,6 +2542,7 @@ Partial Class Hauptfenster
         Me.PB_Sy3.Size = New System.Drawing.Size(28, 28)
         Me.PB_Sy3.TabIndex = 13
         Me.PB_Sy3.Visible = False
+        Me.PB_Sy3.BackgroundImage = CType(resources.GetObject("PB_Sy3.BackgroundImage"), System.Drawing.Image)
         '
         'PB_Sy4
         '
@@ -2541,6 +2551,7 @@ Partial Class Hauptfenster
         Me.PB_Sy4.Size = New System.Drawing.Size(28, 28)
         Me.PB_Sy4.TabIndex = 14
         Me.PB_Sy4.Visible = False
+        Me.PB_Sy4.BackgroundImage = CType(resources.GetObject("PB_Sy4.BackgroundImage"), System.Drawing.Image)
         '
         'PB_Sy5
         '
@@ -2549,6 +2560,7 @@ Partial Class Hauptfenster
         Me.PB_Sy5.Size = New System.Drawing.Size(28, 28)
         Me.PB_Sy5.TabIndex = 15
         Me.PB_Sy5.Visible = False
+        Me.PB_Sy5.BackgroundImage = CType(resources.GetObject("PB_Sy5.BackgroundImage"), System.Drawing.Image)
         '
         'PB_Sy6
         '
@@ -2557,6 +2569,7 @@ Partial Class Hauptfenster
         Me.PB_Sy6.Size = New System.Drawing.Size(28, 28)
         Me.PB_Sy6.TabIndex = 16
         Me.PB_Sy6.Visible = False
+        Me.PB_Sy6.BackgroundImage = CType(resources.GetObject("PB_Sy6.BackgroundImage"), System.Drawing.Image)
         '
         'PB_Sy7
         '
@@ -2565,6 +2578,7 @@ Partial Class Hauptfenster
         Me.PB_Sy7.Size = New System.Drawing.Size(28, 28)
         Me.PB_Sy7.TabIndex = 17
         Me.PB_Sy7.Visible = False
+        Me.PB_Sy7.BackgroundImage = CType(resources.GetObject("PB_Sy7.BackgroundImage"), System.Drawing.Image)
         '
         'PB_Sy8
         '
@@ -2573,6 +2587,7 @@ Partial Class Hauptfenster
         Me.PB_Sy8.Size = New System.Drawing.Size(28, 28)
         Me.PB_Sy8.TabIndex = 18
         Me.PB_Sy8.Visible = False
+        Me.PB_Sy8.BackgroundImage = CType(resources.GetObject("PB_Sy8.BackgroundImage"), System.Drawing.Image)
         '
         'Label15
         '
@@ -3141,6 +3156,7 @@ Partial Class Hauptfenster
         Me.Panel_Zähler.Size = New System.Drawing.Size(16, 16)
         Me.Panel_Zähler.TabIndex = 6
         Me.Panel_Zähler.Visible = False
+        Me.Panel_Zähler.BackgroundImage = CType(resources.GetObject("Panel_Zähler.BackgroundImage"), System.Drawing.Image)
         '
         'Panel_ZNFklein
         '
@@ -3157,6 +3173,7 @@ Partial Class Hauptfenster
         Me.Panel_Transparent.Size = New System.Drawing.Size(16, 16)
         Me.Panel_Transparent.TabIndex = 8
         Me.Panel_Transparent.Visible = False
+        Me.Panel_Transparent.BackgroundImage = CType(resources.GetObject("Panel_Transparent.BackgroundImage"), System.Drawing.Image)
         '
         'Panel_Leer
         '
@@ -3165,6 +3182,7 @@ Partial Class Hauptfenster
         Me.Panel_Leer.Size = New System.Drawing.Size(16, 16)
         Me.Panel_Leer.TabIndex = 9
         Me.Panel_Leer.Visible = False
+        Me.Panel_Leer.BackgroundImage = CType(resources.GetObject("Panel_Leer.BackgroundImage"), System.Drawing.Image)
         '
         'Column_Anzahl
         '

@@ -50,6 +50,54 @@ Module Init
     Public Symboltyp(64) As Integer
     Public SyNrManuell(64) As Integer
 
+    'Texte 1 bis 4 auf den Bildern (Position und Größe für die 28er Symbolgröße); TextBildNummer wählt den Text, den Text_im_Bild bearbeitet
+    Public TextBildNummer As Integer
+    Public Text1 As String = "", Textfontname1 As String = "Arial", Textfarbe1 As Color = Color.Black
+    Public Textposition1_X As Single, Textposition1_Y As Single, Textwinkel1 As Single, Textgröße1 As Single = 20
+    Public Textfett1 As Boolean, Textunterstrichen1 As Boolean, Textdurchgestrichen1 As Boolean, Textkursiv1 As Boolean
+    Public Text2 As String = "", Textfontname2 As String = "Arial", Textfarbe2 As Color = Color.Black
+    Public Textposition2_X As Single, Textposition2_Y As Single, Textwinkel2 As Single, Textgröße2 As Single = 20
+    Public Textfett2 As Boolean, Textunterstrichen2 As Boolean, Textdurchgestrichen2 As Boolean, Textkursiv2 As Boolean
+    Public Text3 As String = "", Textfontname3 As String = "Arial", Textfarbe3 As Color = Color.Black
+    Public Textposition3_X As Single, Textposition3_Y As Single, Textwinkel3 As Single, Textgröße3 As Single = 20
+    Public Textfett3 As Boolean, Textunterstrichen3 As Boolean, Textdurchgestrichen3 As Boolean, Textkursiv3 As Boolean
+    Public Text4 As String = "", Textfontname4 As String = "Arial", Textfarbe4 As Color = Color.Black
+    Public Textposition4_X As Single, Textposition4_Y As Single, Textwinkel4 As Single, Textgröße4 As Single = 20
+    Public Textfett4 As Boolean, Textunterstrichen4 As Boolean, Textdurchgestrichen4 As Boolean, Textkursiv4 As Boolean
+    'Abzug von der Schriftgröße für die Vorschauen 28, 24, 20, 16 und 12 (Schriftgröße * (1 - Größe / 28), gerundet)
+    Public Punktweite20() As Single = {0, 3, 6, 9, 11}
+    Public Punktweite22() As Single = {0, 3, 6, 9, 13}
+    Public Punktweite24() As Single = {0, 3, 7, 10, 14}
+    Public Punktweite26() As Single = {0, 4, 7, 11, 15}
+    Public Punktweite28() As Single = {0, 4, 8, 12, 16}
+    Public Punktweite36() As Single = {0, 5, 10, 15, 21}
+    Public Punktweite48() As Single = {0, 7, 14, 21, 27}
+    Public PunktweiteTemp() As Single = Punktweite20
+
+    'bearbeitete Symbolgruppe: Feld, das SymNumManuell bearbeitet, Ausgänge der Felder (Expertenmodus), Kategorie und Notiz
+    Public Symbolnummer As Integer
+    Public Koordinaten(64) As Integer
+    Public Kategorie As String = ""
+    Public NotizInhalt As String = ""
+    Public _LastFiles As New LastFiles
+
+    'Symbolgruppen-Vorlagen: Eingaben und Ergebnisse der Dialoge des Vorlagen-Editors
+    Public Beta As Boolean = True
+    Public KleinstesSGTemlate As Integer = 4
+    Public Gruppensymbolnummer As Integer
+    Public XAusdehnung As Integer
+    Public YAusdehnung As Integer
+    Public TempNoTab() As String = {""}
+    Public TempNoTabGesamt As Integer
+    Public TempNoTabVar As Integer
+    Public pNFS As Point
+
+    Public ReadOnly Property _Datafile As FileInfo
+        Get
+            Return New FileInfo(Backslash(Datenordner, True) & "LastFiles.xml")
+        End Get
+    End Property
+
     Public ReadOnly Property Einstellungsdatei As String
         Get
             Return Backslash(Datenordner, True) & "Einstellungen.xml"
@@ -122,6 +170,91 @@ Module Init
     Public Function TableBeschreibungRead(ByVal Datei As String) As String
         Return XMLRead(Datei, "Tabelle", "Beschreibung", "")
     End Function
+
+#Region "Textdatei einer Symboltabelle: je Symbol eine Gruppe ""Symbol0000"" mit Zustand, Bemerkung und Frei (""1"" = frei)"
+
+    Public Structure SSymboleintrag
+        Dim Nummer As Integer
+        Dim Zustand As Integer
+        Dim Bemerkung As String
+        Dim Frei As Boolean
+    End Structure
+
+    Public Function Symbolgruppe(ByVal Nummer As Integer) As String
+        Return "Symbol" & Nummer.ToString("0000")
+    End Function
+
+    ''' <summary>Liest alle Symbole der Textdatei einer Symboltabelle auf einmal.</summary>
+    Public Function Symboleinträge(ByVal Datei As String) As List(Of SSymboleintrag)
+        Dim Liste As New List(Of SSymboleintrag)
+        If Not File.Exists(Datei) Then Return Liste
+        For Each g As XmlElement In XMLLaden(Datei).DocumentElement.SelectNodes("Group[starts-with(@Name, 'Symbol')]")
+            Dim e As New SSymboleintrag With {.Nummer = CInt(g.GetAttribute("Name").Substring(6)), .Bemerkung = ""}
+            For Each p As XmlElement In g.SelectNodes("Parameter")
+                Select Case p.GetAttribute("Name")
+                    Case "Zustand" : e.Zustand = CInt(p.InnerText)
+                    Case "Bemerkung" : e.Bemerkung = p.InnerText
+                    Case "Frei" : e.Frei = p.InnerText = "1"
+                End Select
+            Next
+            Liste.Add(e)
+        Next
+        Return Liste
+    End Function
+
+    ''' <summary>
+    ''' Bereich, zu dem eine Symbolnummer gehört, wie SymNumManuell die Nummern den Symboltypen
+    ''' zuordnet: 0, 1 (auch 8), 2, 3, 4 (auch 5), 6, 7, 10 für Sondersymbole, -1 für keinen.
+    ''' </summary>
+    Public Function Symbolbereich(ByVal Nummer As Integer) As Integer
+        Select Case Nummer
+            Case 96 To 139, 143, 147, 151, 156 To 163, 468 To 587, 852 To 947 : Return 0
+            Case 68 To 69, 72 To 93, 388 To 393, 396 To 421, 428 To 467, 788 To 851, 948 To 1091 : Return 1
+            Case 8 To 23, 44 To 61, 164 To 195, 256 To 299, 301 To 345, 356 To 363, 660 To 755 : Return 2
+            Case 28 To 43, 196 To 227, 364 To 387, 756 To 787, 1164 To 1235 : Return 3
+            Case 228 To 243, 604 To 627, 1236 To 1307 : Return 7
+            Case 62 To 67, 94 To 95, 244 To 255, 628 To 659 : Return 6
+            Case 0 To 7, 588 To 595, 1092 To 1139 : Return 4
+            Case 140, 142, 145, 148, 150 : Return 10
+        End Select
+        Return -1
+    End Function
+
+    ''' <summary>Vermerkt ein gelöschtes Symbol als frei, mit Gruppentext, Kennung, Bemerkung und Farbe.</summary>
+    Public Sub SymbolnummerClearWrite(ByVal Datei As String, ByVal Gruppe As String, ByVal Kennung As String, ByVal Nummer As Integer, ByVal Bemerkung As String, ByVal Frei As String, ByVal Farbe As Integer)
+        XMLWrite(Datei, Symbolgruppe(Nummer), "Gruppe", Gruppe)
+        XMLWrite(Datei, Symbolgruppe(Nummer), "Kennung", Kennung)
+        XMLWrite(Datei, Symbolgruppe(Nummer), "Bemerkung", Bemerkung)
+        XMLWrite(Datei, Symbolgruppe(Nummer), "Frei", Frei)
+        XMLWrite(Datei, Symbolgruppe(Nummer), "Farbe", Farbe.ToString)
+    End Sub
+
+    ''' <summary>Nimmt die Freimeldung eines Symbols zurück.</summary>
+    Public Sub SymbolnummerFreeClear(ByVal Datei As String, ByVal Nummer As Integer)
+        XMLWrite(Datei, Symbolgruppe(Nummer), "Frei", "0")
+    End Sub
+
+    ''' <summary>Entfernt Gruppen ohne Parameter aus der Textdatei.</summary>
+    Public Sub ClearNothingFolder(ByVal Datei As String)
+        Dim doc As XmlDocument = XMLLaden(Datei)
+        For Each g As XmlElement In doc.DocumentElement.SelectNodes("Group[not(Parameter)]")
+            doc.DocumentElement.RemoveChild(g)
+        Next
+        doc.Save(Datei)
+    End Sub
+
+    ''' <summary>Farbe n der Farbpalette (6 x 6 x 6 Farbwürfel, ab 216 Grautöne) als HTML-Farbe "#rrggbb".</summary>
+    Public Function FarbenHex(ByVal n As Integer) As String
+        Dim Farbe As Color = If(n < 216, Color.FromArgb((n \ 36) * 51, ((n \ 6) Mod 6) * 51, (n Mod 6) * 51), Color.FromArgb((n - 216) * 6, (n - 216) * 6, (n - 216) * 6))
+        Return "#" & Farbe.R.ToString("x2") & Farbe.G.ToString("x2") & Farbe.B.ToString("x2")
+    End Function
+
+    ''' <summary>Bemerkung ohne die Zustandsmarke in Klammern am Anfang oder Ende: "(frei) einfaches Symbol" wird "einfaches Symbol".</summary>
+    Public Function ClearNumber(ByVal Text As String) As String
+        Return System.Text.RegularExpressions.Regex.Replace(Text, "^\([^)]*\)\s*|\s*\([^)]*\)$", "")
+    End Function
+
+#End Region
 
 #Region "XML-Speicher: <Daten><Group Name=""…""><Parameter Name=""…"">Wert</Parameter></Group></Daten>"
 
