@@ -35,12 +35,15 @@ Module Testumgebung
     Public Function Mit_Dialogen(ByVal Aktion As Action, ByVal Antwort As Action(Of Form)) As List(Of String)
         Dim Texte As New List(Of String)
         Dim Offen As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
+        Dim Verzögert As New List(Of Threading.Timer)
         Dim t As New Timer() With {.Interval = 100}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
                                    If Not Offen.Contains(f) AndAlso f.Visible AndAlso f.Modal Then
                                        Texte.Add(Dialogtext(f))
-                                       Antwort(f)
+                                       Offen.Add(f)
+                                       'erst wenn der Dialog fertig aufgebaut ist, aus einem anderen Thread in seine Nachrichtenschleife
+                                       Verzögert.Add(New Threading.Timer(Sub(o) f.BeginInvoke(Sub() Antwort(f)), Nothing, 300, Threading.Timeout.Infinite))
                                    End If
                                Next
                            End Sub
@@ -60,7 +63,30 @@ Module Testumgebung
     End Function
 
     Public Sub OK(ByVal f As Form)
-        If f.AcceptButton IsNot Nothing Then f.AcceptButton.PerformClick() Else f.DialogResult = DialogResult.OK
+        Klicken(f, DialogResult.OK)
     End Sub
+
+    Public Sub Ja(ByVal f As Form)
+        Klicken(f, DialogResult.Yes)
+    End Sub
+
+    Public Sub Nein(ByVal f As Form)
+        Klicken(f, DialogResult.No)
+    End Sub
+
+    ''' <summary>Klickt den Knopf des Dialogs mit diesem Ergebnis (bei OK den Standardknopf) oder setzt das Ergebnis.</summary>
+    Private Sub Klicken(ByVal f As Form, ByVal Ergebnis As DialogResult)
+        Dim Knopf As Button = Knöpfe(f).FirstOrDefault(Function(b) b.DialogResult = Ergebnis OrElse (Ergebnis = DialogResult.OK AndAlso b Is f.AcceptButton))
+        If Knopf Is Nothing Then
+            f.DialogResult = Ergebnis
+        Else
+            'OnClick statt PerformClick: ohne Fenstermanager ist der Dialog nicht aktiv, und Mono übergeht dann PerformClick
+            GetType(Button).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Knopf, {EventArgs.Empty})
+        End If
+    End Sub
+
+    Private Function Knöpfe(ByVal c As Control) As IEnumerable(Of Button)
+        Return c.Controls.OfType(Of Button)().Concat(c.Controls.Cast(Of Control)().SelectMany(Function(k) Knöpfe(k)))
+    End Function
 
 End Module

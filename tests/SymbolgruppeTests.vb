@@ -1,0 +1,57 @@
+Public Class SymbolgruppeTests
+
+    ''' <summary>Bild laden (2 x 1 Felder mit Daten in einer 2 x 2 Fläche), benennen und speichern; gibt die .SGE zurück.</summary>
+    Public Shared Function Gruppe_speichern(ByVal form As Hauptfenster, ByVal Name As String) As String
+        form.NumericUD_X.Value = 2
+        form.NumericUD_Y.Value = 2
+        BildTests.Bild_laden(form, BildTests.Testbild())
+        BildTests.Typ_setzen(form, 1, 0, form.ToolStripMenuItem3)
+        form.TextBoxSymbolname.Text = Name
+        form.CB_Kategorie.Text = "Signale"
+        Dim Texte As List(Of String) = Mit_Dialogen(Sub() form.TS_Button_Save.PerformClick(), AddressOf OK)
+        Assert.Contains(Texte, Function(t) t.Contains("erfolgreich gespeichert"))
+        Return Init.LetzteVorlage
+    End Function
+
+    <Fact>
+    Public Sub Speichern_schreibt_Symboldateien_und_SGE_und_oeffnet_sie_wieder()
+        Neues_Hauptprogramm()
+        Dim form As Hauptfenster = Hauptfenster_starten()
+        Dim SGE As String
+        Try
+            SGE = Gruppe_speichern(form, "Test")
+        Finally
+            form.Close()
+        End Try
+        Dim Ordner As String = Path.GetDirectoryName(SGE)
+        Assert.StartsWith(Path.Combine(Init.Symbolgruppenordner, "SGE_Test_"), Ordner)
+        Assert.Equal(New String() {"Test.PNG", "Test.SGE", "Test1.PNG", "Test_Ze1_Sp1_ES.PNG", "Test_Ze1_Sp2_MA2.PNG"},
+                     Directory.GetFiles(Ordner).Select(Function(d) Path.GetFileName(d)).OrderBy(Function(d) d, StringComparer.Ordinal).ToArray())
+        Assert.Equal("Test_Ze1_Sp2_MA2.PNG", XMLRead(SGE, "Symbolnummer2", "File", ""))
+        Assert.Equal("2", XMLRead(SGE, "Symbolnummer2", "Type", ""))
+        Assert.Equal("", XMLRead(SGE, "Symbolnummer3", "File", ""))
+        'erster Zustand des MA2 grau, zweiter farbig: Blau links oben in der 28er Spalte
+        Using Blatt As New Bitmap(Path.Combine(Ordner, "Test_Ze1_Sp2_MA2.PNG"))
+            Dim Grau As Color = Blatt.GetPixel(134, 14)
+            Assert.True(Grau.R = Grau.G And Grau.G = Grau.B)
+            Assert.Equal(Color.Blue.ToArgb, Blatt.GetPixel(134, 44).ToArgb)
+        End Using
+
+        'nach einem neuen Start über die Liste der zuletzt geöffneten wieder öffnen
+        Dim neu As Hauptfenster = Hauptfenster_starten()
+        Try
+            Assert.Equal(0, Init.Symboltyp(2))
+            neu.TS_SplitButton_Load.DropDownItems(0).PerformClick()
+            Assert.Equal(SGE, Init.LetzteVorlage)
+            Assert.Equal(2, Init.Symboltyp(2))
+            Assert.Equal(2D, neu.NumericUD_Y.Value)
+            Assert.Equal("Test", neu.TextBoxSymbolname.Text)
+            Assert.Equal("Signale", neu.CB_Kategorie.Text)
+            Assert.Equal(Color.Blue.ToArgb, CType(neu.PBoxMA1_28.Image, Bitmap).GetPixel(42, 14).ToArgb)
+            Assert.Equal("Status: gespeichert", neu.ToolStripStatusLabel3.Text)
+        Finally
+            neu.Close()
+        End Try
+    End Sub
+
+End Class
