@@ -5,6 +5,8 @@ Partial Class Hauptfenster
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         Try
+            'beim Abbau lösen die Raster der Vorlagen keine Neuzeichnung mehr aus
+            GruppenRefresh = True : FlexRefresh = True : SymboltabellenRefresh = True
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If

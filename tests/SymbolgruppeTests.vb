@@ -54,4 +54,87 @@ Public Class SymbolgruppeTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Zuletzt_geoeffnete_neueste_zuerst_und_ohne_fehlende_Dateien()
+        Neues_Hauptprogramm()
+        Dim form As Hauptfenster = Hauptfenster_starten()
+        Try
+            Dim Erste As String = Gruppe_speichern(form, "Eins")
+            Threading.Thread.Sleep(1100)
+            Dim Zweite As String = Gruppe_speichern(form, "Zwei")
+            Dim Einträge = Function() form.TS_SplitButton_Load.DropDownItems.Cast(Of ToolStripItem)().Where(Function(i) i.Tag IsNot Nothing).Select(Function(i) CStr(i.Tag)).ToArray()
+            Assert.Equal(New String() {Zweite, Erste}, Einträge())
+            File.Delete(Zweite)
+            form.TS_Button_New.PerformClick()
+            Dim Rest As New LastFiles
+            Assert.Equal(New String() {Erste}, Rest.GetLastFiles(Init._Datafile.FullName).Select(Function(f) f.FullName).ToArray())
+        Finally
+            form.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Export_und_Import_ergeben_dieselbe_Gruppe()
+        Neues_Hauptprogramm()
+        Dim form As Hauptfenster = Hauptfenster_starten()
+        Try
+            Dim SGE As String = Gruppe_speichern(form, "Weg")
+            Dim Gruppenordner As String = Path.GetDirectoryName(SGE)
+            Dim Ziel As String = Path.Combine(Path.GetTempPath(), "sge_export_" & Guid.NewGuid().ToString("N"))
+            Directory.CreateDirectory(Ziel)
+            form.FolderBrowserDialog1.SelectedPath = Ziel
+            Mit_Dialogen(Sub() form.TS_Button_Export.PerformClick(), AddressOf OK)
+            Dim Archiv As String = Path.Combine(Ziel, Path.GetFileName(Gruppenordner) & ".zip")
+            Assert.True(File.Exists(Archiv))
+            'vorhandene Gruppe wird nicht überschrieben
+            form.OpenFileDialog1.FileName = Archiv
+            Assert.Contains(Mit_Dialogen(Sub() form.TS_Button_Import.PerformClick(), AddressOf OK), Function(t) t.Contains(Imp_6))
+            Directory.Delete(Gruppenordner, True)
+            form.OpenFileDialog1.FileName = Archiv
+            Mit_Dialogen(Sub() form.TS_Button_Import.PerformClick(), AddressOf OK)
+            Assert.Equal(SGE, Init.LetzteVorlage)
+            Assert.Equal(2, Init.Symboltyp(2))
+            Assert.NotNull(form.PBoxOriginal1.Image)
+            'ein Archiv ohne .SGE wird abgelehnt
+            Dim Leer As String = Path.Combine(Ziel, "SGE_Leer.zip")
+            Using z = IO.Compression.ZipFile.Open(Leer, IO.Compression.ZipArchiveMode.Create)
+                z.CreateEntry("nichts.txt")
+            End Using
+            form.OpenFileDialog1.FileName = Leer
+            Assert.Contains(Mit_Dialogen(Sub() form.TS_Button_Import.PerformClick(), AddressOf OK), Function(t) t.Contains(Imp_4))
+        Finally
+            form.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Sondersymbol_ohne_Nummer_verhindert_das_Speichern()
+        Neues_Hauptprogramm()
+        Init.Expertenmodus = True
+        Dim form As Hauptfenster = Hauptfenster_starten()
+        Try
+            Init.Expertenmodus = True
+            BildTests.Bild_laden(form, BildTests.Testbild())
+            form.TextBoxSymbolname.Text = "Sonder"
+            'SymNumManuell öffnet sich für das Feld; abbrechen lässt es ohne Nummer
+            Mit_Dialogen(Sub() BildTests.Typ_setzen(form, 0, 0, form.SondersymbolToolStripMenuItem), Sub(f) CType(f, SymNumManuell).Button2.PerformClick())
+            Assert.Equal(10, Init.Symboltyp(1))
+            Assert.Contains(Mit_Dialogen(Sub() form.TS_Button_Save.PerformClick(), AddressOf OK), Function(t) t.Contains("keine Symbolnummer"))
+            Assert.Equal("", Init.LetzteVorlage)
+            'mit einer Nummer aus der Liste wird gespeichert
+            Mit_Dialogen(Sub() BildTests.Typ_setzen(form, 0, 0, form.SondersymbolToolStripMenuItem),
+                         Sub(f)
+                             Dim d As SymNumManuell = CType(f, SymNumManuell)
+                             d.ListBox1.SelectedItem = "140"
+                             d.Button1.PerformClick()
+                         End Sub)
+            Assert.Equal(140, Init.SyNrManuell(1))
+            Mit_Dialogen(Sub() form.TS_Button_Save.PerformClick(), AddressOf OK)
+            Assert.Equal("140", XMLRead(Init.LetzteVorlage, "Symbolnummer1", "Manuell", ""))
+        Finally
+            Init.Expertenmodus = False
+            form.Close()
+        End Try
+    End Sub
+
 End Class
