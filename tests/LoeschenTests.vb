@@ -2,9 +2,7 @@ Public Class LoeschenTests
 
     ''' <summary>Hakt in einem Raster das Kästchen in Spalte der Zeile mit der Symbolnummer an, wie ein Mausklick.</summary>
     Private Shared Sub Anhaken(ByVal Raster As DataGridView, ByVal Nummer As Integer, ByVal Spalte As Integer)
-        Dim Zeile As Integer = Raster.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = Nummer.ToString("0000")).Index
-        GetType(DataGridView).GetMethod("OnCellMouseClick", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Raster,
-            {New DataGridViewCellMouseEventArgs(Spalte, Zeile, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))})
+        Zelle_klicken(Raster, Spalte, Raster.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = Nummer.ToString("0000")).Index)
     End Sub
 
     Private Shared Function Nummern(ByVal Raster As DataGridView) As String()

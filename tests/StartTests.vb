@@ -16,3 +16,32 @@ Public Class StartTests
     End Sub
 
 End Class
+
+Public Class MenueTests
+
+    <Fact>
+    Public Sub Optionen_bleiben_in_den_Einstellungen_und_Beenden_fragt_nach_ungesicherten_Daten()
+        Neues_Hauptprogramm()
+        Dim form As Hauptfenster = Hauptfenster_starten()
+        Try
+            Assert.Contains(Mit_Dialogen(Sub() form.TS_Button_Info.PerformClick(), AddressOf OK), Function(t) t.Contains("Version " & Init.MyProgVer))
+            Mit_Dialogen(Sub() form.TS_Button_Option.PerformClick(),
+                         Sub(f)
+                             f.Controls.OfType(Of CheckBox)().First(Function(c) c.Text = "Expertenmodus").Checked = True
+                             OK(f)
+                         End Sub)
+            Assert.True(Init.Expertenmodus)
+            Assert.True(form.SondersymbolToolStripMenuItem.Available)
+            Assert.Equal("True", XMLRead(Init.Einstellungsdatei, "Einstellungen", "Expertenmodus", ""))
+            Init.ChangeSymbol = True
+            Assert.Contains(Mit_Dialogen(Sub() form.TS_Button_Exit.PerformClick(), AddressOf Nein), Function(t) t.Contains(MB_Daten))
+            Assert.True(form.Visible)
+            Mit_Dialogen(Sub() form.TS_Button_Exit.PerformClick(), AddressOf Ja)
+            Assert.True(form.IsDisposed)
+        Finally
+            Init.Expertenmodus = False
+            If Not form.IsDisposed Then form.Close()
+        End Try
+    End Sub
+
+End Class

@@ -62,6 +62,12 @@ Module Testumgebung
         Return f.Text & " | " & String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)) & " | " & String.Join(" ", Felder.Select(Function(x) CStr(x.GetValue(f))))
     End Function
 
+    ''' <summary>Klickt mit der Maus in eine Zelle eines Rasters (CellMouseClick).</summary>
+    Public Sub Zelle_klicken(ByVal Raster As DataGridView, ByVal Spalte As Integer, ByVal Zeile As Integer)
+        GetType(DataGridView).GetMethod("OnCellMouseClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Raster,
+            {New DataGridViewCellMouseEventArgs(Spalte, Zeile, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))})
+    End Sub
+
     Public Sub OK(ByVal f As Form)
         Klicken(f, DialogResult.OK)
     End Sub

@@ -1,0 +1,78 @@
+Public Class HistorieTests
+
+    <Fact>
+    Public Sub Historie_listet_Uebertragung_Loeschung_und_Vorlage_und_loescht_einen_angehakten_Eintrag()
+        Dim Tabelle As String = Nothing
+        Dim form As Hauptfenster = TabelleTests.Mit_Tabelle_starten(Tabelle)
+        Try
+            SymbolgruppeTests.Gruppe_speichern(form, "Hist")
+            form.TS_Button_Tabelle.PerformClick()
+            Mit_Dialogen(Sub() form.ButtonÜbertrag.PerformClick(), AddressOf Ja)
+            Dim Zeit As String = DateTime.Now.ToString
+            XMLWrite(Path.Combine(Init.Verlaufordner, "SGE_Clear__1.VSL"), Tabelle, "Time", Zeit)
+            XMLWrite(Path.Combine(Init.Verlaufordner, "SGE_Clear__1.VSL"), Tabelle, "0482", "einfaches Symbol")
+            XMLWrite(Path.Combine(Init.Verlaufordner, "SGE_Tabelle__1.VST"), Tabelle, "Time", Zeit)
+            XMLWrite(Path.Combine(Init.Verlaufordner, "SGE_Tabelle__1.VST"), Tabelle, "Action", "editTemplate")
+
+            Dim Zeilen As String() = Nothing
+            Mit_Dialogen(Sub() form.TS_Button_Historie.PerformClick(),
+                         Sub(f)
+                             Dim h As Historie = CType(f, Historie)
+                             Zeilen = h.DGV_Verlauf.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value) & "|" & CStr(r.Cells(2).Value)).ToArray()
+                             Dim Übertrag As DataGridViewRow = h.DGV_Verlauf.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value).StartsWith("Hist_"))
+                             Zelle_klicken(h.DGV_Verlauf, 4, Übertrag.Index)
+                             h.Button_Auswahl.PerformClick()
+                             h.Close()
+                         End Sub)
+            Assert.Equal(3, Zeilen.Length)
+            Assert.Contains(Zeilen, Function(z) z.StartsWith("Hist_") And z.EndsWith("|Meine Symbole"))
+            Assert.Contains("0482|Meine Symbole", Zeilen)
+            Assert.Contains("Symbolgruppen-Vorlagen bearbeitet|Meine Symbole", Zeilen)
+            Dim Verlauf As String = Directory.GetFiles(Init.Verlaufordner, "SGE_Hist_*.VSG").Single()
+            Assert.Equal("", XMLRead(Verlauf, Tabelle, "Time", ""))
+            Assert.Equal(Zeit, XMLRead(Path.Combine(Init.Verlaufordner, "SGE_Clear__1.VSL"), Tabelle, "Time", ""))
+        Finally
+            form.Close()
+        End Try
+    End Sub
+
+End Class
+
+Public Class UeberwachungTests
+
+    <Fact>
+    Public Sub Laufendes_Hauptprogramm_zeigt_die_Warnung_und_sein_Ende_baut_die_Listen_neu()
+        Dim Tabelle As String = Nothing
+        Dim form As Hauptfenster = TabelleTests.Mit_Tabelle_starten(Tabelle)
+        Dim Programm As String = Path.Combine(Path.GetTempPath(), "sge_" & Guid.NewGuid().ToString("N"), "Hauptprogramm")
+        Directory.CreateDirectory(Path.GetDirectoryName(Programm))
+        File.Copy("/bin/sleep", Programm)
+        Dim Prozess As Process = Nothing
+        Try
+            form.TS_Button_Clear.PerformClick()
+            Prozess = Process.Start(Programm, "60")
+            Dim Texte As List(Of String) = Mit_Dialogen(Sub() Warten(Function() form.TS_Label_Warnung.Visible), AddressOf OK)
+            Assert.Contains(Texte, Function(t) t.Contains(MB_WDPaktiv))
+            Assert.False(form.TS_Button_Clear.Enabled)
+            'während es läuft, ändert es die Tabelle; nach seinem Ende stehen die Listen neu da
+            XMLWrite(Path.Combine(Tabelle, "Name.DAT"), "Symbol0490", "Frei", "1")
+            Prozess.Kill()
+            Prozess.WaitForExit()
+            Warten(Function() form.TS_Button_Clear.Enabled)
+            Assert.False(form.TS_Label_Warnung.Visible)
+            Assert.Contains(form.DGV_freieSymbole.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells(0).Value) = "0490")
+        Finally
+            If Prozess IsNot Nothing AndAlso Not Prozess.HasExited Then Prozess.Kill()
+            form.Close()
+        End Try
+    End Sub
+
+    Private Shared Sub Warten(ByVal Bedingung As Func(Of Boolean))
+        Dim Ende As DateTime = DateTime.Now.AddSeconds(10)
+        Do Until Bedingung() Or DateTime.Now > Ende
+            Application.DoEvents()
+            Threading.Thread.Sleep(50)
+        Loop
+    End Sub
+
+End Class
