@@ -2595,7 +2595,7 @@ Partial Class Hauptfenster
         '
         Me.Label15.Location = New System.Drawing.Point(6, 6)
         Me.Label15.Name = "Label15"
-        Me.Label15.Size = New System.Drawing.Size(600, 60)
+        Me.Label15.Size = New System.Drawing.Size(600, 50)
         Me.Label15.TabIndex = 0
         Me.Label15.Text = ""
         '
@@ -2607,9 +2607,9 @@ Partial Class Hauptfenster
         Me.GroupBox5.Controls.Add(Me.ButtonMoveUpGruppe)
         Me.GroupBox5.Controls.Add(Me.ButtonMoveDownGruppe)
         Me.GroupBox5.Controls.Add(Me.DGV_Group)
-        Me.GroupBox5.Location = New System.Drawing.Point(612, 6)
+        Me.GroupBox5.Location = New System.Drawing.Point(6, 62)
         Me.GroupBox5.Name = "GroupBox5"
-        Me.GroupBox5.Size = New System.Drawing.Size(548, 286)
+        Me.GroupBox5.Size = New System.Drawing.Size(600, 286)
         Me.GroupBox5.TabIndex = 1
         Me.GroupBox5.Text = "Kategorien"
         '
@@ -2687,9 +2687,9 @@ Partial Class Hauptfenster
         Me.GroupBox6.Controls.Add(Me.ButtonFlexYSG)
         Me.GroupBox6.Controls.Add(Me.ButtonFlexXYSG)
         Me.GroupBox6.Controls.Add(Me.DGV_Symbolgroup)
-        Me.GroupBox6.Location = New System.Drawing.Point(6, 298)
+        Me.GroupBox6.Location = New System.Drawing.Point(6, 354)
         Me.GroupBox6.Name = "GroupBox6"
-        Me.GroupBox6.Size = New System.Drawing.Size(700, 317)
+        Me.GroupBox6.Size = New System.Drawing.Size(600, 317)
         Me.GroupBox6.TabIndex = 2
         Me.GroupBox6.Text = "Symbolgruppen"
         '
@@ -2776,7 +2776,7 @@ Partial Class Hauptfenster
         '
         'ButtonFlexYSG
         '
-        Me.ButtonFlexYSG.Location = New System.Drawing.Point(558, 18)
+        Me.ButtonFlexYSG.Location = New System.Drawing.Point(6, 49)
         Me.ButtonFlexYSG.Name = "ButtonFlexYSG"
         Me.ButtonFlexYSG.Size = New System.Drawing.Size(62, 25)
         Me.ButtonFlexYSG.TabIndex = 9
@@ -2785,7 +2785,7 @@ Partial Class Hauptfenster
         '
         'ButtonFlexXYSG
         '
-        Me.ButtonFlexXYSG.Location = New System.Drawing.Point(626, 18)
+        Me.ButtonFlexXYSG.Location = New System.Drawing.Point(74, 49)
         Me.ButtonFlexXYSG.Name = "ButtonFlexXYSG"
         Me.ButtonFlexXYSG.Size = New System.Drawing.Size(62, 25)
         Me.ButtonFlexXYSG.TabIndex = 10
@@ -2802,7 +2802,7 @@ Partial Class Hauptfenster
         Me.DGV_Symbolgroup.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn12, Me.Column6, Me.Column9, Me.DataGridViewTextBoxColumn14, Me.Column13})
         Me.DGV_Symbolgroup.MultiSelect = False
         Me.DGV_Symbolgroup.RowHeadersVisible = False
-        Me.DGV_Symbolgroup.Location = New System.Drawing.Point(6, 49)
+        Me.DGV_Symbolgroup.Location = New System.Drawing.Point(142, 49)
         Me.DGV_Symbolgroup.Name = "DGV_Symbolgroup"
         Me.DGV_Symbolgroup.Size = New System.Drawing.Size(330, 260)
         Me.DGV_Symbolgroup.TabIndex = 11
@@ -2817,9 +2817,9 @@ Partial Class Hauptfenster
         Me.PanelRotation.Controls.Add(Me.DGV_Rotation)
         Me.PanelRotation.Controls.Add(Me.Panel_AutoRotate)
         Me.PanelRotation.Controls.Add(Me.ButtonClear)
-        Me.PanelRotation.Location = New System.Drawing.Point(712, 298)
+        Me.PanelRotation.Location = New System.Drawing.Point(620, 6)
         Me.PanelRotation.Name = "PanelRotation"
-        Me.PanelRotation.Size = New System.Drawing.Size(498, 259)
+        Me.PanelRotation.Size = New System.Drawing.Size(370, 290)
         Me.PanelRotation.TabIndex = 3
         '
         'Label16
@@ -2876,7 +2876,7 @@ Partial Class Hauptfenster
         Me.DGV_Rotation.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.Column10, Me.Column11})
         Me.DGV_Rotation.MultiSelect = False
         Me.DGV_Rotation.RowHeadersVisible = False
-        Me.DGV_Rotation.Location = New System.Drawing.Point(336, 6)
+        Me.DGV_Rotation.Location = New System.Drawing.Point(6, 37)
         Me.DGV_Rotation.Name = "DGV_Rotation"
         Me.DGV_Rotation.Size = New System.Drawing.Size(150, 200)
         Me.DGV_Rotation.TabIndex = 5
@@ -2886,7 +2886,7 @@ Partial Class Hauptfenster
         '
         Me.Panel_AutoRotate.Controls.Add(Me.ButtonCopyRotation)
         Me.Panel_AutoRotate.Controls.Add(Me.ButtonCopyRotationMirror)
-        Me.Panel_AutoRotate.Location = New System.Drawing.Point(6, 212)
+        Me.Panel_AutoRotate.Location = New System.Drawing.Point(6, 243)
         Me.Panel_AutoRotate.Name = "Panel_AutoRotate"
         Me.Panel_AutoRotate.Size = New System.Drawing.Size(224, 39)
         Me.Panel_AutoRotate.TabIndex = 6
@@ -2911,7 +2911,7 @@ Partial Class Hauptfenster
         '
         'ButtonClear
         '
-        Me.ButtonClear.Location = New System.Drawing.Point(236, 212)
+        Me.ButtonClear.Location = New System.Drawing.Point(236, 243)
         Me.ButtonClear.Name = "ButtonClear"
         Me.ButtonClear.Size = New System.Drawing.Size(80, 25)
         Me.ButtonClear.TabIndex = 7
@@ -2928,9 +2928,9 @@ Partial Class Hauptfenster
         Me.GroupBoxFlex.Controls.Add(Me.DGV_SGzeichnen)
         Me.GroupBoxFlex.Controls.Add(Me.DGV_FlexZeichnen)
         Me.GroupBoxFlex.Controls.Add(Me.DGV_Flex)
-        Me.GroupBoxFlex.Location = New System.Drawing.Point(6, 621)
+        Me.GroupBoxFlex.Location = New System.Drawing.Point(620, 302)
         Me.GroupBoxFlex.Name = "GroupBoxFlex"
-        Me.GroupBoxFlex.Size = New System.Drawing.Size(642, 632)
+        Me.GroupBoxFlex.Size = New System.Drawing.Size(370, 357)
         Me.GroupBoxFlex.TabIndex = 4
         Me.GroupBoxFlex.Text = "Zeichnung"
         '
@@ -3023,9 +3023,9 @@ Partial Class Hauptfenster
         Me.DGV_SGzeichnen.ColumnHeadersVisible = False
         Me.DGV_SGzeichnen.MultiSelect = False
         Me.DGV_SGzeichnen.RowHeadersVisible = False
-        Me.DGV_SGzeichnen.Location = New System.Drawing.Point(330, 18)
+        Me.DGV_SGzeichnen.Location = New System.Drawing.Point(6, 63)
         Me.DGV_SGzeichnen.Name = "DGV_SGzeichnen"
-        Me.DGV_SGzeichnen.Size = New System.Drawing.Size(300, 300)
+        Me.DGV_SGzeichnen.Size = New System.Drawing.Size(170, 170)
         Me.DGV_SGzeichnen.TabIndex = 5
         '
         'DGV_FlexZeichnen
@@ -3038,9 +3038,9 @@ Partial Class Hauptfenster
         Me.DGV_FlexZeichnen.ColumnHeadersVisible = False
         Me.DGV_FlexZeichnen.MultiSelect = False
         Me.DGV_FlexZeichnen.RowHeadersVisible = False
-        Me.DGV_FlexZeichnen.Location = New System.Drawing.Point(6, 324)
+        Me.DGV_FlexZeichnen.Location = New System.Drawing.Point(182, 63)
         Me.DGV_FlexZeichnen.Name = "DGV_FlexZeichnen"
-        Me.DGV_FlexZeichnen.Size = New System.Drawing.Size(300, 300)
+        Me.DGV_FlexZeichnen.Size = New System.Drawing.Size(170, 170)
         Me.DGV_FlexZeichnen.TabIndex = 6
         '
         'DGV_Flex
@@ -3053,14 +3053,14 @@ Partial Class Hauptfenster
         Me.DGV_Flex.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewImageColumn4, Me.DataGridViewTextBoxColumn16})
         Me.DGV_Flex.MultiSelect = False
         Me.DGV_Flex.RowHeadersVisible = False
-        Me.DGV_Flex.Location = New System.Drawing.Point(312, 324)
+        Me.DGV_Flex.Location = New System.Drawing.Point(6, 239)
         Me.DGV_Flex.Name = "DGV_Flex"
         Me.DGV_Flex.Size = New System.Drawing.Size(130, 110)
         Me.DGV_Flex.TabIndex = 7
         '
         'SplitContainer2
         '
-        Me.SplitContainer2.Location = New System.Drawing.Point(654, 621)
+        Me.SplitContainer2.Location = New System.Drawing.Point(1000, 6)
         Me.SplitContainer2.Name = "SplitContainer2"
         Me.SplitContainer2.Orientation = System.Windows.Forms.Orientation.Horizontal
         Me.SplitContainer2.Panel1.Controls.Add(Me.DGV_Template)
@@ -3104,9 +3104,9 @@ Partial Class Hauptfenster
         Me.Panel1.Controls.Add(Me.Button_Renumber)
         Me.Panel1.Controls.Add(Me.Label19)
         Me.Panel1.Controls.Add(Me.PanelBetaButtons)
-        Me.Panel1.Location = New System.Drawing.Point(6, 1259)
+        Me.Panel1.Location = New System.Drawing.Point(620, 665)
         Me.Panel1.Name = "Panel1"
-        Me.Panel1.Size = New System.Drawing.Size(352, 39)
+        Me.Panel1.Size = New System.Drawing.Size(370, 39)
         Me.Panel1.TabIndex = 5
         '
         'Button_Save
@@ -3153,7 +3153,7 @@ Partial Class Hauptfenster
         '
         'Panel_Zähler
         '
-        Me.Panel_Zähler.Location = New System.Drawing.Point(364, 1259)
+        Me.Panel_Zähler.Location = New System.Drawing.Point(1000, 442)
         Me.Panel_Zähler.Name = "Panel_Zähler"
         Me.Panel_Zähler.Size = New System.Drawing.Size(16, 16)
         Me.Panel_Zähler.TabIndex = 6
@@ -3162,7 +3162,7 @@ Partial Class Hauptfenster
         '
         'Panel_ZNFklein
         '
-        Me.Panel_ZNFklein.Location = New System.Drawing.Point(386, 1259)
+        Me.Panel_ZNFklein.Location = New System.Drawing.Point(1000, 464)
         Me.Panel_ZNFklein.Name = "Panel_ZNFklein"
         Me.Panel_ZNFklein.Size = New System.Drawing.Size(16, 16)
         Me.Panel_ZNFklein.TabIndex = 7
@@ -3170,7 +3170,7 @@ Partial Class Hauptfenster
         '
         'Panel_Transparent
         '
-        Me.Panel_Transparent.Location = New System.Drawing.Point(408, 1259)
+        Me.Panel_Transparent.Location = New System.Drawing.Point(1000, 486)
         Me.Panel_Transparent.Name = "Panel_Transparent"
         Me.Panel_Transparent.Size = New System.Drawing.Size(16, 16)
         Me.Panel_Transparent.TabIndex = 8
@@ -3179,7 +3179,7 @@ Partial Class Hauptfenster
         '
         'Panel_Leer
         '
-        Me.Panel_Leer.Location = New System.Drawing.Point(430, 1259)
+        Me.Panel_Leer.Location = New System.Drawing.Point(1000, 508)
         Me.Panel_Leer.Name = "Panel_Leer"
         Me.Panel_Leer.Size = New System.Drawing.Size(16, 16)
         Me.Panel_Leer.TabIndex = 9

@@ -137,4 +137,20 @@ Public Class SymbolgruppeTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Loeschen_entfernt_den_Ordner_der_Gruppe_und_leert_den_Editor()
+        Neues_Hauptprogramm()
+        Dim form As Hauptfenster = Hauptfenster_starten()
+        Try
+            Dim SGE As String = Gruppe_speichern(form, "Loesch")
+            Mit_Dialogen(Sub() form.TS_Button_Löschen.PerformClick(), AddressOf Ja)
+            Assert.False(Directory.Exists(Path.GetDirectoryName(SGE)))
+            Assert.Equal("", Init.LetzteVorlage)
+            Assert.Null(form.PBoxOriginal1.Image)
+            Assert.DoesNotContain(form.TS_SplitButton_Load.DropDownItems.Cast(Of ToolStripItem)(), Function(i) CStr(i.Tag) = SGE)
+        Finally
+            form.Close()
+        End Try
+    End Sub
+
 End Class
