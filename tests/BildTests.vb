@@ -71,4 +71,30 @@ Public Class BildTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub Text_1_aus_dem_Dialog_liegt_ueber_der_Vorschau()
+        Neues_Hauptprogramm()
+        Dim form As Hauptfenster = Hauptfenster_starten()
+        Try
+            form.NumericUD_X.Value = 2
+            Bild_laden(form, Testbild())
+            Mit_Dialogen(Sub() form.Button_Load_Text1.PerformClick(),
+                Sub(f)
+                    Dim d As Text_im_Bild = CType(f, Text_im_Bild)
+                    d.TextBox_Text.Text = "XX"
+                    d.NumericUpDown_Größe.Value = 28
+                    d.CheckBox_Fett.Checked = True
+                    d.ComboBox_Schrift.Text = FontFamily.GenericSansSerif.Name
+                    d.Button_OK.PerformClick()
+                End Sub)
+            Assert.Equal("XX", Init.Text1)
+            Assert.True(Init.Textfett1)
+            'schwarze Schrift über dem roten Feld oben links
+            Dim v28 As Bitmap = CType(form.PBoxMA1_28.Image, Bitmap)
+            Assert.Contains(Enumerable.Range(0, 28).SelectMany(Function(x) Enumerable.Range(0, 28).Select(Function(y) v28.GetPixel(x, y))), Function(c) c.R < 100)
+        Finally
+            form.Close()
+        End Try
+    End Sub
+
 End Class
