@@ -92,8 +92,7 @@ Partial Public Class Hauptfenster
         My.Computer.FileSystem.CopyDirectory(Quelle, Ziel)
 
         Dim Zeit As String = DateTime.Now.ToString
-        Dim Stempel As String = "_" & Zeit.Replace(".", "_").Replace(":", "_").Replace(" ", "_").Replace("/", "_").Replace("-", "_")
-        Dim Verlauf As String = Backslash(Verlaufordner, True) & "SGE_Tabelle_" & Stempel & ".VST"
+        Dim Verlauf As String = Backslash(Verlaufordner, True) & "SGE_Tabelle_" & Dateistempel(Zeit) & ".VST"
         XMLCreate(Verlauf)
         XMLWrite(Verlauf, Ziel, "Time", Zeit)
         XMLWrite(Verlauf, Ziel, "Action", "creation")

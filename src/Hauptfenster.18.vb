@@ -110,7 +110,7 @@ Partial Public Class Hauptfenster
 
         Cursor = Cursors.WaitCursor
         Dim Zeit As String = DateTime.Now.ToString
-        BackupTabelle("_" & Zeit.Replace(".", "_").Replace(":", "_").Replace(" ", "_").Replace("/", "_").Replace("-", "_"))
+        BackupTabelle(Dateistempel(Zeit))
         ProgressBar1.Maximum = 5 + DGV_Übertrag.RowCount
         ProgressBar1.Value = 0
         ProgressBar1.Visible = True

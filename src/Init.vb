@@ -167,6 +167,11 @@ Module Init
         Return If(File.Exists(Datei & ".png"), Datei & ".png", Datei & ".bmp")
     End Function
 
+    ''' <summary>Zeitpunkt als Endung für Datei- und Ordnernamen, wie die Sicherungen ihn schreiben: "_" und Trennzeichen als "_".</summary>
+    Public Function Dateistempel(ByVal Zeit As String) As String
+        Return "_" & Zeit.Replace(".", "_").Replace(":", "_").Replace(" ", "_").Replace("/", "_").Replace("-", "_")
+    End Function
+
     Public Function TableBeschreibungRead(ByVal Datei As String) As String
         Return XMLRead(Datei, "Tabelle", "Beschreibung", "")
     End Function
