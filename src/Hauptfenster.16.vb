@@ -72,10 +72,13 @@ Partial Public Class Hauptfenster
             Next
         End Using
 
+        'Texte 1 bis 4 zählen wie Bildinhalt: jedes Pixel, das ein Text an der 28-px-Vorschau ändert
+        Dim Ohne_Text() As Image = Array.ConvertAll(Vorschau, Function(v) v(0).Image)
         Text1_zu_Bild1()
         Text2_zu_Bild2()
         Text3_zu_Bild3()
         Text4_zu_Bild4()
+        Dim Mit_Text = Enumerable.Range(0, 4).Where(Function(b) {Text1, Text2, Text3, Text4}(b) > "").Select(Function(b) {CType(Ohne_Text(b), Bitmap), CType(Vorschau(b)(0).Image, Bitmap)}).ToArray()
 
         ReDim Symbol_Dateninhalt(Spalten * Zeilen)
         Anzahl_belegt = 0
@@ -85,7 +88,7 @@ Partial Public Class Hauptfenster
         For Zn As Integer = 0 To Zeilen - 1
             For Sp As Integer = 0 To Spalten - 1
                 nr += 1
-                Dim Belegt As Boolean = Feld_hat_Bilddaten(Inhalt, Sp, Zn)
+                Dim Belegt As Boolean = Feld_hat_Bilddaten(Function(x, y) Inhalt.GetPixel(x, y).A > 0 OrElse Mit_Text.Any(Function(t) t(0).GetPixel(x, y) <> t(1).GetPixel(x, y)), Sp, Zn)
                 If Belegt Then
                     Anzahl_belegt += 1
                     ZeileBelegt(Zn) = True
@@ -103,10 +106,10 @@ Partial Public Class Hauptfenster
         TBox_Abwahl.Text = Anzahl_speichern.ToString
     End Sub
 
-    Private Function Feld_hat_Bilddaten(ByVal Inhalt As Bitmap, ByVal Sp As Integer, ByVal Zn As Integer) As Boolean
+    Private Function Feld_hat_Bilddaten(ByVal Pixel_belegt As Func(Of Integer, Integer, Boolean), ByVal Sp As Integer, ByVal Zn As Integer) As Boolean
         For x As Integer = Sp * Zellgröße To Sp * Zellgröße + Zellgröße - 1
             For y As Integer = Zn * Zellgröße To Zn * Zellgröße + Zellgröße - 1
-                If Inhalt.GetPixel(x, y).A > 0 Then Return True
+                If Pixel_belegt(x, y) Then Return True
             Next
         Next
         Return False
@@ -197,6 +200,8 @@ Partial Public Class Hauptfenster
         SondersymbolToolStripMenuItem.Visible = Expertenmodus
         AlleSymbolnummernLöschenToolStripMenuItem.Visible = Expertenmodus
         AlleKoordinatenLöschenToolStripMenuItem.Visible = Expertenmodus
+        ToolStripSeparator6.Visible = Expertenmodus
+        ToolStripSeparator7.Visible = Expertenmodus
     End Sub
 
     Private Sub Neu_zeichnen()
@@ -307,8 +312,9 @@ Partial Public Class Hauptfenster
     ''' <summary>Spiegelt oder dreht das Bild der gewählten Registerkarte.</summary>
     Private Sub Bild_drehen_Click(sender As Object, e As EventArgs) Handles Button_MirHorrizontal.Click, Button_MirVertikal.Click, Button_RotLinks.Click, Button_RotRechts.Click
         Dim Nummer As Integer = TabControlSymbole.SelectedIndex + 1
-        Dim Bild As Image = Originalbild(Nummer).Image
-        If Bild Is Nothing Then Exit Sub
+        If Originalbild(Nummer).Image Is Nothing Then Exit Sub
+        'gedreht und gespiegelt wird eine Kopie: libgdiplus spiegelt eine mit New Bitmap kopierte Bitmap nicht
+        Dim Bild As Image = CType(Originalbild(Nummer).Image.Clone(), Image)
         Dim Art() As RotateFlipType = {RotateFlipType.RotateNoneFlipX, RotateFlipType.RotateNoneFlipY, RotateFlipType.Rotate270FlipNone, RotateFlipType.Rotate90FlipNone}
         Bild.RotateFlip(Art(Array.IndexOf({Button_MirHorrizontal, Button_MirVertikal, Button_RotLinks, Button_RotRechts}, sender)))
         Bild_setzen(Nummer, Bild)

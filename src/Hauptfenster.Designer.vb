@@ -612,6 +612,7 @@ Partial Class Hauptfenster
         Me.TS_Label_Warnung.Text = "Das Hauptprogramm ist aktiv!"
         Me.TS_Label_Warnung.ForeColor = System.Drawing.Color.Red
         Me.TS_Label_Warnung.Visible = False
+        Me.TS_Label_Warnung.Overflow = System.Windows.Forms.ToolStripItemOverflow.Never
         '
         'ToolStripHepItemDEU
         '
@@ -2018,7 +2019,7 @@ Partial Class Hauptfenster
         Me.GroupBoxErstellen.Controls.Add(Me.Panel_Abwahl)
         Me.GroupBoxErstellen.Location = New System.Drawing.Point(712, 354)
         Me.GroupBoxErstellen.Name = "GroupBoxErstellen"
-        Me.GroupBoxErstellen.Size = New System.Drawing.Size(260, 299)
+        Me.GroupBoxErstellen.Size = New System.Drawing.Size(260, 313)
         Me.GroupBoxErstellen.TabIndex = 7
         Me.GroupBoxErstellen.Text = "Symbolgruppe"
         '
@@ -2098,7 +2099,7 @@ Partial Class Hauptfenster
         '
         Me.CBox_Abwahl.Location = New System.Drawing.Point(6, 227)
         Me.CBox_Abwahl.Name = "CBox_Abwahl"
-        Me.CBox_Abwahl.Size = New System.Drawing.Size(260, 32)
+        Me.CBox_Abwahl.Size = New System.Drawing.Size(248, 48)
         Me.CBox_Abwahl.TabIndex = 9
         Me.CBox_Abwahl.Text = "Nur Symbole mit Bildinhalt speichern"
         Me.CBox_Abwahl.UseVisualStyleBackColor = True
@@ -2109,7 +2110,7 @@ Partial Class Hauptfenster
         '
         Me.Panel_Abwahl.Controls.Add(Me.Label6)
         Me.Panel_Abwahl.Controls.Add(Me.TBox_Abwahl)
-        Me.Panel_Abwahl.Location = New System.Drawing.Point(6, 265)
+        Me.Panel_Abwahl.Location = New System.Drawing.Point(6, 279)
         Me.Panel_Abwahl.Name = "Panel_Abwahl"
         Me.Panel_Abwahl.Size = New System.Drawing.Size(260, 26)
         Me.Panel_Abwahl.TabIndex = 10

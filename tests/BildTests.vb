@@ -72,26 +72,59 @@ Public Class BildTests
     End Sub
 
     <Fact>
-    Public Sub Text_1_aus_dem_Dialog_liegt_ueber_der_Vorschau()
+    Public Sub Text_1_ohne_Bild_darunter_zaehlt_als_Inhalt_und_wird_gespeichert()
         Neues_Hauptprogramm()
         Dim form As Hauptfenster = Hauptfenster_starten()
         Try
-            form.NumericUD_X.Value = 2
+            form.NumericUD_X.Value = 5
+            form.NumericUD_Y.Value = 3
             Bild_laden(form, Testbild())
+            'Text in Zeile 2, Spalte 1, wo Bild 1 keine Pixel hat
             Mit_Dialogen(Sub() form.Button_Load_Text1.PerformClick(),
                 Sub(f)
                     Dim d As Text_im_Bild = CType(f, Text_im_Bild)
                     d.TextBox_Text.Text = "XX"
-                    d.NumericUpDown_Größe.Value = 28
+                    d.NumericUpDown_Größe.Value = 16
+                    d.NumericUpDown_X.Value = 2
+                    d.NumericUpDown_Y.Value = 30
                     d.CheckBox_Fett.Checked = True
                     d.ComboBox_Schrift.Text = FontFamily.GenericSansSerif.Name
                     d.Button_OK.PerformClick()
                 End Sub)
             Assert.Equal("XX", Init.Text1)
-            Assert.True(Init.Textfett1)
-            'schwarze Schrift über dem roten Feld oben links
             Dim v28 As Bitmap = CType(form.PBoxMA1_28.Image, Bitmap)
-            Assert.Contains(Enumerable.Range(0, 28).SelectMany(Function(x) Enumerable.Range(0, 28).Select(Function(y) v28.GetPixel(x, y))), Function(c) c.R < 100)
+            Assert.Contains(Enumerable.Range(0, 28).SelectMany(Function(x) Enumerable.Range(28, 28).Select(Function(y) v28.GetPixel(x, y))), Function(c) c.R < 100)
+            Assert.Contains("(3)", form.CBox_Abwahl.Text)
+            Assert.Equal(Color.LightGreen.ToArgb, CType(form.PBoxSymbolart.Image, Bitmap).GetPixel(14, 42).ToArgb)
+            form.TextBoxSymbolname.Text = "Text"
+            Mit_Dialogen(Sub() form.TS_Button_Save.PerformClick(), AddressOf OK)
+            Assert.Equal("Text_Ze2_Sp1_ES.PNG", XMLRead(Init.LetzteVorlage, "Symbolnummer6", "File", ""))
+            Assert.Equal("", XMLRead(Init.LetzteVorlage, "Symbolnummer11", "File", ""))
+        Finally
+            form.Close()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub Spiegeln_bringt_ein_Pixel_auf_die_andere_Seite()
+        Neues_Hauptprogramm()
+        Dim form As Hauptfenster = Hauptfenster_starten()
+        Try
+            form.NumericUD_X.Value = 2
+            form.NumericUD_Y.Value = 2
+            Dim Datei As String = Path.Combine(Path.GetTempPath(), "sge_ecke_" & Guid.NewGuid().ToString("N") & ".png")
+            Using Bild As New Bitmap(56, 56), g As Graphics = Graphics.FromImage(Bild)
+                g.FillRectangle(Brushes.Red, 0, 0, 28, 28)
+                Bild.Save(Datei, Imaging.ImageFormat.Png)
+            End Using
+            Bild_laden(form, Datei)
+            form.Button_MirHorrizontal.PerformClick()
+            Assert.Equal(Color.Red.ToArgb, CType(form.PBoxOriginal1.Image, Bitmap).GetPixel(42, 14).ToArgb)
+            Assert.Equal(Color.Red.ToArgb, CType(form.PBoxMA1_28.Image, Bitmap).GetPixel(42, 14).ToArgb)
+            form.Button_MirVertikal.PerformClick()
+            Assert.Equal(Color.Red.ToArgb, CType(form.PBoxOriginal1.Image, Bitmap).GetPixel(42, 42).ToArgb)
+            Assert.Equal(0, CType(form.PBoxOriginal1.Image, Bitmap).GetPixel(14, 14).A)
+            Assert.Equal(Color.Red.ToArgb, CType(form.PBoxMA1_12.Image, Bitmap).GetPixel(18, 18).ToArgb)
         Finally
             form.Close()
         End Try
