@@ -51,9 +51,11 @@ Partial Public Class Hauptfenster
         Next
 
         Übertrag = True
-        Dim nr As Integer = 1
-        Do While XMLRead(LetzteVorlage, "Symbolnummer" & nr.ToString, "File", "") > ""
+        'die Felder sind nach ihrer Lage in der Symbolfläche nummeriert; leere Felder fehlen in der .SGE
+        Dim Felder As Integer = CInt(Val(XMLRead(LetzteVorlage, "Einstellungen", "Spalten", "1")) * Val(XMLRead(LetzteVorlage, "Einstellungen", "Zeilen", "1")))
+        For nr As Integer = 1 To Felder
             Dim Gruppe As String = "Symbolnummer" & nr.ToString
+            If XMLRead(LetzteVorlage, Gruppe, "File", "") = "" Then Continue For
             Dim Typ As Integer = CInt(XMLRead(LetzteVorlage, Gruppe, "Type", "0"))
             Dim Bereich As Integer = {0, 1, 2, 3, 4, 4, 6, 7, 1, -1, 10}(Typ)
             Dim Ziel As Integer = -1
@@ -74,8 +76,7 @@ Partial Public Class Hauptfenster
                 Fehlt(Bereich) += 1
                 DGV_Übertrag.Rows(Zeile).DefaultCellStyle.ForeColor = Color.Red
             End If
-            nr += 1
-        Loop
+        Next
 
         For Each Bereich As Integer In Namen.Keys
             If Bedarf(Bereich) > 0 Then

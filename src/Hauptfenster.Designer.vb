@@ -2382,6 +2382,7 @@ Partial Class Hauptfenster
         Me.DGV_freieSymbole.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DGV_freieSymbole.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn7, Me.DataGridViewImageColumn1, Me.DataGridViewTextBoxColumn11, Me.Typ1, Me.Clear1, Me.Column1, Me.Belegt1})
         Me.DGV_freieSymbole.MultiSelect = False
+        Me.DGV_freieSymbole.ReadOnly = True
         Me.DGV_freieSymbole.RowHeadersVisible = False
         Me.DGV_freieSymbole.Location = New System.Drawing.Point(6, 32)
         Me.DGV_freieSymbole.Name = "DGV_freieSymbole"
@@ -2397,6 +2398,7 @@ Partial Class Hauptfenster
         Me.DGV_belegteSymbole.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DGV_belegteSymbole.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.DataGridViewTextBoxColumn8, Me.DataGridViewImageColumn2, Me.DataGridViewTextBoxColumn9, Me.Typ2, Me.Clear2, Me.SyTy})
         Me.DGV_belegteSymbole.MultiSelect = False
+        Me.DGV_belegteSymbole.ReadOnly = True
         Me.DGV_belegteSymbole.RowHeadersVisible = False
         Me.DGV_belegteSymbole.Location = New System.Drawing.Point(452, 32)
         Me.DGV_belegteSymbole.Name = "DGV_belegteSymbole"

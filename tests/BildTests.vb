@@ -2,10 +2,17 @@ Public Class BildTests
 
     ''' <summary>Bild 56 x 28: links rot, rechts blau, also zwei Felder à 28 px mit Bilddaten.</summary>
     Public Shared Function Testbild() As String
+        Return Testbild(56, 28, Sub(g)
+                                    g.FillRectangle(Brushes.Red, 0, 0, 28, 28)
+                                    g.FillRectangle(Brushes.Blue, 28, 0, 28, 28)
+                                End Sub)
+    End Function
+
+    ''' <summary>Durchsichtiges Bild Breite x Höhe, auf das Zeichnen malt, als PNG-Datei.</summary>
+    Public Shared Function Testbild(ByVal Breite As Integer, ByVal Höhe As Integer, ByVal Zeichnen As Action(Of Graphics)) As String
         Dim Datei As String = Path.Combine(Path.GetTempPath(), "sge_bild_" & Guid.NewGuid().ToString("N") & ".png")
-        Using Bild As New Bitmap(56, 28), g As Graphics = Graphics.FromImage(Bild)
-            g.FillRectangle(Brushes.Red, 0, 0, 28, 28)
-            g.FillRectangle(Brushes.Blue, 28, 0, 28, 28)
+        Using Bild As New Bitmap(Breite, Höhe), g As Graphics = Graphics.FromImage(Bild)
+            Zeichnen(g)
             Bild.Save(Datei, Imaging.ImageFormat.Png)
         End Using
         Return Datei
@@ -112,12 +119,7 @@ Public Class BildTests
         Try
             form.NumericUD_X.Value = 2
             form.NumericUD_Y.Value = 2
-            Dim Datei As String = Path.Combine(Path.GetTempPath(), "sge_ecke_" & Guid.NewGuid().ToString("N") & ".png")
-            Using Bild As New Bitmap(56, 56), g As Graphics = Graphics.FromImage(Bild)
-                g.FillRectangle(Brushes.Red, 0, 0, 28, 28)
-                Bild.Save(Datei, Imaging.ImageFormat.Png)
-            End Using
-            Bild_laden(form, Datei)
+            Bild_laden(form, Testbild(56, 56, Sub(g) g.FillRectangle(Brushes.Red, 0, 0, 28, 28)))
             form.Button_MirHorrizontal.PerformClick()
             Assert.Equal(Color.Red.ToArgb, CType(form.PBoxOriginal1.Image, Bitmap).GetPixel(42, 14).ToArgb)
             Assert.Equal(Color.Red.ToArgb, CType(form.PBoxMA1_28.Image, Bitmap).GetPixel(42, 14).ToArgb)

@@ -1,8 +1,10 @@
 Public Class LoeschenTests
 
-    ''' <summary>Hakt in einem Raster das Kästchen in Spalte der Zeile mit der Symbolnummer an, wie ein Mausklick.</summary>
+    ''' <summary>Hakt in einem Raster das Kästchen in Spalte der Zeile mit der Symbolnummer an, mit einem Mausklick; der Haken bleibt.</summary>
     Private Shared Sub Anhaken(ByVal Raster As DataGridView, ByVal Nummer As Integer, ByVal Spalte As Integer)
-        Zelle_klicken(Raster, Spalte, Raster.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = Nummer.ToString("0000")).Index)
+        Dim Zeile As Integer = Raster.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value) = Nummer.ToString("0000")).Index
+        Zelle_klicken(Raster, Spalte, Zeile)
+        Assert.True(CBool(Raster(Spalte, Zeile).EditedFormattedValue))
     End Sub
 
     Private Shared Function Nummern(ByVal Raster As DataGridView) As String()

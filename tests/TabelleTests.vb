@@ -20,7 +20,16 @@ Public Class TabelleTests
         Dim Tabelle As String = Nothing
         Dim form As Hauptfenster = Mit_Tabelle_starten(Tabelle)
         Try
-            SymbolgruppeTests.Gruppe_speichern(form, "Uebertrag")
+            'rot oben links, blau unten rechts: zwischen den beiden gespeicherten Feldern zwei leere
+            form.NumericUD_X.Value = 2
+            form.NumericUD_Y.Value = 2
+            BildTests.Bild_laden(form, BildTests.Testbild(56, 56, Sub(g)
+                                                                      g.FillRectangle(Brushes.Red, 0, 0, 28, 28)
+                                                                      g.FillRectangle(Brushes.Blue, 28, 28, 28, 28)
+                                                                  End Sub))
+            BildTests.Typ_setzen(form, 1, 1, form.ToolStripMenuItem3)
+            form.TextBoxSymbolname.Text = "Uebertrag"
+            Mit_Dialogen(Sub() form.TS_Button_Save.PerformClick(), AddressOf OK)
             form.TS_Button_Tabelle.PerformClick()
             Assert.True(form.PanelSzT.Visible)
             'ES auf das erste freie ES-Symbol 468, MA2 auf das erste freie MA2-Symbol 664

@@ -62,10 +62,14 @@ Module Testumgebung
         Return f.Text & " | " & String.Join(" ", f.Controls.Cast(Of Control)().Select(Function(c) c.Text)) & " | " & String.Join(" ", Felder.Select(Function(x) CStr(x.GetValue(f))))
     End Function
 
-    ''' <summary>Klickt mit der Maus in eine Zelle eines Rasters (CellMouseClick).</summary>
+    ''' <summary>Klickt mit der Maus in die Mitte einer Zelle eines Rasters, durch dessen eigene Mausbehandlung.</summary>
     Public Sub Zelle_klicken(ByVal Raster As DataGridView, ByVal Spalte As Integer, ByVal Zeile As Integer)
-        GetType(DataGridView).GetMethod("OnCellMouseClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Raster,
-            {New DataGridViewCellMouseEventArgs(Spalte, Zeile, 1, 1, New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0))})
+        Raster.FirstDisplayedScrollingRowIndex = Zeile
+        Dim r As Rectangle = Raster.GetCellDisplayRectangle(Spalte, Zeile, False)
+        Dim Maus As New MouseEventArgs(MouseButtons.Left, 1, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0)
+        For Each Schritt As String In {"OnMouseDown", "OnMouseUp", "OnMouseClick"}
+            GetType(DataGridView).GetMethod(Schritt, BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Raster, {Maus})
+        Next
     End Sub
 
     Public Sub OK(ByVal f As Form)
