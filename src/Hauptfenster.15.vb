@@ -100,7 +100,8 @@ Partial Public Class Hauptfenster
 
         WDP_Verzeichnis_einlesen(WDPordner)
         CB_Usertabellen.SelectedIndex = Array.IndexOf(Symbolpfad, Ziel) - 1
-        Infobereich()
+        'wie bei der Wahl des Benutzers: der gezeigte Bereich zeigt die neue Tabelle
+        CB_Usertabellen_SelectionChangeCommitted(CB_Usertabellen, EventArgs.Empty)
     End Sub
 
 End Class

@@ -8,7 +8,16 @@ Partial Public Class Hauptfenster
         If Panel_wechseln(PanelSzT, MB_speichern4) Then Pruefe_Uebertrag()
     End Sub
 
+    'Pfad der Tabelle, deren Vorlagen der Vorlagen-Editor zeigt
+    Private Vorlagentabelle As String
+
     Private Sub CB_Usertabellen_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles CB_Usertabellen.SelectionChangeCommitted
+        If Panel_Template.Visible And ChangeTemplate AndAlso MessageBox.Show(Me, MB_speichern1 & vbNewLine & MB_speichern2 & vbNewLine & MB_speichern3 & vbNewLine & vbNewLine & MB_speichern7,
+                                                                             TE_Programname, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then
+            CB_Usertabellen.SelectedIndex = Array.IndexOf(Symbolpfad, Vorlagentabelle) - 1
+            Exit Sub
+        End If
+        Vorlagentabelle = Symbolpfad(CB_Usertabellen.SelectedIndex + 1)
         Infobereich()
         If PanelSzT.Visible Then Pruefe_Uebertrag()
         If PanelTabClear.Visible Then Freie_Symbole_ermitteln() : Check_Clear()

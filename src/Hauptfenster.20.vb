@@ -9,6 +9,7 @@ Partial Public Class Hauptfenster
         Infobereich()
         AllIconsForFlex()
         Template_laden()
+        Vorlagentabelle = Symbolpfad(CB_Usertabellen.SelectedIndex + 1)
         Cursor = Cursors.Default
     End Sub
 

@@ -323,7 +323,8 @@ Module Init
         Dim g As XmlElement = XMLGruppe(doc, Gruppe)
         If g IsNot Nothing Then
             doc.DocumentElement.RemoveChild(g)
-            doc.Save(Datei)
+            'eine Datei ohne Gruppe wird gelöscht: die Historie liest aus jeder Verlaufsdatei mindestens einen Eintrag
+            If doc.DocumentElement.SelectNodes("Group").Count = 0 Then File.Delete(Datei) Else doc.Save(Datei)
         End If
     End Sub
 

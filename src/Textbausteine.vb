@@ -91,6 +91,7 @@ Module Textbausteine
     Public MB_speichern4 As String = "Trotzdem zur Integration von Symbolgruppen wechseln?"
     Public MB_speichern5 As String = "Trotzdem zur Symboltabellenverwaltung wechseln?"
     Public MB_speichern6 As String = "Trotzdem zur Symbolgruppenerstellung wechseln?"
+    Public MB_speichern7 As String = "Trotzdem die Symboltabelle wechseln?"
     Public MB_übertragen1 As String = "Die Symbolgruppe wurde schon einmal"
     Public MB_übertragen2 As String = "in diese Symboltabelle übertragen."
     Public MB_übertragen3 As String = "Symbolgruppe trotzdem übertragen?"

@@ -1,7 +1,7 @@
 Public Class HistorieTests
 
     <Fact>
-    Public Sub Historie_listet_Uebertragung_Loeschung_und_Vorlage_und_loescht_einen_angehakten_Eintrag()
+    Public Sub Historie_listet_Uebertragung_Loeschung_und_Vorlage_und_loescht_sie_einzeln_bis_keiner_bleibt()
         Dim Tabelle As String = Nothing
         Dim form As Hauptfenster = TabelleTests.Mit_Tabelle_starten(Tabelle)
         Try
@@ -14,23 +14,34 @@ Public Class HistorieTests
             XMLWrite(Path.Combine(Init.Verlaufordner, "SGE_Tabelle__1.VST"), Tabelle, "Time", Zeit)
             XMLWrite(Path.Combine(Init.Verlaufordner, "SGE_Tabelle__1.VST"), Tabelle, "Action", "editTemplate")
 
-            Dim Zeilen As String() = Nothing
+            'Einträge einzeln löschen, bis keiner bleibt; die übrigen behalten jeweils ihren eigenen Text
+            Dim Zeilen As String() = Nothing, Rest As New List(Of String())
             Mit_Dialogen(Sub() form.TS_Button_Historie.PerformClick(),
                          Sub(f)
                              Dim h As Historie = CType(f, Historie)
-                             Zeilen = h.DGV_Verlauf.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value) & "|" & CStr(r.Cells(2).Value)).ToArray()
-                             Dim Übertrag As DataGridViewRow = h.DGV_Verlauf.Rows.Cast(Of DataGridViewRow)().First(Function(r) CStr(r.Cells(0).Value).StartsWith("Hist_"))
-                             Zelle_klicken(h.DGV_Verlauf, 4, Übertrag.Index)
-                             h.Button_Auswahl.PerformClick()
+                             Dim Texte = Function() h.DGV_Verlauf.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(0).Value) & "|" & CStr(r.Cells(2).Value)).ToArray()
+                             Zeilen = Texte()
+                             Do While h.DGV_Verlauf.RowCount > 0 And Rest.Count < 3
+                                 Zelle_klicken(h.DGV_Verlauf, 4, 0)
+                                 h.Button_Auswahl.PerformClick()
+                                 Rest.Add(Texte())
+                             Loop
                              h.Close()
                          End Sub)
             Assert.Equal(3, Zeilen.Length)
             Assert.Contains(Zeilen, Function(z) z.StartsWith("Hist_") And z.EndsWith("|Meine Symbole"))
             Assert.Contains("0482|Meine Symbole", Zeilen)
             Assert.Contains("Symbolgruppen-Vorlagen bearbeitet|Meine Symbole", Zeilen)
-            Dim Verlauf As String = Directory.GetFiles(Init.Verlaufordner, "SGE_Hist_*.VSG").Single()
-            Assert.Equal("", XMLRead(Verlauf, Tabelle, "Time", ""))
-            Assert.Equal(Zeit, XMLRead(Path.Combine(Init.Verlaufordner, "SGE_Clear__1.VSL"), Tabelle, "Time", ""))
+            Assert.Equal({2, 1, 0}, Rest.Select(Function(r) r.Length).ToArray())
+            Assert.All(Rest, Sub(r) Assert.Subset(New HashSet(Of String)(Zeilen), New HashSet(Of String)(r)))
+            'die leere Historie öffnet wieder
+            Dim Anzahl As Integer = -1
+            Mit_Dialogen(Sub() form.TS_Button_Historie.PerformClick(),
+                         Sub(f)
+                             Anzahl = CType(f, Historie).DGV_Verlauf.RowCount
+                             f.Close()
+                         End Sub)
+            Assert.Equal(0, Anzahl)
         Finally
             form.Close()
         End Try

@@ -35,7 +35,7 @@ Module Testumgebung
     Public Function Mit_Dialogen(ByVal Aktion As Action, ByVal Antwort As Action(Of Form)) As List(Of String)
         Dim Texte As New List(Of String)
         Dim Offen As New HashSet(Of Form)(Application.OpenForms.Cast(Of Form)())
-        Dim Verzögert As New List(Of Threading.Timer)
+        Dim Verzögert As New List(Of Threading.Timer), Fehler As Exception = Nothing
         Dim t As New Timer() With {.Interval = 100}
         AddHandler t.Tick, Sub()
                                For Each f As Form In Application.OpenForms.Cast(Of Form)().ToList()
@@ -43,7 +43,7 @@ Module Testumgebung
                                        Texte.Add(Dialogtext(f))
                                        Offen.Add(f)
                                        'erst wenn der Dialog fertig aufgebaut ist, aus einem anderen Thread in seine Nachrichtenschleife
-                                       Verzögert.Add(New Threading.Timer(Sub(o) f.BeginInvoke(Sub() Antwort(f)), Nothing, 300, Threading.Timeout.Infinite))
+                                       Verzögert.Add(New Threading.Timer(Sub(o) f.BeginInvoke(Sub() Beantworten(f, Antwort, Fehler)), Nothing, 300, Threading.Timeout.Infinite))
                                    End If
                                Next
                            End Sub
@@ -53,8 +53,19 @@ Module Testumgebung
         Finally
             t.Dispose()
         End Try
+        If Fehler IsNot Nothing Then Throw New InvalidOperationException("Fehler beim Beantworten eines Dialogs", Fehler)
         Return Texte
     End Function
+
+    ''' <summary>Ein Fehler in der Antwort schließt den Dialog und wird nach der Aktion geworfen, statt den Test anzuhalten.</summary>
+    Private Sub Beantworten(ByVal f As Form, ByVal Antwort As Action(Of Form), ByRef Fehler As Exception)
+        Try
+            Antwort(f)
+        Catch ex As Exception
+            Fehler = ex
+            f.Close()
+        End Try
+    End Sub
 
     ''' <summary>Titel, Beschriftungen und Textfelder eines Dialogs (bei Mono zeichnet MessageBox ihren Text selbst).</summary>
     Private Function Dialogtext(ByVal f As Form) As String

@@ -52,6 +52,35 @@ Public Class VorlagenTests
         Assert.Equal("editTemplate", XMLRead(Directory.GetFiles(Init.Verlaufordner, "SGE_Tabelle_*.VST").Single(), Tabelle, "Action", ""))
     End Sub
 
+    Private Shared Function Gruppen(ByVal form As Hauptfenster) As String()
+        Return form.DGV_Group.Rows.Cast(Of DataGridViewRow)().Select(Function(r) CStr(r.Cells(2).Value)).ToArray()
+    End Function
+
+    <Fact>
+    Public Sub Neue_Tabelle_zeigt_ihre_Vorlage_und_Tabellenwechsel_fragt_bei_Aenderungen()
+        Dim Tabelle As String = Nothing
+        Dim form As Hauptfenster = TabelleTests.Mit_Tabelle_starten(Tabelle)
+        Try
+            'die Quelltabelle der neuen Tabelle hat eine andere Vorlage als die gezeigte
+            Dim Quelle As String = Path.Combine(Tabelle, "..", "Standard", "SG_Template.XML")
+            File.WriteAllText(Quelle, File.ReadAllText(Quelle).Replace("Bahnhof", "Depot"))
+            form.TS_Button_Template.PerformClick()
+            form.Button_Tabelle_erstellen.PerformClick()
+            Assert.Equal("Tabelle1", form.CB_Usertabellen.Text)
+            Assert.Equal({"Signale", "Depot"}, Gruppen(form))
+
+            'ungespeicherte Änderung, dann eine andere Tabelle wählen: "Nein" behält Tabelle und Änderung
+            form.ButtonNeuGruppe.PerformClick()
+            form.CB_Usertabellen.SelectedIndex = 0
+            Dim Texte As List(Of String) = Mit_Dialogen(Sub() GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(form.CB_Usertabellen, {EventArgs.Empty}), AddressOf Nein)
+            Assert.Contains(Texte, Function(t) t.Contains(MB_speichern7))
+            Assert.Equal("Tabelle1", form.CB_Usertabellen.Text)
+            Assert.Equal({"Signale", "Depot", "Neu"}, Gruppen(form))
+        Finally
+            form.Close()
+        End Try
+    End Sub
+
     <Fact>
     Public Sub Neu_nummerieren_gibt_eindeutige_IDs_ueber_dem_bisherigen_Hoechstwert()
         Dim Tabelle As String = Nothing
