@@ -137,6 +137,8 @@ Partial Public Class Hauptfenster
         OpenFileDialog1.Title = VL_2
         OpenFileDialog1.Filter = "Symbolgruppen|*.SGE"
         OpenFileDialog1.InitialDirectory = Symbolgruppenordner
+        'der Dialog dient auch den Bildern; ein behaltener Dateiname ginge dem Ordner vor
+        OpenFileDialog1.FileName = ""
         If OpenFileDialog1.ShowDialog(Me) = DialogResult.OK Then Symbolgruppe_öffnen(OpenFileDialog1.FileName)
     End Sub
 
@@ -160,13 +162,18 @@ Partial Public Class Hauptfenster
     Private Sub TS_Button_Import_Click(sender As Object, e As EventArgs) Handles TS_Button_Import.Click
         OpenFileDialog1.Title = Imp_2
         OpenFileDialog1.Filter = Imp_3
+        OpenFileDialog1.FileName = ""
         If OpenFileDialog1.ShowDialog(Me) <> DialogResult.OK Then Exit Sub
         Dim Name As String = Path.GetFileNameWithoutExtension(OpenFileDialog1.FileName)
         Dim Ziel As String = Backslash(Symbolgruppenordner, True) & Name
-        Dim SGE As String
-        Using Archiv As ZipArchive = ZipFile.OpenRead(OpenFileDialog1.FileName)
-            SGE = Archiv.Entries.Select(Function(x) x.FullName).FirstOrDefault(Function(x) x.EndsWith(".SGE", StringComparison.OrdinalIgnoreCase))
-        End Using
+        Dim SGE As String = Nothing
+        Try
+            Using Archiv As ZipArchive = ZipFile.OpenRead(OpenFileDialog1.FileName)
+                SGE = Archiv.Entries.Select(Function(x) x.FullName).FirstOrDefault(Function(x) x.EndsWith(".SGE", StringComparison.OrdinalIgnoreCase))
+            End Using
+        Catch ex As InvalidDataException
+            'keine Zip-Datei: gilt wie ein Archiv ohne Symbolgruppe
+        End Try
         If SGE Is Nothing Then
             MessageBox.Show(Me, Imp_4, TE_Programname, MessageBoxButtons.OK, MessageBoxIcon.Error)
         ElseIf Directory.Exists(Ziel) Then

@@ -20,6 +20,17 @@ Partial Public Class Hauptfenster
                         "und Symbolgruppen-Vorlagen.", TE_Programname, MessageBoxButtons.OK, MessageBoxIcon.Information)
     End Sub
 
+    ''' <summary>Öffnet die Hilfe der Sprache des Eintrags: Hilfe_DEU.pdf … Hilfe_CAT.pdf neben dem Programm.</summary>
+    Private Sub ToolStripHepItem_Click(sender As Object, e As EventArgs) Handles ToolStripHepItemDEU.Click, ToolStripHepItemENG.Click, ToolStripHepItemFRE.Click,
+        ToolStripHepItemITA.Click, ToolStripHepItemDUT.Click, ToolStripHepItemDAN.Click, ToolStripHepItemNOR.Click, ToolStripHepItemSPA.Click, ToolStripHepItemCAT.Click
+        Dim Datei As String = IO.Path.Combine(Application.StartupPath, "Hilfe_" & CType(sender, ToolStripItem).Name.Replace("ToolStripHepItem", "") & ".pdf")
+        If IO.File.Exists(Datei) Then
+            Process.Start(Datei)
+        Else
+            MessageBox.Show(Me, MB_Hilfe1, TE_Programname, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        End If
+    End Sub
+
     ''' <summary>Schaltet Expertenmodus und Tooltips; beides bleibt in der Einstellungsdatei.</summary>
     Private Sub TS_Button_Option_Click(sender As Object, e As EventArgs) Handles TS_Button_Option.Click
         Using Dialog As New Form With {.Text = "Optionen", .FormBorderStyle = FormBorderStyle.FixedDialog, .StartPosition = FormStartPosition.CenterParent,

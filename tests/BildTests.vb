@@ -10,7 +10,8 @@ Public Class BildTests
 
     ''' <summary>Durchsichtiges Bild Breite x Höhe, auf das Zeichnen malt, als PNG-Datei.</summary>
     Public Shared Function Testbild(ByVal Breite As Integer, ByVal Höhe As Integer, ByVal Zeichnen As Action(Of Graphics)) As String
-        Dim Datei As String = Path.Combine(Path.GetTempPath(), "sge_bild_" & Guid.NewGuid().ToString("N") & ".png")
+        'eigener Ordner: Monos Dateidialog macht Vorschaubilder aller Bilder im Ordner und hängt, wenn er währenddessen schließt
+        Dim Datei As String = Path.Combine(Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "sge_bild_" & Guid.NewGuid().ToString("N"))).FullName, "Bild.png")
         Using Bild As New Bitmap(Breite, Höhe), g As Graphics = Graphics.FromImage(Bild)
             Zeichnen(g)
             Bild.Save(Datei, Imaging.ImageFormat.Png)

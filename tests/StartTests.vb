@@ -20,11 +20,13 @@ End Class
 Public Class MenueTests
 
     <Fact>
-    Public Sub Optionen_bleiben_in_den_Einstellungen_und_Beenden_fragt_nach_ungesicherten_Daten()
+    Public Sub Info_Hilfe_Optionen_bleiben_in_den_Einstellungen_und_Beenden_fragt_nach_ungesicherten_Daten()
         Neues_Hauptprogramm()
         Dim form As Hauptfenster = Hauptfenster_starten()
         Try
             Assert.Contains(Mit_Dialogen(Sub() form.TS_Button_Info.PerformClick(), AddressOf OK), Function(t) t.Contains("Version " & Init.MyProgVer))
+            'neben dem Programm liegt keine Hilfe_ENG.pdf
+            Assert.Contains(Mit_Dialogen(Sub() form.ToolStripHepItemENG.PerformClick(), AddressOf OK), Function(t) t.Contains(MB_Hilfe1))
             Mit_Dialogen(Sub() form.TS_Button_Option.PerformClick(),
                          Sub(f)
                              f.Controls.OfType(Of CheckBox)().First(Function(c) c.Text = "Expertenmodus").Checked = True

@@ -87,11 +87,9 @@ Public Class SymbolgruppeTests
             Dim Archiv As String = Path.Combine(Ziel, Path.GetFileName(Gruppenordner) & ".zip")
             Assert.True(File.Exists(Archiv))
             'vorhandene Gruppe wird nicht überschrieben
-            form.OpenFileDialog1.FileName = Archiv
-            Assert.Contains(Mit_Dialogen(Sub() form.TS_Button_Import.PerformClick(), AddressOf OK), Function(t) t.Contains(Imp_6))
+            Assert.Contains(Mit_Dialogen(Sub() form.TS_Button_Import.PerformClick(), Datei_wählen(Archiv)), Function(t) t.Contains(Imp_6))
             Directory.Delete(Gruppenordner, True)
-            form.OpenFileDialog1.FileName = Archiv
-            Mit_Dialogen(Sub() form.TS_Button_Import.PerformClick(), AddressOf OK)
+            Mit_Dialogen(Sub() form.TS_Button_Import.PerformClick(), Datei_wählen(Archiv))
             Assert.Equal(SGE, Init.LetzteVorlage)
             Assert.Equal(2, Init.Symboltyp(2))
             Assert.NotNull(form.PBoxOriginal1.Image)
@@ -100,8 +98,12 @@ Public Class SymbolgruppeTests
             Using z = IO.Compression.ZipFile.Open(Leer, IO.Compression.ZipArchiveMode.Create)
                 z.CreateEntry("nichts.txt")
             End Using
-            form.OpenFileDialog1.FileName = Leer
-            Assert.Contains(Mit_Dialogen(Sub() form.TS_Button_Import.PerformClick(), AddressOf OK), Function(t) t.Contains(Imp_4))
+            Assert.Contains(Mit_Dialogen(Sub() form.TS_Button_Import.PerformClick(), Datei_wählen(Leer)), Function(t) t.Contains(Imp_4))
+            'eine Datei, die kein Archiv ist, ebenso; das Programm läuft weiter
+            Dim Falsch As String = Path.Combine(Ziel, "SGE_fake.zip")
+            File.WriteAllText(Falsch, "kein Archiv")
+            Assert.Contains(Mit_Dialogen(Sub() form.TS_Button_Import.PerformClick(), Datei_wählen(Falsch)), Function(t) t.Contains(Imp_4))
+            Assert.Equal(SGE, Init.LetzteVorlage)
         Finally
             form.Close()
         End Try

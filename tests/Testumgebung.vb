@@ -83,6 +83,19 @@ Module Testumgebung
         Next
     End Sub
 
+    ''' <summary>Antwort, die im Dateidialog Datei in das Feld des Dateinamens einträgt und jeden Dialog mit OK schließt.</summary>
+    Public Function Datei_wählen(ByVal Datei As String) As Action(Of Form)
+        Return Sub(f)
+                   Dim Feld As ComboBox = Steuerelemente(f).OfType(Of ComboBox)().SingleOrDefault(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown)
+                   If Feld IsNot Nothing Then Feld.Text = Datei
+                   OK(f)
+               End Sub
+    End Function
+
+    Private Function Steuerelemente(ByVal c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control)().Concat(c.Controls.Cast(Of Control)().SelectMany(Function(k) Steuerelemente(k)))
+    End Function
+
     Public Sub OK(ByVal f As Form)
         Klicken(f, DialogResult.OK)
     End Sub
@@ -97,7 +110,7 @@ Module Testumgebung
 
     ''' <summary>Klickt den Knopf des Dialogs mit diesem Ergebnis (bei OK den Standardknopf) oder setzt das Ergebnis.</summary>
     Private Sub Klicken(ByVal f As Form, ByVal Ergebnis As DialogResult)
-        Dim Knopf As Button = Knöpfe(f).FirstOrDefault(Function(b) b.DialogResult = Ergebnis OrElse (Ergebnis = DialogResult.OK AndAlso b Is f.AcceptButton))
+        Dim Knopf As Button = Steuerelemente(f).OfType(Of Button)().FirstOrDefault(Function(b) b.DialogResult = Ergebnis OrElse (Ergebnis = DialogResult.OK AndAlso b Is f.AcceptButton))
         If Knopf Is Nothing Then
             f.DialogResult = Ergebnis
         Else
@@ -105,9 +118,5 @@ Module Testumgebung
             GetType(Button).GetMethod("OnClick", BindingFlags.Instance Or BindingFlags.NonPublic).Invoke(Knopf, {EventArgs.Empty})
         End If
     End Sub
-
-    Private Function Knöpfe(ByVal c As Control) As IEnumerable(Of Button)
-        Return c.Controls.OfType(Of Button)().Concat(c.Controls.Cast(Of Control)().SelectMany(Function(k) Knöpfe(k)))
-    End Function
 
 End Module
