@@ -24,10 +24,13 @@ Partial Public Class Hauptfenster
     Private Sub ToolStripHepItem_Click(sender As Object, e As EventArgs) Handles ToolStripHepItemDEU.Click, ToolStripHepItemENG.Click, ToolStripHepItemFRE.Click,
         ToolStripHepItemITA.Click, ToolStripHepItemDUT.Click, ToolStripHepItemDAN.Click, ToolStripHepItemNOR.Click, ToolStripHepItemSPA.Click, ToolStripHepItemCAT.Click
         Dim Datei As String = IO.Path.Combine(Application.StartupPath, "Hilfe_" & CType(sender, ToolStripItem).Name.Replace("ToolStripHepItem", "") & ".pdf")
-        If IO.File.Exists(Datei) Then
-            Process.Start(Datei)
-        Else
+        If Not IO.File.Exists(Datei) Then
             MessageBox.Show(Me, MB_Hilfe1, TE_Programname, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
+        ElseIf Environment.OSVersion.Platform = PlatformID.Unix Then
+            'Mono öffnet Dokumente nicht selbst mit ihrem Programm
+            Process.Start("xdg-open", """" & Datei & """")
+        Else
+            Process.Start(Datei)
         End If
     End Sub
 
