@@ -217,14 +217,19 @@ Partial Public Class Hauptfenster
     ''' </summary>
     Private Function Panel_wechseln(ByVal Ziel As Panel, ByVal Frage As String) As Boolean
         If Not Ziel.Visible AndAlso ((PanelBzS.Visible And ChangeSymbol) Or (Panel_Template.Visible And ChangeTemplate)) Then
-            If MessageBox.Show(Me, MB_speichern1 & vbNewLine & MB_speichern2 & vbNewLine & MB_speichern3 & vbNewLine & vbNewLine & Frage,
-                               TE_Programname, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then Return False
+            If Not Änderungen_verwerfen(Frage) Then Return False
         End If
         For Each p As Panel In {PanelBzS, PanelSzT, PanelTabClear, Panel_Template}
             p.Visible = p Is Ziel
         Next
         Menuleiste_Refresh()
         Return True
+    End Function
+
+    ''' <summary>Fragt, ob ungespeicherte Änderungen verloren gehen dürfen (Frage: wohin gewechselt wird); Ja = True.</summary>
+    Private Function Änderungen_verwerfen(ByVal Frage As String) As Boolean
+        Return MessageBox.Show(Me, MB_speichern1 & vbNewLine & MB_speichern2 & vbNewLine & MB_speichern3 & vbNewLine & vbNewLine & Frage,
+                               TE_Programname, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes
     End Function
 
     Private Sub TS_Button_BzS_Click(sender As Object, e As EventArgs) Handles TS_Button_BzS.Click

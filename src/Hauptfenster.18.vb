@@ -12,8 +12,7 @@ Partial Public Class Hauptfenster
     Private Vorlagentabelle As String
 
     Private Sub CB_Usertabellen_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles CB_Usertabellen.SelectionChangeCommitted
-        If Panel_Template.Visible And ChangeTemplate AndAlso MessageBox.Show(Me, MB_speichern1 & vbNewLine & MB_speichern2 & vbNewLine & MB_speichern3 & vbNewLine & vbNewLine & MB_speichern7,
-                                                                             TE_Programname, MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.No Then
+        If Panel_Template.Visible And ChangeTemplate AndAlso Not Änderungen_verwerfen(MB_speichern7) Then
             CB_Usertabellen.SelectedIndex = Array.IndexOf(Symbolpfad, Vorlagentabelle) - 1
             Exit Sub
         End If
@@ -64,7 +63,8 @@ Partial Public Class Hauptfenster
         Dim Felder As Integer = CInt(Val(XMLRead(LetzteVorlage, "Einstellungen", "Spalten", "1")) * Val(XMLRead(LetzteVorlage, "Einstellungen", "Zeilen", "1")))
         For nr As Integer = 1 To Felder
             Dim Gruppe As String = "Symbolnummer" & nr.ToString
-            If XMLRead(LetzteVorlage, Gruppe, "File", "") = "" Then Continue For
+            Dim Datei As String = XMLRead(LetzteVorlage, Gruppe, "File", "")
+            If Datei = "" Then Continue For
             Dim Typ As Integer = CInt(XMLRead(LetzteVorlage, Gruppe, "Type", "0"))
             Dim Bereich As Integer = {0, 1, 2, 3, 4, 4, 6, 7, 1, -1, 10}(Typ)
             Dim Ziel As Integer = -1
@@ -75,7 +75,6 @@ Partial Public Class Hauptfenster
                 Ziel = Frei(Bereich).Dequeue()
             End If
             Bedarf(Bereich) += 1
-            Dim Datei As String = XMLRead(LetzteVorlage, Gruppe, "File", "")
             Dim Zeile As Integer = DGV_Übertrag.Rows.Add(nr.ToString, ImageListÜbertrag.Images(If(Ziel > -1, 0, 1)), XMLRead(LetzteVorlage, Gruppe, "Zeile", ""),
                                                          XMLRead(LetzteVorlage, Gruppe, "Spalte", ""), Typ.ToString, Datei, If(Ziel > -1, Ziel.ToString, ""))
             DGV_Übertrag.Rows(Zeile).Cells(7).Value = Zellbild(LetzterVorlagenpfad & Datei)
