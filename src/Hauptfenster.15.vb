@@ -73,8 +73,10 @@ Partial Public Class Hauptfenster
             MessageBox.Show(Me, TE_WDP_Dialog2 & WDPErforderlicheVersion & TE_WDP_Dialog3, TE_Programname, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             Exit Sub
         End If
+        If Not Vorlage_verwerfen() Then Exit Sub
         XMLWrite(Einstellungsdatei, "Einstellungen", "WDPordner", Ordner)
         WDP_Verzeichnis_einlesen(Ordner)
+        Tabelle_zeigen()
     End Sub
 
     ''' <summary>

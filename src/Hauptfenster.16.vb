@@ -197,6 +197,7 @@ Partial Public Class Hauptfenster
         TS_Button_Clear.Enabled = Tabelle
         TS_Button_Template.Enabled = Tabelle
         TS_Label_Warnung.Visible = wdpAktiv
+        ToolStrip1.PerformLayout()
         SondersymbolToolStripMenuItem.Visible = Expertenmodus
         AlleSymbolnummernLöschenToolStripMenuItem.Visible = Expertenmodus
         AlleKoordinatenLöschenToolStripMenuItem.Visible = Expertenmodus

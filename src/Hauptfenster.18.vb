@@ -12,14 +12,26 @@ Partial Public Class Hauptfenster
     Private Vorlagentabelle As String
 
     Private Sub CB_Usertabellen_SelectionChangeCommitted(sender As Object, e As EventArgs) Handles CB_Usertabellen.SelectionChangeCommitted
-        If Panel_Template.Visible And ChangeTemplate AndAlso Not Änderungen_verwerfen(MB_speichern7) Then
+        If Not Vorlage_verwerfen() Then
             CB_Usertabellen.SelectedIndex = Array.IndexOf(Symbolpfad, Vorlagentabelle) - 1
+            Infobereich()
             Exit Sub
         End If
+        Tabelle_zeigen()
+    End Sub
+
+    ''' <summary>Fragt vor dem Wechsel der Tabelle oder des Verzeichnisses, ob ungespeicherte Vorlagenänderungen verloren gehen dürfen; Ja (oder keine) = True.</summary>
+    Private Function Vorlage_verwerfen() As Boolean
+        Return Not (Panel_Template.Visible And ChangeTemplate) OrElse Änderungen_verwerfen(MB_speichern7)
+    End Function
+
+    ''' <summary>Zeigt die gewählte Tabelle im Infobereich und im gezeigten Arbeitsbereich.</summary>
+    Private Sub Tabelle_zeigen()
         Vorlagentabelle = Symbolpfad(CB_Usertabellen.SelectedIndex + 1)
         Infobereich()
         If PanelSzT.Visible Then Pruefe_Uebertrag()
         If PanelTabClear.Visible Then Freie_Symbole_ermitteln() : Check_Clear()
+        If Panel_Template.Visible And Anzahl_UT > 0 Then SymQuell_laden()
         If Panel_Template.Visible Then Template_laden()
     End Sub
 

@@ -2112,7 +2112,7 @@ Partial Class Hauptfenster
         Me.Panel_Abwahl.Controls.Add(Me.TBox_Abwahl)
         Me.Panel_Abwahl.Location = New System.Drawing.Point(6, 279)
         Me.Panel_Abwahl.Name = "Panel_Abwahl"
-        Me.Panel_Abwahl.Size = New System.Drawing.Size(260, 26)
+        Me.Panel_Abwahl.Size = New System.Drawing.Size(248, 26)
         Me.Panel_Abwahl.TabIndex = 10
         Me.Panel_Abwahl.Visible = False
         '

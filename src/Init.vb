@@ -172,6 +172,12 @@ Module Init
         Return "_" & Zeit.Replace(".", "_").Replace(":", "_").Replace(" ", "_").Replace("/", "_").Replace("-", "_")
     End Function
 
+    ''' <summary>Wert eines Zahlenfeldes mit dem eingetippten Text, auch wenn das Feld nicht verlassen wurde (Mono übernimmt ihn erst dann).</summary>
+    Public Function Eingabe(ByVal Feld As NumericUpDown) As Decimal
+        Feld.Value = Math.Max(Feld.Minimum, Math.Min(Feld.Maximum, CDec(Val(Feld.Text))))
+        Return Feld.Value
+    End Function
+
     Public Function TableBeschreibungRead(ByVal Datei As String) As String
         Return XMLRead(Datei, "Tabelle", "Beschreibung", "")
     End Function

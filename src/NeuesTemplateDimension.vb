@@ -12,10 +12,4 @@ Public Class NeuesTemplateDimension
         DialogResult = DialogResult.OK
     End Sub
 
-    ''' <summary>Wert des Feldes mit dem eingetippten Text, auch wenn das Feld nicht verlassen wurde.</summary>
-    Private Function Eingabe(ByVal Feld As NumericUpDown) As Integer
-        Feld.Value = Math.Max(Feld.Minimum, Math.Min(Feld.Maximum, CDec(Val(Feld.Text))))
-        Return CInt(Feld.Value)
-    End Function
-
 End Class

@@ -29,10 +29,10 @@ Public Class Text_im_Bild
                            ByRef Kursiv As Boolean, ByRef Unterstrichen As Boolean, ByRef Durchgestrichen As Boolean, ByRef Textfarbe As Color,
                            ByRef Winkel As Single, ByRef X As Single, ByRef Y As Single)
         If Schreiben Then
-            Inhalt = TextBox_Text.Text : Fontname = ComboBox_Schrift.Text : Größe = NumericUpDown_Größe.Value
+            Inhalt = TextBox_Text.Text : Fontname = ComboBox_Schrift.Text : Größe = Eingabe(NumericUpDown_Größe)
             Fett = CheckBox_Fett.Checked : Kursiv = CheckBox_Kursiv.Checked
             Unterstrichen = CheckBox_Unterstrichen.Checked : Durchgestrichen = CheckBox_Durchgestrichen.Checked
-            Textfarbe = Farbe : Winkel = NumericUpDown_Winkel.Value : X = NumericUpDown_X.Value : Y = NumericUpDown_Y.Value
+            Textfarbe = Farbe : Winkel = Eingabe(NumericUpDown_Winkel) : X = Eingabe(NumericUpDown_X) : Y = Eingabe(NumericUpDown_Y)
         Else
             TextBox_Text.Text = Inhalt : ComboBox_Schrift.Text = Fontname : NumericUpDown_Größe.Value = CDec(Math.Max(12, Math.Min(50, Größe)))
             CheckBox_Fett.Checked = Fett : CheckBox_Kursiv.Checked = Kursiv

@@ -80,7 +80,7 @@ Public Class BildTests
     End Sub
 
     <Fact>
-    Public Sub Text_1_ohne_Bild_darunter_zaehlt_als_Inhalt_und_wird_gespeichert()
+    Public Sub Text_1_an_getippter_Position_ohne_Bild_darunter_zaehlt_als_Inhalt_und_wird_gespeichert()
         Neues_Hauptprogramm()
         Dim form As Hauptfenster = Hauptfenster_starten()
         Try
@@ -93,8 +93,9 @@ Public Class BildTests
                     Dim d As Text_im_Bild = CType(f, Text_im_Bild)
                     d.TextBox_Text.Text = "XX"
                     d.NumericUpDown_Größe.Value = 16
-                    d.NumericUpDown_X.Value = 2
-                    d.NumericUpDown_Y.Value = 30
+                    'getippt, ohne das Feld zu verlassen
+                    d.NumericUpDown_X.Text = "2"
+                    d.NumericUpDown_Y.Text = "30"
                     d.CheckBox_Fett.Checked = True
                     d.ComboBox_Schrift.Text = FontFamily.GenericSansSerif.Name
                     d.Button_OK.PerformClick()

@@ -71,6 +71,9 @@ Public Class UeberwachungTests
             Prozess.WaitForExit()
             Warten(Function() form.TS_Button_Clear.Enabled)
             Assert.False(form.TS_Label_Warnung.Visible)
+            'Beenden steht wieder nach Hilfe auf der Leiste
+            Assert.Equal(ToolStripItemPlacement.Main, form.TS_Button_Exit.Placement)
+            Assert.True(form.TS_Button_Exit.Bounds.Left >= form.TS_SplitButton_Help.Bounds.Right, form.TS_Button_Exit.Bounds.ToString)
             Assert.Contains(form.DGV_freieSymbole.Rows.Cast(Of DataGridViewRow)(), Function(r) CStr(r.Cells(0).Value) = "0490")
         Finally
             If Prozess IsNot Nothing AndAlso Not Prozess.HasExited Then Prozess.Kill()

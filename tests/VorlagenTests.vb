@@ -69,16 +69,48 @@ Public Class VorlagenTests
             Assert.Equal("Tabelle1", form.CB_Usertabellen.Text)
             Assert.Equal({"Signale", "Depot"}, Gruppen(form))
 
-            'ungespeicherte Änderung, dann eine andere Tabelle wählen: "Nein" behält Tabelle und Änderung
+            'ungespeicherte Änderung, dann noch eine neue Tabelle: "Nein" behält Tabelle, Infobereich und Änderung
             form.ButtonNeuGruppe.PerformClick()
-            form.CB_Usertabellen.SelectedIndex = 0
-            Dim Texte As List(Of String) = Mit_Dialogen(Sub() GetType(ComboBox).GetMethod("OnSelectionChangeCommitted", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(form.CB_Usertabellen, {EventArgs.Empty}), AddressOf Nein)
+            Dim Texte As List(Of String) = Mit_Dialogen(Sub() form.Button_Tabelle_erstellen.PerformClick(), AddressOf Nein)
             Assert.Contains(Texte, Function(t) t.Contains(MB_speichern7))
             Assert.Equal("Tabelle1", form.CB_Usertabellen.Text)
+            Assert.StartsWith("Name: Tabelle1", form.Label15.Text)
             Assert.Equal({"Signale", "Depot", "Neu"}, Gruppen(form))
         Finally
             form.Close()
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub Verzeichniswahl_fragt_bei_Vorlagenaenderungen_und_zeigt_dann_die_Tabelle_des_neuen_Verzeichnisses()
+        'im anderen Verzeichnis hat "Meine Symbole" eine andere Vorlage
+        Dim Neu As String = Neues_Hauptprogramm()
+        Dim Neue_Vorlage As String = Path.Combine(Neu, "Symbole", "Meine Symbole", "SG_Template.XML")
+        File.WriteAllText(Neue_Vorlage, File.ReadAllText(Neue_Vorlage).Replace("Bahnhof", "Depot"))
+        Dim Tabelle As String = Nothing
+        Dim form As Hauptfenster = TabelleTests.Mit_Tabelle_starten(Tabelle)
+        Dim Alt As String = form.Label_WDPVerz.Text
+        Dim Antwort = Function(Frage As Action(Of Form)) Sub(f As Form) If f.Text = TE_Programname Then Frage(f) Else OK(f)
+        Try
+            form.TS_Button_Template.PerformClick()
+            form.ButtonNeuGruppe.PerformClick()
+            form.FolderBrowserDialog1.SelectedPath = Neu
+            '"Nein": Verzeichnis und Editor bleiben, wie sie waren
+            Assert.Contains(Mit_Dialogen(Sub() form.Button_Verzeichnis.PerformClick(), Antwort(AddressOf Nein)), Function(t) t.Contains(MB_speichern7))
+            Assert.Equal(Alt, form.Label_WDPVerz.Text)
+            Assert.Equal({"Signale", "Bahnhof", "Neu"}, Gruppen(form))
+            '"Ja": der Editor zeigt die Tabelle des neuen Verzeichnisses, Speichern schreibt deren Vorlage
+            Mit_Dialogen(Sub() form.Button_Verzeichnis.PerformClick(), Antwort(AddressOf Ja))
+            Assert.Equal(Neu, form.Label_WDPVerz.Text)
+            Assert.Equal({"Signale", "Depot"}, Gruppen(form))
+            form.ButtonNeuGruppe.PerformClick()
+            Mit_Dialogen(Sub() form.Button_Save.PerformClick(), AddressOf OK)
+        Finally
+            form.Close()
+        End Try
+        Assert.Contains("Name=""Depot""", File.ReadAllText(Neue_Vorlage))
+        Assert.Contains("Name=""Neu""", File.ReadAllText(Neue_Vorlage))
+        Assert.DoesNotContain("Name=""Neu""", File.ReadAllText(Path.Combine(Tabelle, "SG_Template.XML")))
     End Sub
 
     <Fact>
