@@ -58,6 +58,7 @@ Partial Public Class Hauptfenster
         Next
         If Anzahl_UT > 0 Then CB_Usertabellen.SelectedIndex = 0
         Infobereich()
+        Menuleiste_Refresh()
     End Sub
 
     Private Function WDP_Verzeichnis_gültig(ByVal Ordner As String) As Boolean

@@ -10,6 +10,7 @@ Public Class VerzeichnisTests
             Assert.Equal(New String() {"Meine Symbole"}, form.CB_Usertabellen.Items.Cast(Of String)().ToArray())
             Assert.Equal("Symboltabelle: Meine Symbole", form.ToolStripStatusLabel1.Text)
             Assert.True(form.Button_Tabelle_erstellen.Enabled)
+            Assert.True(form.TS_Button_Template.Enabled)
         Finally
             form.Close()
         End Try
