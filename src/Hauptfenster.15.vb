@@ -38,7 +38,6 @@ Partial Public Class Hauptfenster
         SymboleNeu()
         WDP_Verzeichnis_einlesen(XMLRead(Einstellungsdatei, "Einstellungen", "WDPordner", ""))
         Refresh_LastFiles()
-        Menuleiste_Refresh()
         Timer1.Enabled = True
     End Sub
 

@@ -5,11 +5,8 @@ Partial Public Class Hauptfenster
     Private Sub TS_Button_Template_Click(sender As Object, e As EventArgs) Handles TS_Button_Template.Click
         If Not Panel_wechseln(Panel_Template, MB_speichern5) Then Exit Sub
         Cursor = Cursors.WaitCursor
-        SymQuell_laden()
-        Infobereich()
         AllIconsForFlex()
-        Template_laden()
-        Vorlagentabelle = Symbolpfad(CB_Usertabellen.SelectedIndex + 1)
+        Tabelle_zeigen()
         Cursor = Cursors.Default
     End Sub
 
