@@ -235,6 +235,22 @@ Partial Public Class Hauptfenster
         g_12.Dispose()
         g_12n.Dispose()
         g_12_2_.Dispose()
+        Buffer.Dispose()
+        Buffer_.Dispose()
+        Buffer_24.Dispose()
+        Buffer__24.Dispose()
+        Buffer_20.Dispose()
+        Buffer__20.Dispose()
+        Buffer_16.Dispose()
+        Buffer__16.Dispose()
+        Buffer_12.Dispose()
+        Buffer__12.Dispose()
+        sf.Dispose()
+        sf24.Dispose()
+        sf20.Dispose()
+        sf16.Dispose()
+        sf12.Dispose()
+        brush.Dispose()
 
     End Sub
 

@@ -277,7 +277,7 @@ Partial Public Class Hauptfenster
     Public Sub CreateXMLElement(ByRef Document As XmlDocument, ByRef Node As XmlElement, ByVal ElementName As String, ByVal Value As String)
         Dim Child As XmlElement
         Child = Document.CreateElement(ElementName)
-        Child.Value = Value
+        Child.InnerText = Value
         Node.AppendChild(Child)
     End Sub
 
@@ -421,6 +421,8 @@ Partial Public Class Hauptfenster
                     userGraphics_1.DrawImage(SymQuellBmp, destRectRand, srcRect_1, GraphicsUnit.Pixel)
                     userGraphics_2.DrawImage(SymQuellBmp, destRectRand2, srcRect2_1, GraphicsUnit.Pixel)
             End Select
+            userGraphics_1.Dispose()
+            userGraphics_2.Dispose()
 
             ' Row i of DGV_Template and index i of ImageListTemplate match only because both were
             ' cleared at the start and each pass adds exactly one entry.

@@ -46,18 +46,6 @@ Partial Public Class Hauptfenster
         PBox20.Image.Dispose()
         PBox24.Image.Dispose()
         PBox28.Image.Dispose()
-        ' The old sheets are deleted before the loop runs. If any row throws later (missing
-        ' template, empty cell, bad index), the old files are gone and no new ones are written.
-        File.Delete(Sym12Bild_Datei(CB_Usertabellen.SelectedIndex + 1))
-        ProgBar()
-        File.Delete(Sym16Bild_Datei(CB_Usertabellen.SelectedIndex + 1))
-        ProgBar()
-        File.Delete(Sym20Bild_Datei(CB_Usertabellen.SelectedIndex + 1))
-        ProgBar()
-        File.Delete(Sym24Bild_Datei(CB_Usertabellen.SelectedIndex + 1))
-        ProgBar()
-        File.Delete(Sym28Bild_Datei(CB_Usertabellen.SelectedIndex + 1))
-        ProgBar()
         Dim nBild = New Bitmap(150, 570)
         ' Template layout: sizes 12, 16, 20, 24, 28 sit in columns starting at x 0, 30, 60, 90,
         ' 120. Each variant has its own row. A 30-pixel stride leaves room for the 28-pixel tile.
@@ -107,6 +95,8 @@ Partial Public Class Hauptfenster
             ' with a separator. An empty cell (Nothing) throws on ToString.
             Dim NchBild As String = LetzterVorlagenpfad & DGV_Übertrag.Rows(z).Cells(5).Value.ToString          'Dateiabfrage mit Pfad
             Dim colBild As Integer = DGV_Übertrag.Rows(z).Cells(4).Value        'Zielfarbe Bild
+            ' The image of the previous row is released first, so its file is not kept locked.
+            If z > 0 Then PBoxSymbol.Image.Dispose()
             PBoxSymbol.Image = Image.FromFile(NchBild)              'Pixelbild laden
             ' The cell pitch is the size plus one for the grid line, and the +1 skips the line.
             ' Example: xMatrix 2 on the 16 sheet gives x = 2 * 17 + 1 = 35.
@@ -284,6 +274,18 @@ Partial Public Class Hauptfenster
                 g28.DrawImage(B_Lee, dest28_Getriebe_Q, 0, 0, 28, 28, GraphicsUnit.Pixel)
             End If
         Next
+        ' The old sheets are deleted only after every row is drawn. If a row throws (missing
+        ' template, empty cell, bad index), the old files stay as they were.
+        File.Delete(Sym12Bild_Datei(CB_Usertabellen.SelectedIndex + 1))
+        ProgBar()
+        File.Delete(Sym16Bild_Datei(CB_Usertabellen.SelectedIndex + 1))
+        ProgBar()
+        File.Delete(Sym20Bild_Datei(CB_Usertabellen.SelectedIndex + 1))
+        ProgBar()
+        File.Delete(Sym24Bild_Datei(CB_Usertabellen.SelectedIndex + 1))
+        ProgBar()
+        File.Delete(Sym28Bild_Datei(CB_Usertabellen.SelectedIndex + 1))
+        ProgBar()
         ' Saving goes to the _PNG names, not to the deleted file names.
         bTarget12.Save(Sym12Bild_Datei_PNG(CB_Usertabellen.SelectedIndex + 1), Imaging.ImageFormat.Png)       'pixelbild als PNG speichern
         bTarget16.Save(Sym16Bild_Datei_PNG(CB_Usertabellen.SelectedIndex + 1), Imaging.ImageFormat.Png)       'pixelbild als PNG speichern
@@ -304,5 +306,12 @@ Partial Public Class Hauptfenster
         g24.Dispose()
         g28.Dispose()
         g_Lee.Dispose()
+        bTarget12.Dispose()
+        bTarget16.Dispose()
+        bTarget20.Dispose()
+        bTarget24.Dispose()
+        bTarget28.Dispose()
+        B_Lee.Dispose()
+        nBild.Dispose()
     End Sub
 End Class

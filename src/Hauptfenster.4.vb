@@ -235,11 +235,14 @@ Partial Public Class Hauptfenster
                     ' Types 2 to 7 show their first state in gray in the top row, while types 0,
                     ' 1, 8 and the listed special symbols show it in colour.
                     If Symboltyp(Zn * 8 + Sp + 1) > 1 And Symboltyp(Zn * 8 + Sp + 1) < 8 Then  'alles andere dunkel gegeichnet 
-                        g.DrawImage(GrayScale(PBoxMA1_12.Image), MA212, New Rectangle((Sp) * 12, (Zn) * 12, 12, 12), GraphicsUnit.Pixel)
-                        g.DrawImage(GrayScale(PBoxMA1_16.Image), MA216, New Rectangle((Sp) * 16, (Zn) * 16, 16, 16), GraphicsUnit.Pixel)
-                        g.DrawImage(GrayScale(PBoxMA1_20.Image), MA220, New Rectangle((Sp) * 20, (Zn) * 20, 20, 20), GraphicsUnit.Pixel)
-                        g.DrawImage(GrayScale(PBoxMA1_24.Image), MA224, New Rectangle((Sp) * 24, (Zn) * 24, 24, 24), GraphicsUnit.Pixel)
-                        g.DrawImage(GrayScale(PBoxMA1_28.Image), MA228, New Rectangle((Sp) * 28, (Zn) * 28, 28, 28), GraphicsUnit.Pixel)
+                        Using Grau12 As Image = GrayScale(PBoxMA1_12.Image), Grau16 As Image = GrayScale(PBoxMA1_16.Image), Grau20 As Image = GrayScale(PBoxMA1_20.Image),
+                              Grau24 As Image = GrayScale(PBoxMA1_24.Image), Grau28 As Image = GrayScale(PBoxMA1_28.Image)
+                            g.DrawImage(Grau12, MA212, New Rectangle((Sp) * 12, (Zn) * 12, 12, 12), GraphicsUnit.Pixel)
+                            g.DrawImage(Grau16, MA216, New Rectangle((Sp) * 16, (Zn) * 16, 16, 16), GraphicsUnit.Pixel)
+                            g.DrawImage(Grau20, MA220, New Rectangle((Sp) * 20, (Zn) * 20, 20, 20), GraphicsUnit.Pixel)
+                            g.DrawImage(Grau24, MA224, New Rectangle((Sp) * 24, (Zn) * 24, 24, 24), GraphicsUnit.Pixel)
+                            g.DrawImage(Grau28, MA228, New Rectangle((Sp) * 28, (Zn) * 28, 28, 28), GraphicsUnit.Pixel)
+                        End Using
                     End If
                     If Symboltyp(Zn * 8 + Sp + 1) = 1 Then 'Überschreibt das Bild mit der Ziffer, falls es sich um ein RMmFS handelt (Type 1)
                         g.DrawImage(PBoxMA2_12.Image, MA212Zah, New Rectangle((Sp) * 12, (Zn) * 12, 12, 12), GraphicsUnit.Pixel)
@@ -381,6 +384,7 @@ Partial Public Class Hauptfenster
                 txt = ""
             Next
         Next
+        original_b.Dispose()
 
         'hier noch die Inhalte für das Gesamtsymbol
         XMLWrite(XMLDateiname, "SymboltextMA1", "Text1", Text1) 'Einträge Ersetzen 

@@ -23,8 +23,8 @@ Partial Public Class Hauptfenster
         Cursor = Cursors.WaitCursor
         SymboleNeu()
         ' This removes the whole folder that holds LetzteVorlage, not just the file, and sends it
-        ' to the recycle bin. If the user cancels the shell dialog, an exception is thrown.
-        My.Computer.FileSystem.DeleteDirectory(Ordner, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin, FileIO.UICancelOption.ThrowException)
+        ' to the recycle bin. If the user cancels the shell dialog, the folder stays.
+        My.Computer.FileSystem.DeleteDirectory(Ordner, FileIO.UIOption.OnlyErrorDialogs, FileIO.RecycleOption.SendToRecycleBin, FileIO.UICancelOption.DoNothing)
         Refresh_LastFiles()
         Cursor = Cursors.Default
     End Sub
@@ -243,33 +243,37 @@ Partial Public Class Hauptfenster
             Enabled = False
             ProgressBar2.Maximum = 10 : ProgressBar2.Value = 0 : ProgBar2()
 
-            ' One timestamp names both the backup and the log file so the two can be matched.
-            ' Datumcode1 keeps the readable form for the log entry.
-            Dim Datumcode1 As String = DateTime.Now.ToString
-            ' Dots, colons, spaces, slashes and hyphens in the culture-dependent date text become
-            ' underscores, so the text works in a file name.
-            Dim Datumcode2 As String = "_" + Datumcode1.Replace(".", "_").Replace(":", "_").Replace(" ", "_").Replace("/", "_").Replace("-", "_")
+            ' If a step throws, the form is enabled again before the error is shown.
+            Try
+                ' One timestamp names both the backup and the log file so the two can be matched.
+                ' Datumcode1 keeps the readable form for the log entry.
+                Dim Datumcode1 As String = DateTime.Now.ToString
+                ' Dots, colons, spaces, slashes and hyphens in the culture-dependent date text become
+                ' underscores, so the text works in a file name.
+                Dim Datumcode2 As String = "_" + Datumcode1.Replace(".", "_").Replace(":", "_").Replace(" ", "_").Replace("/", "_").Replace("-", "_")
 
-            'Backup Tabelle
-            BackupTabelle(Datumcode2)
-            ProgBar2()
+                'Backup Tabelle
+                BackupTabelle(Datumcode2)
+                ProgBar2()
 
-            'Symbole löschen
-            Symbole_löschen()
-            ProgBar2()
+                'Symbole löschen
+                Symbole_löschen()
+                ProgBar2()
 
-            'Löschverlauf schreiben
-            Lösch_Verlauf_schreiben(Datumcode1, Datumcode2)
-            ProgBar2()
+                'Löschverlauf schreiben
+                Lösch_Verlauf_schreiben(Datumcode1, Datumcode2)
+                ProgBar2()
 
-            ' This runs only after the log because Lösch_Verlauf_schreiben takes the removed
-            ' symbols from the checked grid rows.
-            Freie_Symbole_ermitteln()
-            Check_Clear()
-            ProgBar2()
-            Enabled = True
-            ProgressBar2.Visible = False
-            Cursor = Cursors.Default
+                ' This runs only after the log because Lösch_Verlauf_schreiben takes the removed
+                ' symbols from the checked grid rows.
+                Freie_Symbole_ermitteln()
+                Check_Clear()
+                ProgBar2()
+            Finally
+                Enabled = True
+                ProgressBar2.Visible = False
+                Cursor = Cursors.Default
+            End Try
 
         Else
             MessageBox.Show(Me, MB_Clear6, TE_Programname + " " + MyProgVer.ToString, MessageBoxButtons.OK, MessageBoxIcon.Exclamation)

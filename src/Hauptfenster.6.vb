@@ -4,8 +4,9 @@ Partial Public Class Hauptfenster
 #Region "Löschfunktionen"
     ''' <summary>
     ''' Clears the checked symbols of the selected user table. It copies the five sheets into
-    ''' memory, deletes their files, overdraws each symbol's tiles with the vacant templates, writes
-    ''' the localized texts through Init, saves the sheets as PNG and points Init at the new files.
+    ''' memory, overdraws each symbol's tiles with the vacant templates, writes the localized texts
+    ''' through Init, deletes the old sheet files, saves the sheets as PNG and points Init at the
+    ''' new files.
     ''' </summary>
     Private Sub Symbole_löschen()
         Dim Bild As Bitmap
@@ -58,15 +59,6 @@ Partial Public Class Hauptfenster
         PBox20.Image.Dispose()
         PBox24.Image.Dispose()
         PBox28.Image.Dispose()
-
-        ' From here until the Save calls near the end, the five sheets exist only in memory, in
-        ' Bitmap12 to Bitmap28. If an exception is thrown in between, the selected table is left
-        ' with no sheet files on disk.
-        System.IO.File.Delete(Init.Sym12Bild_Datei(CB_Usertabellen.SelectedIndex + 1))
-        System.IO.File.Delete(Init.Sym16Bild_Datei(CB_Usertabellen.SelectedIndex + 1))
-        System.IO.File.Delete(Init.Sym20Bild_Datei(CB_Usertabellen.SelectedIndex + 1))
-        System.IO.File.Delete(Init.Sym24Bild_Datei(CB_Usertabellen.SelectedIndex + 1))
-        System.IO.File.Delete(Init.Sym28Bild_Datei(CB_Usertabellen.SelectedIndex + 1))
 
         ProgBar2()
 
@@ -1476,9 +1468,15 @@ Partial Public Class Hauptfenster
             Next
         End If
         ProgBar2()
+        ' The old sheet files are deleted only after both passes have drawn. If an exception is
+        ' thrown before, the selected table keeps its sheets on disk.
+        System.IO.File.Delete(Init.Sym12Bild_Datei(CB_Usertabellen.SelectedIndex + 1))
+        System.IO.File.Delete(Init.Sym16Bild_Datei(CB_Usertabellen.SelectedIndex + 1))
+        System.IO.File.Delete(Init.Sym20Bild_Datei(CB_Usertabellen.SelectedIndex + 1))
+        System.IO.File.Delete(Init.Sym24Bild_Datei(CB_Usertabellen.SelectedIndex + 1))
+        System.IO.File.Delete(Init.Sym28Bild_Datei(CB_Usertabellen.SelectedIndex + 1))
         ' The sheets are always written in PNG format to the _PNG paths, whatever format the
-        ' loaded files had. The old paths were deleted at the top, so this is the only copy on
-        ' disk.
+        ' loaded files had.
         Bitmap12.Save(Init.Sym12Bild_Datei_PNG(CB_Usertabellen.SelectedIndex + 1), Imaging.ImageFormat.Png)
         Bitmap16.Save(Init.Sym16Bild_Datei_PNG(CB_Usertabellen.SelectedIndex + 1), Imaging.ImageFormat.Png)
         Bitmap20.Save(Init.Sym20Bild_Datei_PNG(CB_Usertabellen.SelectedIndex + 1), Imaging.ImageFormat.Png)
@@ -1499,6 +1497,12 @@ Partial Public Class Hauptfenster
         gr20.Dispose()
         gr24.Dispose()
         gr28.Dispose()
+        Bitmap12.Dispose()
+        Bitmap16.Dispose()
+        Bitmap20.Dispose()
+        Bitmap24.Dispose()
+        Bitmap28.Dispose()
+        Bild.Dispose()
 
         ' This runs last, after all texts and sheets are written, with the same Sprache$ value.
         Init.ClearNothingFolder(Sprache$)

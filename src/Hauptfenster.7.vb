@@ -325,6 +325,22 @@ Partial Public Class Hauptfenster
         gr281a7.Dispose()
         gr281a8.Dispose()
         grtr5.Dispose()
+        temp1.Dispose()
+        bitmap28.Dispose()
+        temp2.Dispose()
+        bitmap24.Dispose()
+        temp3.Dispose()
+        bitmap20.Dispose()
+        temp4.Dispose()
+        bitmap16.Dispose()
+        temp5.Dispose()
+        bitmap12.Dispose()
+        myGraphicsFont1.Dispose()
+        myGraphicsFont1b.Dispose()
+        myGraphicsFont1c.Dispose()
+        myGraphicsFont1d.Dispose()
+        myGraphicsFont1e.Dispose()
+        SolidBrush1.Dispose()
 
     End Sub
 

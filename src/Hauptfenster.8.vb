@@ -190,7 +190,7 @@ Partial Public Class Hauptfenster
         drawingSurface_TransparentD.DrawImage(WorkingBitmap_ImageD, New Rectangle(0, 0, PBoxMA2_12.Width, PBoxMA2_12.Height), New Rectangle(0, 0, PBoxMA2_12.Width, PBoxMA2_12.Height), GraphicsUnit.Pixel)
 
         ' The result bitmaps now belong to the picture boxes and are not disposed here. Only the
-        ' Graphics objects below are released.
+        ' Graphics objects, scratch bitmaps, fonts and brush below are released.
         PBoxMA2_28.Image = WorkingBitmap_Transparent
         PBoxMA2_24.Image = WorkingBitmap_TransparentA
         PBoxMA2_20.Image = WorkingBitmap_TransparentB
@@ -212,5 +212,21 @@ Partial Public Class Hauptfenster
         drawingSurfaceWorkingD.Dispose()
         drawingSurface_ImageD.Dispose()
         drawingSurface_TransparentD.Dispose()
+        WorkingBitmap.Dispose()
+        WorkingBitmap_Image.Dispose()
+        WorkingBitmapA.Dispose()
+        WorkingBitmap_ImageA.Dispose()
+        WorkingBitmapB.Dispose()
+        WorkingBitmap_ImageB.Dispose()
+        WorkingBitmapC.Dispose()
+        WorkingBitmap_ImageC.Dispose()
+        WorkingBitmapD.Dispose()
+        WorkingBitmap_ImageD.Dispose()
+        Font.Dispose()
+        Font08.Dispose()
+        Font12.Dispose()
+        Font16.Dispose()
+        Font20.Dispose()
+        Brush.Dispose()
     End Sub
 End Class

@@ -254,8 +254,8 @@ Partial Public Class Hauptfenster
         PBoxMA3_16.Image = bit4TMPL
         PBoxMA3_12.Image = bit5TMPL
 
-        ' Each Graphics is released once its bitmap is finished. The bitmaps themselves stay
-        ' usable after this.
+        ' Each Graphics is released once its bitmap is finished. The bitmaps shown in the previews
+        ' stay usable after this; only the scratch bitmaps, fonts and brush are released.
         grfxTMPM2.Dispose()
         grfxTMPM.Dispose()
         grfxTMPL.Dispose()
@@ -275,6 +275,22 @@ Partial Public Class Hauptfenster
         grfx5TMPM2.Dispose()
         grfx5TMPM.Dispose()
         grfx5TMPL.Dispose()
+        bitTMPM2.Dispose()
+        bitTMPM.Dispose()
+        bit2TMPM2.Dispose()
+        bit2TMPM.Dispose()
+        bit3TMPM2.Dispose()
+        bit3TMPM.Dispose()
+        bit4TMPM2.Dispose()
+        bit4TMPM.Dispose()
+        bit5TMPM2.Dispose()
+        bit5TMPM.Dispose()
+        SchriftartTempM.Dispose()
+        SchriftartTempL.Dispose()
+        SchriftartTempUL.Dispose()
+        SchriftartTempUUL.Dispose()
+        SchriftartTempUUUL.Dispose()
+        SMBTextfarbeTMP.Dispose()
     End Sub
 #End Region
 

@@ -25,9 +25,8 @@ Public Class Historie
     End Sub
 
     ''' <summary>
-    ''' index counts Group elements across all three file kinds and is never reset between loops, so
-    ''' Rows(index) is the row just added. This holds only while every Group element carries an
-    ''' attribute, because index advances even when no row is added.
+    ''' index counts the Group elements with an attribute across all three file kinds and is never
+    ''' reset between loops, so Rows(index) is the row just added.
     ''' </summary>
     Private Sub Lade_Verlauf_Symbolgruppe()
 
@@ -56,12 +55,12 @@ Public Class Historie
                     Select Case .NodeType
                         Case XmlNodeType.Element
                             If .Name = "Group" Then
-                                index += 1
                                 ' Reset for each group so the tooltip list of one group does not
                                 ' continue into the next.
                                 symids = ""
                                 xmlstext = ""
                                 If .AttributeCount > 0 Then
+                                    index += 1
                                     ' Only the first attribute is read; its value is the symbol
                                     ' table path.
                                     .MoveToNextAttribute()
@@ -169,6 +168,8 @@ Public Class Historie
 
             Dim objXmlReader_Profile As XmlTextReader = New XmlTextReader(xmlcontent)
             objXmlReader_Profile.XmlResolver = Nothing
+            ' Rows before this file's first Group, so a file without one leaves the others alone.
+            Dim Zeilen As Integer = DGV_Verlauf.RowCount
 
             With objXmlReader_Profile
 
@@ -176,8 +177,8 @@ Public Class Historie
                     Select Case .NodeType
                         Case XmlNodeType.Element
                             If .Name = "Group" Then
-                                index += 1
                                 If .AttributeCount > 0 Then
+                                    index += 1
                                     .MoveToNextAttribute()
                                     ' The first cell stays empty until the whole file has been
                                     ' read; it is filled in after the loop.
@@ -240,8 +241,10 @@ Public Class Historie
                 Loop
                 .Close()
                 ' The per-file summary goes to the row of the last Group read from this file.
-                DGV_Verlauf.Rows(index).Cells(0).Value = symids
-                DGV_Verlauf.Rows(index).Cells(0).ToolTipText = "gelöschte Symbole/Freimeldung:" + vbNewLine + xmlstext
+                If DGV_Verlauf.RowCount > Zeilen Then
+                    DGV_Verlauf.Rows(index).Cells(0).Value = symids
+                    DGV_Verlauf.Rows(index).Cells(0).ToolTipText = "gelöschte Symbole/Freimeldung:" + vbNewLine + xmlstext
+                End If
                 ' Cleared per file because the summary covers a single file.
                 symids = ""
                 xmlstext = ""
@@ -254,6 +257,7 @@ Public Class Historie
 
             Dim objXmlTextReader As XmlTextReader = New XmlTextReader(xmlcontent)
             objXmlTextReader.XmlResolver = Nothing
+            Dim Zeilen As Integer = DGV_Verlauf.RowCount
             ' Declared inside the loop so each .VST file starts with an empty action and source.
             Dim HistAktion As String = ""
             Dim HistInhalt As String = ""
@@ -266,8 +270,8 @@ Public Class Historie
                     Select Case .NodeType
                         Case XmlNodeType.Element
                             If .Name = "Group" Then
-                                index += 1
                                 If .AttributeCount > 0 Then
+                                    index += 1
                                     .MoveToNextAttribute()
                                     DGV_Verlauf.Rows.Add({""})
 
@@ -332,8 +336,10 @@ Public Class Historie
                     End Select
                 Loop
                 .Close()
-                DGV_Verlauf.Rows(index).Cells(0).Value = HistAktion
-                DGV_Verlauf.Rows(index).Cells(0).ToolTipText = HistInhalt
+                If DGV_Verlauf.RowCount > Zeilen Then
+                    DGV_Verlauf.Rows(index).Cells(0).Value = HistAktion
+                    DGV_Verlauf.Rows(index).Cells(0).ToolTipText = HistInhalt
+                End If
             End With
         Next
 
@@ -354,6 +360,7 @@ Public Class Historie
         Next
 
         Lade_Verlauf_Symbolgruppe()
+        DGV_Verlauf.Sort(DGV_Verlauf.Columns(1), System.ComponentModel.ListSortDirection.Ascending)
         If DGV_Verlauf.RowCount > 0 Then DGV_Verlauf.Rows(0).Selected = True
         Clear_zählen()
 

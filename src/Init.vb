@@ -329,7 +329,7 @@ Module Init
         Dim g As XmlElement = XMLGruppe(doc, Gruppe)
         If g IsNot Nothing Then
             doc.DocumentElement.RemoveChild(g)
-            'eine Datei ohne Gruppe wird gelöscht: die Historie liest aus jeder Verlaufsdatei mindestens einen Eintrag
+            'eine Datei ohne Gruppe wird gelöscht
             If doc.DocumentElement.SelectNodes("Group").Count = 0 Then File.Delete(Datei) Else doc.Save(Datei)
         End If
     End Sub

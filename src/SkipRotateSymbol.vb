@@ -57,7 +57,7 @@ Module SkipRotateSymbol
         ' 0, 90, 180, 270 ohne Skip
         SkipRotateSymbolnummer(44).Variante = {44, 46, 45, 47, 45, 46, 44, 47, 44, 47, 45, 46}
         SkipRotateSymbolnummer(45).Variante = {45, 47, 44, 46, 44, 47, 45, 46, 45, 46, 44, 47}
-        SkipRotateSymbolnummer(46).Variante = {46, 45, 47, 44, 46, 44, 47, 45, 47, 44, 46, 44}
+        SkipRotateSymbolnummer(46).Variante = {46, 45, 47, 44, 46, 44, 47, 45, 47, 45, 46, 44}
         SkipRotateSymbolnummer(47).Variante = {47, 44, 46, 45, 47, 45, 46, 44, 46, 44, 47, 45}
 
 
@@ -71,7 +71,7 @@ Module SkipRotateSymbol
 
         'SkipRotateSymbolnummer mit 2 Varianten 0, 90, 180, 270
         SkipRotateSymbolnummer(70).Variante = {70, 71, 70, 71, 71, 70, 71, 70, 70, 71, 70, 71}
-        SkipRotateSymbolnummer(71).Variante = {71, 70, 71, 70, 70, 71, 70, 71, 70, 71, 70, 71}
+        SkipRotateSymbolnummer(71).Variante = {71, 70, 71, 70, 70, 71, 70, 71, 71, 70, 71, 70}
 
         ' 0, 90, 180, 270 mit Skip
         SkipRotateSymbolnummer(72).Variante = {72, 74, 75, 73, 73, 75, 74, 72, 74, 72, 73, 75}

@@ -4,6 +4,8 @@ Public Class SymNumManuell
     End Sub
 
     Private Sub Button1_Click(sender As Object, e As EventArgs) Handles Button1.Click
+        ' Without a selected entry the number stays as it was, as with Cancel.
+        If ListBox1.SelectedItem Is Nothing Then Me.Close() : Exit Sub
         ' List items are strings, so this compares the stored number with the selected text.
         If SyNrManuell(Symbolnummer) <> ListBox1.SelectedItem Then
             ' The editor is flagged only when the number really changes.

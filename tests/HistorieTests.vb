@@ -13,6 +13,9 @@ Public Class HistorieTests
             XMLWrite(Path.Combine(Init.Verlaufordner, "SGE_Clear__1.VSL"), Tabelle, "0482", "einfaches Symbol")
             XMLWrite(Path.Combine(Init.Verlaufordner, "SGE_Tabelle__1.VST"), Tabelle, "Time", Zeit)
             XMLWrite(Path.Combine(Init.Verlaufordner, "SGE_Tabelle__1.VST"), Tabelle, "Action", "editTemplate")
+            'Verlaufsdateien ohne Gruppe geben keine Zeile und ändern keine andere
+            XMLCreate(Path.Combine(Init.Verlaufordner, "SGE_Clear__2.VSL"))
+            XMLCreate(Path.Combine(Init.Verlaufordner, "SGE_Tabelle__2.VST"))
 
             'Einträge einzeln löschen, bis keiner bleibt; die übrigen behalten jeweils ihren eigenen Text
             Dim Zeilen As String() = Nothing, Rest As New List(Of String())

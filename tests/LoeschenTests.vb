@@ -49,7 +49,7 @@ Public Class LoeschenTests
     End Sub
 
     <Fact>
-    Public Sub Ohne_Auswahl_wird_nichts_geloescht()
+    Public Sub Ohne_Auswahl_oder_bei_einem_Fehler_bleibt_die_Tabelle_wie_sie_war()
         Dim Tabelle As String = Nothing
         Dim form As Hauptfenster = TabelleTests.Mit_Tabelle_starten(Tabelle)
         Try
@@ -58,6 +58,11 @@ Public Class LoeschenTests
             Assert.Contains(Mit_Dialogen(Sub() form.Button_Clear.PerformClick(), AddressOf OK), Function(t) t.Contains("noch keine Symbole"))
             Assert.Equal(Vorher, File.ReadAllText(Path.Combine(Tabelle, "Name.DAT")))
             Assert.False(Directory.Exists(Path.Combine(Tabelle, "..", "Backup")))
+            'Zustand 4 hat keine Vorlage zum Überzeichnen: das Löschen bricht ab, die Blätter bleiben, das Fenster ist wieder bedienbar
+            Anhaken(form.DGV_freieSymbole, 588, 4)
+            Record.Exception(Sub() Mit_Dialogen(Sub() form.Button_Clear.PerformClick(), AddressOf Ja))
+            Assert.Equal(5, Directory.GetFiles(Tabelle, "Symbole*.png").Length)
+            Assert.True(form.Enabled)
         Finally
             form.Close()
         End Try

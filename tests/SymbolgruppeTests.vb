@@ -121,6 +121,9 @@ Public Class SymbolgruppeTests
             'SymNumManuell öffnet sich für das Feld; abbrechen lässt es ohne Nummer
             Mit_Dialogen(Sub() BildTests.Typ_setzen(form, 0, 0, form.SondersymbolToolStripMenuItem), Sub(f) CType(f, SymNumManuell).Button2.PerformClick())
             Assert.Equal(10, Init.Symboltyp(1))
+            'OK ohne gewählten Eintrag lässt es ebenso ohne Nummer
+            Mit_Dialogen(Sub() BildTests.Typ_setzen(form, 0, 0, form.SondersymbolToolStripMenuItem), Sub(f) CType(f, SymNumManuell).Button1.PerformClick())
+            Assert.Equal(-1, Init.SyNrManuell(1))
             Assert.Contains(Mit_Dialogen(Sub() form.TS_Button_Save.PerformClick(), AddressOf OK), Function(t) t.Contains("keine Symbolnummer"))
             Assert.Equal("", Init.LetzteVorlage)
             'mit einer Nummer aus der Liste wird gespeichert

@@ -50,6 +50,10 @@ Public Class TabelleTests
             Assert.Single(Directory.GetDirectories(Path.Combine(Tabelle, "..", "Backup")))
             'die nächste Übertragung nimmt die nächsten freien Nummern
             Assert.Equal("469", CStr(form.DGV_Übertrag.Rows(0).Cells(6).Value))
+            'fehlt eine Vorlagendatei, bricht das Übertragen ab und die Blätter bleiben, wie sie waren
+            File.Delete(Path.Combine(Init.LetzterVorlagenpfad, "Uebertrag_Ze1_Sp1_ES.PNG"))
+            Record.Exception(Sub() Mit_Dialogen(Sub() form.ButtonÜbertrag.PerformClick(), AddressOf Ja))
+            Assert.Equal(Color.Red.ToArgb, Zelle(Path.Combine(Tabelle, "Symbole16.png"), 468, 16).ToArgb)
         Finally
             form.Close()
         End Try

@@ -49,6 +49,12 @@ Public Class VorlagenTests
         Assert.Equal("1", CType(Neu.SelectSingleNode("Main/Element[@x='2'][@y='1']"), XmlElement).GetAttribute("FlexibleX"))
         Assert.Equal("90", CType(Neu.SelectSingleNode("Variant"), XmlElement).GetAttribute("Rotate"))
         Assert.Contains(SkipRotateSymbol.GetSkipRotateSymbolnummer(28, 90).ToString("0000"), Neu.SelectNodes("Variant/Element").Cast(Of XmlNode)().Select(Function(x) x.InnerText))
+        'jede Drehung, gespiegelt oder nicht, gibt jedem Symbol ein eigenes
+        For Each Grad As Integer In {0, 90, 180, 270}
+            For Each Spiegel As Boolean In {False, True}
+                Assert.Equal(1380, Enumerable.Range(0, 1380).Select(Function(n) SkipRotateSymbol.GetSkipRotateSymbolnummer(n, Grad, Spiegel)).Distinct().Count())
+            Next
+        Next
         Assert.Equal("editTemplate", XMLRead(Directory.GetFiles(Init.Verlaufordner, "SGE_Tabelle_*.VST").Single(), Tabelle, "Action", ""))
     End Sub
 
