@@ -250,7 +250,7 @@ Partial Public Class Hauptfenster
                 Dim Datumcode1 As String = DateTime.Now.ToString
                 ' Dots, colons, spaces, slashes and hyphens in the culture-dependent date text become
                 ' underscores, so the text works in a file name.
-                Dim Datumcode2 As String = "_" + Datumcode1.Replace(".", "_").Replace(":", "_").Replace(" ", "_").Replace("/", "_").Replace("-", "_")
+                Dim Datumcode2 As String = Dateistempel(Datumcode1)
 
                 'Backup Tabelle
                 BackupTabelle(Datumcode2)
