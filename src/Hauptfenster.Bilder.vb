@@ -175,8 +175,8 @@ Partial Public Class Hauptfenster
 
         Dim Felder() As Label = {LabelSymbolartES, LabelSymbolartRM, LabelSymbolartMA2, LabelSymbolartMA3, LabelSymbolartEA, LabelSymbolartDA,
                                  LabelSymbolartTa, LabelSymbolartMA4, LabelSymbolartRM2, LabelSymbolartSperren, LabelSymbolartSS, LabelSymbolartLeer, LabelSymbolartNC}
-        Dim Texte() As Label = {LabelSymbolartES_2, SymbolartRMLabelTwo, LabelSymbolartMA2_2, LabelSymbolartMA3_2, LabelSymbolartEA_2, LabelSymbolartDA_2,
-                                SymbolartTALabelTwo, LabelSymbolartMA4_2, LabelSymbolartRM2_2, Label14, Label3, LabelSymbolartLeer_2, SymbolartNCLabelTwo}
+        Dim Texte() As Label = {LabelSymbolartES_2, LabelSymbolartRM_2, LabelSymbolartMA2_2, LabelSymbolartMA3_2, LabelSymbolartEA_2, LabelSymbolartDA_2,
+                                LabelSymbolartTa_2, LabelSymbolartMA4_2, LabelSymbolartRM2_2, Label14, Label3, LabelSymbolartLeer_2, LabelSymbolartNC_2}
         Dim Namen() As String = {ST_0, ST_1, ST_2, ST_3, ST_4, ST_5, ST_6, ST_7, ST_8, "gesperrt", "Sondersymbol", "leer", "nicht in Bearbeitung"}
         For i As Integer = 0 To 12
             Felder(i).BackColor = If(i = 12, Farbe_NC, If(i = 11, Farbe_leer, Typfarben(i)))

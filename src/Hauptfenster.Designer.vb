@@ -65,10 +65,10 @@ Partial Class Hauptfenster
         Me.Column2 = New System.Windows.Forms.DataGridViewImageColumn()
         Me.Koor = New System.Windows.Forms.DataGridViewTextBoxColumn()
         Me.RButtonGitter_rot = New System.Windows.Forms.RadioButton()
-        Me.SymbolartRMLabelTwo = New System.Windows.Forms.Label()
+        Me.LabelSymbolartRM_2 = New System.Windows.Forms.Label()
         Me.LabelSymbolartRM = New System.Windows.Forms.Label()
         Me.LabelSymbolartNC = New System.Windows.Forms.Label()
-        Me.SymbolartNCLabelTwo = New System.Windows.Forms.Label()
+        Me.LabelSymbolartNC_2 = New System.Windows.Forms.Label()
         Me.ContextMenuStrip1 = New System.Windows.Forms.ContextMenuStrip(Me.components)
         Me.ToolStripMenuItem1 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem2 = New System.Windows.Forms.ToolStripMenuItem()
@@ -84,7 +84,7 @@ Partial Class Hauptfenster
         Me.ToolStripMenuItem12 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem13 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem14 = New System.Windows.Forms.ToolStripMenuItem()
-        Me.SymbolartTALabelTwo = New System.Windows.Forms.Label()
+        Me.LabelSymbolartTa_2 = New System.Windows.Forms.Label()
         Me.LabelSymbolartTa = New System.Windows.Forms.Label()
         Me.ToolStripMenuItem15 = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripMenuItem8 = New System.Windows.Forms.ToolStripMenuItem()
@@ -1757,11 +1757,11 @@ Partial Class Hauptfenster
         Me.GroupBoxSymbolart.Controls.Add(Me.LabelSymbolartLeer)
         Me.GroupBoxSymbolart.Controls.Add(Me.LabelSymbolartLeer_2)
         Me.GroupBoxSymbolart.Controls.Add(Me.LabelSymbolartNC)
-        Me.GroupBoxSymbolart.Controls.Add(Me.SymbolartNCLabelTwo)
+        Me.GroupBoxSymbolart.Controls.Add(Me.LabelSymbolartNC_2)
         Me.GroupBoxSymbolart.Controls.Add(Me.LabelSymbolartES)
         Me.GroupBoxSymbolart.Controls.Add(Me.LabelSymbolartES_2)
         Me.GroupBoxSymbolart.Controls.Add(Me.LabelSymbolartRM)
-        Me.GroupBoxSymbolart.Controls.Add(Me.SymbolartRMLabelTwo)
+        Me.GroupBoxSymbolart.Controls.Add(Me.LabelSymbolartRM_2)
         Me.GroupBoxSymbolart.Controls.Add(Me.LabelSymbolartRM2)
         Me.GroupBoxSymbolart.Controls.Add(Me.LabelSymbolartRM2_2)
         Me.GroupBoxSymbolart.Controls.Add(Me.LabelSymbolartMA2)
@@ -1775,7 +1775,7 @@ Partial Class Hauptfenster
         Me.GroupBoxSymbolart.Controls.Add(Me.LabelSymbolartDA)
         Me.GroupBoxSymbolart.Controls.Add(Me.LabelSymbolartDA_2)
         Me.GroupBoxSymbolart.Controls.Add(Me.LabelSymbolartTa)
-        Me.GroupBoxSymbolart.Controls.Add(Me.SymbolartTALabelTwo)
+        Me.GroupBoxSymbolart.Controls.Add(Me.LabelSymbolartTa_2)
         Me.GroupBoxSymbolart.Controls.Add(Me.LabelSymbolartSperren)
         Me.GroupBoxSymbolart.Controls.Add(Me.Label14)
         Me.GroupBoxSymbolart.Controls.Add(Me.LabelSymbolartSS)
@@ -1811,13 +1811,13 @@ Partial Class Hauptfenster
         Me.LabelSymbolartNC.TabIndex = 2
         Me.LabelSymbolartNC.Text = ""
         '
-        'SymbolartNCLabelTwo
+        'LabelSymbolartNC_2
         '
-        Me.SymbolartNCLabelTwo.Location = New System.Drawing.Point(28, 40)
-        Me.SymbolartNCLabelTwo.Name = "SymbolartNCLabelTwo"
-        Me.SymbolartNCLabelTwo.Size = New System.Drawing.Size(230, 16)
-        Me.SymbolartNCLabelTwo.TabIndex = 3
-        Me.SymbolartNCLabelTwo.Text = "nicht in Bearbeitung"
+        Me.LabelSymbolartNC_2.Location = New System.Drawing.Point(28, 40)
+        Me.LabelSymbolartNC_2.Name = "LabelSymbolartNC_2"
+        Me.LabelSymbolartNC_2.Size = New System.Drawing.Size(230, 16)
+        Me.LabelSymbolartNC_2.TabIndex = 3
+        Me.LabelSymbolartNC_2.Text = "nicht in Bearbeitung"
         '
         'LabelSymbolartES
         '
@@ -1843,13 +1843,13 @@ Partial Class Hauptfenster
         Me.LabelSymbolartRM.TabIndex = 6
         Me.LabelSymbolartRM.Text = ""
         '
-        'SymbolartRMLabelTwo
+        'LabelSymbolartRM_2
         '
-        Me.SymbolartRMLabelTwo.Location = New System.Drawing.Point(28, 84)
-        Me.SymbolartRMLabelTwo.Name = "SymbolartRMLabelTwo"
-        Me.SymbolartRMLabelTwo.Size = New System.Drawing.Size(230, 16)
-        Me.SymbolartRMLabelTwo.TabIndex = 7
-        Me.SymbolartRMLabelTwo.Text = "RMmFS"
+        Me.LabelSymbolartRM_2.Location = New System.Drawing.Point(28, 84)
+        Me.LabelSymbolartRM_2.Name = "LabelSymbolartRM_2"
+        Me.LabelSymbolartRM_2.Size = New System.Drawing.Size(230, 16)
+        Me.LabelSymbolartRM_2.TabIndex = 7
+        Me.LabelSymbolartRM_2.Text = "RMmFS"
         '
         'LabelSymbolartRM2
         '
@@ -1955,13 +1955,13 @@ Partial Class Hauptfenster
         Me.LabelSymbolartTa.TabIndex = 20
         Me.LabelSymbolartTa.Text = ""
         '
-        'SymbolartTALabelTwo
+        'LabelSymbolartTa_2
         '
-        Me.SymbolartTALabelTwo.Location = New System.Drawing.Point(28, 238)
-        Me.SymbolartTALabelTwo.Name = "SymbolartTALabelTwo"
-        Me.SymbolartTALabelTwo.Size = New System.Drawing.Size(230, 16)
-        Me.SymbolartTALabelTwo.TabIndex = 21
-        Me.SymbolartTALabelTwo.Text = "TA"
+        Me.LabelSymbolartTa_2.Location = New System.Drawing.Point(28, 238)
+        Me.LabelSymbolartTa_2.Name = "LabelSymbolartTa_2"
+        Me.LabelSymbolartTa_2.Size = New System.Drawing.Size(230, 16)
+        Me.LabelSymbolartTa_2.TabIndex = 21
+        Me.LabelSymbolartTa_2.Text = "TA"
         '
         'LabelSymbolartSperren
         '

@@ -2,10 +2,10 @@ Partial Class Hauptfenster
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents RButtonGitter_rot As System.Windows.Forms.RadioButton
-    Friend WithEvents SymbolartRMLabelTwo As System.Windows.Forms.Label
+    Friend WithEvents LabelSymbolartRM_2 As System.Windows.Forms.Label
     Friend WithEvents LabelSymbolartRM As System.Windows.Forms.Label
     Friend WithEvents LabelSymbolartNC As System.Windows.Forms.Label
-    Friend WithEvents SymbolartNCLabelTwo As System.Windows.Forms.Label
+    Friend WithEvents LabelSymbolartNC_2 As System.Windows.Forms.Label
     Friend WithEvents ContextMenuStrip1 As System.Windows.Forms.ContextMenuStrip
     Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem2 As System.Windows.Forms.ToolStripMenuItem
@@ -21,7 +21,7 @@ Partial Class Hauptfenster
     Friend WithEvents ToolStripMenuItem12 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem13 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem14 As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents SymbolartTALabelTwo As System.Windows.Forms.Label
+    Friend WithEvents LabelSymbolartTa_2 As System.Windows.Forms.Label
     Friend WithEvents LabelSymbolartTa As System.Windows.Forms.Label
     Friend WithEvents ToolStripMenuItem15 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem8 As System.Windows.Forms.ToolStripMenuItem

@@ -65,7 +65,7 @@ Public Class BildTests
             Typ_setzen(form, 1, 0, form.ToolStripMenuItem2)
             Assert.Equal(1, Init.Symboltyp(2))
             Assert.Equal(Color.Yellow.ToArgb, CType(form.PBoxSymbolart.Image, Bitmap).GetPixel(42, 14).ToArgb)
-            Assert.Equal("RMmFS (1)", form.SymbolartRMLabelTwo.Text)
+            Assert.Equal("RMmFS (1)", form.LabelSymbolartRM_2.Text)
             Assert.Equal("ES (1)", form.LabelSymbolartES_2.Text)
             'ganze Zeile wie dieses Feld, dann alle gesperrt und Sperren wieder aufgehoben
             Typ_setzen(form, 1, 0, form.ToolStripMenuItem22)
