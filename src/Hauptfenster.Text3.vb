@@ -62,13 +62,10 @@ Partial Public Class Hauptfenster
         Dim grfx5TMPM2 As Graphics
         Dim grfx5TMPL As Graphics
 
-        Dim TextgrößeTMP As Single
-
-        TextgrößeTMP = Init.Textgröße3
         ' The first matching Case wins, so boundary values fall to the lower row: 23 picks
         ' Punktweite22, 25 picks Punktweite24. Above 50 no Case matches, and PunktweiteTemp keeps
         ' whatever it held before.
-        Select Case TextgrößeTMP
+        Select Case Init.Textgröße3
             Case Is < 21
                 Init.PunktweiteTemp = Init.Punktweite20
             Case 21 To 23

@@ -35,25 +35,24 @@ Partial Public Class Hauptfenster
         Dim g_16, g_16_2, g_16_2_ As Graphics
         Dim Buffer_12, Buffer__12, Buffer___12 As Bitmap
         Dim g_12, g_12_2_ As Graphics
-        Dim Vergleich As Single = Textgröße4
         'Punktweite anpassen
 
         '∑zugrichtung = 1  Position wird als oberer linker Punkt des Zeichenbereich gefaßt
         '∑zugrichtung > 1  Position wird als unterer linker Punkt des Zeichenbereich gefaßt
         ' (bedeutet, je größer die Schrift desto größer muß der Abstand zur Punktposition sein)
-        If Vergleich < 21 Then
+        If Textgröße4 < 21 Then
             PunktweiteTemp = Punktweite20
-        ElseIf Vergleich >= 21 AndAlso Vergleich <= 23 Then
+        ElseIf Textgröße4 >= 21 AndAlso Textgröße4 <= 23 Then
             PunktweiteTemp = Punktweite22
-        ElseIf Vergleich >= 23 AndAlso Vergleich <= 25 Then
+        ElseIf Textgröße4 >= 23 AndAlso Textgröße4 <= 25 Then
             PunktweiteTemp = Punktweite24
-        ElseIf Vergleich >= 25 AndAlso Vergleich <= 27 Then
+        ElseIf Textgröße4 >= 25 AndAlso Textgröße4 <= 27 Then
             PunktweiteTemp = Punktweite26
-        ElseIf Vergleich >= 27 AndAlso Vergleich <= 29 Then
+        ElseIf Textgröße4 >= 27 AndAlso Textgröße4 <= 29 Then
             PunktweiteTemp = Punktweite28
-        ElseIf Vergleich >= 29 AndAlso Vergleich <= 37 Then
+        ElseIf Textgröße4 >= 29 AndAlso Textgröße4 <= 37 Then
             PunktweiteTemp = Punktweite36
-        ElseIf Vergleich >= 37 AndAlso Vergleich <= 50 Then
+        ElseIf Textgröße4 >= 37 AndAlso Textgröße4 <= 50 Then
             PunktweiteTemp = Punktweite48
         End If
 

@@ -133,23 +133,22 @@ Partial Public Class Hauptfenster
 
 
 
-        Dim TextSize1300 As Single = Textgröße1
         ' The first matching branch wins where the ranges share a bound, e.g. 23 takes
         ' Punktweite22 and 29 takes Punktweite28. Sizes above 50 match no branch and keep
         ' PunktweiteTemp from the previous call.
-        If TextSize1300 < 21 Then
+        If Textgröße1 < 21 Then
             PunktweiteTemp = Punktweite20
-        ElseIf TextSize1300 >= 21 And TextSize1300 <= 23 Then
+        ElseIf Textgröße1 >= 21 And Textgröße1 <= 23 Then
             PunktweiteTemp = Punktweite22
-        ElseIf TextSize1300 >= 23 And TextSize1300 <= 25 Then
+        ElseIf Textgröße1 >= 23 And Textgröße1 <= 25 Then
             PunktweiteTemp = Punktweite24
-        ElseIf TextSize1300 >= 25 And TextSize1300 <= 27 Then
+        ElseIf Textgröße1 >= 25 And Textgröße1 <= 27 Then
             PunktweiteTemp = Punktweite26
-        ElseIf TextSize1300 >= 27 And TextSize1300 <= 29 Then
+        ElseIf Textgröße1 >= 27 And Textgröße1 <= 29 Then
             PunktweiteTemp = Punktweite28
-        ElseIf TextSize1300 >= 29 And TextSize1300 <= 37 Then
+        ElseIf Textgröße1 >= 29 And Textgröße1 <= 37 Then
             PunktweiteTemp = Punktweite36
-        ElseIf TextSize1300 >= 37 And TextSize1300 <= 50 Then
+        ElseIf Textgröße1 >= 37 And Textgröße1 <= 50 Then
             PunktweiteTemp = Punktweite48
 
 
@@ -166,11 +165,11 @@ Partial Public Class Hauptfenster
 
         ' Index 0 to 4 of PunktweiteTemp belong to the 28, 24, 20, 16 and 12 pixel previews in
         ' that order. Each result must stay above zero, or the Font constructor throws.
-        myGraphicsFont1 = New Font(Textfontname1, CType(Textgröße1 - PunktweiteTemp(0), Single), Fontstile, GraphicsUnit.Pixel)
-        myGraphicsFont1b = New Font(Textfontname1, CType(Textgröße1 - PunktweiteTemp(1), Single), Fontstile, GraphicsUnit.Pixel)
-        myGraphicsFont1c = New Font(Textfontname1, CType(Textgröße1 - PunktweiteTemp(2), Single), Fontstile, GraphicsUnit.Pixel)
-        myGraphicsFont1d = New Font(Textfontname1, CType(Textgröße1 - PunktweiteTemp(3), Single), Fontstile, GraphicsUnit.Pixel)
-        myGraphicsFont1e = New Font(Textfontname1, CType(Textgröße1 - PunktweiteTemp(4), Single), Fontstile, GraphicsUnit.Pixel)
+        myGraphicsFont1 = New Font(Textfontname1, Textgröße1 - PunktweiteTemp(0), Fontstile, GraphicsUnit.Pixel)
+        myGraphicsFont1b = New Font(Textfontname1, Textgröße1 - PunktweiteTemp(1), Fontstile, GraphicsUnit.Pixel)
+        myGraphicsFont1c = New Font(Textfontname1, Textgröße1 - PunktweiteTemp(2), Fontstile, GraphicsUnit.Pixel)
+        myGraphicsFont1d = New Font(Textfontname1, Textgröße1 - PunktweiteTemp(3), Fontstile, GraphicsUnit.Pixel)
+        myGraphicsFont1e = New Font(Textfontname1, Textgröße1 - PunktweiteTemp(4), Fontstile, GraphicsUnit.Pixel)
 
         ' The text is drawn unrotated on a fixed 500 x 500 layer and rotated only when that layer
         ' is copied onto the box bitmap; text beyond this area is cut off.
@@ -249,42 +248,42 @@ Partial Public Class Hauptfenster
         gr281a8.Clear(Color.Transparent)
 
         ' Only the five temp layers get text anti-aliasing, because text is drawn nowhere else.
-        gr281a.DrawString(Text1, myGraphicsFont1, SolidBrush1, CType(Textposition1_X, Single), CType(Textposition1_Y, Single))
+        gr281a.DrawString(Text1, myGraphicsFont1, SolidBrush1, Textposition1_X, Textposition1_Y)
         ' Positions are given for the 28 pixel box and scaled by size / 28, e.g. X = 14 becomes
         ' 12, 10, 8 and 6 for the 24, 20, 16 and 12 pixel boxes.
-        gr281a1.DrawString(Text1, myGraphicsFont1b, SolidBrush1, CType(Textposition1_X / 28 * 24, Single), CType(Textposition1_Y / 28 * 24, Single))
-        gr281a3.DrawString(Text1, myGraphicsFont1c, SolidBrush1, CType(Textposition1_X / 28 * 20, Single), CType(Textposition1_Y / 28 * 20, Single))
-        gr281a5.DrawString(Text1, myGraphicsFont1d, SolidBrush1, CType(Textposition1_X / 28 * 16, Single), CType(Textposition1_Y / 28 * 16, Single))
-        gr281a7.DrawString(Text1, myGraphicsFont1e, SolidBrush1, CType(Textposition1_X / 28 * 12, Single), CType(Textposition1_Y / 28 * 12, Single))
+        gr281a1.DrawString(Text1, myGraphicsFont1b, SolidBrush1, Textposition1_X / 28 * 24, Textposition1_Y / 28 * 24)
+        gr281a3.DrawString(Text1, myGraphicsFont1c, SolidBrush1, Textposition1_X / 28 * 20, Textposition1_Y / 28 * 20)
+        gr281a5.DrawString(Text1, myGraphicsFont1d, SolidBrush1, Textposition1_X / 28 * 16, Textposition1_Y / 28 * 16)
+        gr281a7.DrawString(Text1, myGraphicsFont1e, SolidBrush1, Textposition1_X / 28 * 12, Textposition1_Y / 28 * 12)
 
         ' Translate to the text anchor, rotate, translate back: the rotation pivots on the text
         ' position instead of the bitmap's top-left corner.
-        gr281.TranslateTransform(CType(Textposition1_X, Single), CType(Textposition1_Y, Single))
+        gr281.TranslateTransform(Textposition1_X, Textposition1_Y)
         ' GDI+ turns clockwise for positive angles because y points down, so negating makes
         ' Textwinkel1 turn counterclockwise.
         gr281.RotateTransform(Textwinkel1 * -1)
 
-        gr281.TranslateTransform(0 - CType(Textposition1_X, Single), 0 - CType(Textposition1_Y, Single))
+        gr281.TranslateTransform(0 - Textposition1_X, 0 - Textposition1_Y)
         gr281.DrawImage(temp1, New Point(0, 0))
 
-        gr281a2.TranslateTransform(CType(Textposition1_X / 28 * 24, Single), CType(Textposition1_Y / 28 * 24, Single))
+        gr281a2.TranslateTransform(Textposition1_X / 28 * 24, Textposition1_Y / 28 * 24)
         gr281a2.RotateTransform(Textwinkel1 * -1)
-        gr281a2.TranslateTransform(0 - CType(Textposition1_X / 28 * 24, Single), 0 - CType(Textposition1_Y / 28 * 24, Single))
+        gr281a2.TranslateTransform(0 - Textposition1_X / 28 * 24, 0 - Textposition1_Y / 28 * 24)
         gr281a2.DrawImage(temp2, New Point(0, 0))
 
-        gr281a4.TranslateTransform(CType(Textposition1_X / 28 * 20, Single), CType(Textposition1_Y / 28 * 20, Single))
+        gr281a4.TranslateTransform(Textposition1_X / 28 * 20, Textposition1_Y / 28 * 20)
         gr281a4.RotateTransform(Textwinkel1 * -1)
-        gr281a4.TranslateTransform(0 - CType(Textposition1_X / 28 * 20, Single), 0 - CType(Textposition1_Y / 28 * 20, Single))
+        gr281a4.TranslateTransform(0 - Textposition1_X / 28 * 20, 0 - Textposition1_Y / 28 * 20)
         gr281a4.DrawImage(temp3, New Point(0, 0))
 
-        gr281a6.TranslateTransform(CType(Textposition1_X / 28 * 16, Single), CType(Textposition1_Y / 28 * 16, Single))
+        gr281a6.TranslateTransform(Textposition1_X / 28 * 16, Textposition1_Y / 28 * 16)
         gr281a6.RotateTransform(Textwinkel1 * -1)
-        gr281a6.TranslateTransform(0 - CType(Textposition1_X / 28 * 16, Single), 0 - CType(Textposition1_Y / 28 * 16, Single))
+        gr281a6.TranslateTransform(0 - Textposition1_X / 28 * 16, 0 - Textposition1_Y / 28 * 16)
         gr281a6.DrawImage(temp4, New Point(0, 0))
 
-        gr281a8.TranslateTransform(CType(Textposition1_X / 28 * 12, Single), CType(Textposition1_Y / 28 * 12, Single))
+        gr281a8.TranslateTransform(Textposition1_X / 28 * 12, Textposition1_Y / 28 * 12)
         gr281a8.RotateTransform(Textwinkel1 * -1)
-        gr281a8.TranslateTransform(0 - CType(Textposition1_X / 28 * 12, Single), 0 - CType(Textposition1_Y / 28 * 12, Single))
+        gr281a8.TranslateTransform(0 - Textposition1_X / 28 * 12, 0 - Textposition1_Y / 28 * 12)
         gr281a8.DrawImage(temp5, New Point(0, 0))
 
         ' The current box image is painted first and the rotated text layer on top of it, so the

@@ -353,7 +353,7 @@ Partial Public Class Hauptfenster
 
 
         For i As Integer = 0 To ImageListTree.Images.Count - 1
-            ImageListTreeGesamt.Images.Add(CStr(ImageListTree.Images.Keys(i).ToString), ImageListTree.Images(i))
+            ImageListTreeGesamt.Images.Add(ImageListTree.Images.Keys(i), ImageListTree.Images(i))
         Next
 
         Dim LEERE As New System.Drawing.Bitmap(16, 16)
@@ -426,10 +426,10 @@ Partial Public Class Hauptfenster
 
             ' Row i of DGV_Template and index i of ImageListTemplate match only because both were
             ' cleared at the start and each pass adds exactly one entry.
-            ImageListTreeGesamt.Images.Add(CStr(i.ToString), imgAufbau)
+            ImageListTreeGesamt.Images.Add(i.ToString, imgAufbau)
 
 
-            ImageListTemplate.Images.Add(CStr(i.ToString), imgAufbau2)
+            ImageListTemplate.Images.Add(i.ToString, imgAufbau2)
             DGV_Template.Rows.Add()
             DGV_Template.Item(1, i).Value = i.ToString
             DGV_Template.Item(0, i).Value = ImageListTemplate.Images(i)
