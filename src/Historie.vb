@@ -255,13 +255,12 @@ Public Class Historie
 
         For Each xmlcontent As String In My.Computer.FileSystem.GetFiles(Backslash(Verlaufordner, True), FileIO.SearchOption.SearchAllSubDirectories, "SGE_" + "*" + ".VST")
 
-            Dim objXmlTextReader As XmlTextReader = New XmlTextReader(xmlcontent)
-            objXmlTextReader.XmlResolver = Nothing
+            Dim objXmlReader_Profile As XmlTextReader = New XmlTextReader(xmlcontent)
+            objXmlReader_Profile.XmlResolver = Nothing
             Dim Zeilen As Integer = DGV_Verlauf.RowCount
             ' Declared inside the loop so each .VST file starts with an empty action and source.
             Dim HistAktion As String = ""
             Dim HistInhalt As String = ""
-            Dim objXmlReader_Profile As XmlReader = objXmlTextReader
 
 
             With objXmlReader_Profile
