@@ -266,8 +266,8 @@ Partial Public Class Hauptfenster
                     Dim SymNrT$ = SymNr4.ToString("0000")
 
                     ' The templates map to states as follows: 0, 1, 2 and 3 take PB_Sy0 to PB_Sy3,
-                    ' 7 takes PB_Sy4, 5 and 6 take PB_Sy5 and PB_Sy6, 100 takes PB_Sy7 and 101
-                    ' takes PB_Sy8. The PB_Sy number is therefore not the state number for 7, 100
+                    ' 7 takes PB_Sy4, 4 and 5 take PB_Sy5, 6 takes PB_Sy6, 100 takes PB_Sy7 and 101
+                    ' takes PB_Sy8. The PB_Sy number is therefore not the state number for 4, 7, 100
                     ' and 101.
                     Select Case Zustand4
                         Case 0 'Einfaches Symbol
@@ -471,10 +471,11 @@ Partial Public Class Hauptfenster
                                 Case "_fre"
                                     Bem2 = "(libre) - 18 aspects"
                             End Select
-                        ' Case 4 assigns nothing. Bem2 stays empty and PBoxSymbol.Image keeps
-                        ' whatever was last put there, and the base and W/X cells below are drawn
-                        ' from that image. Any state not listed here behaves the same way.
+                        ' State 4 has no template of its own; it draws the same W/X cells as
+                        ' state 5 and takes its template. Bem2 stays empty. A state not listed
+                        ' here keeps whatever PBoxSymbol.Image last held.
                         Case 4 'Block
+                            PBoxSymbol.Image = PB_Sy5.BackgroundImage
                     End Select
                     ' This is called once per checked row, before that row's tiles are redrawn.
                     ' The literal arguments "-13", "1" and 0 are the same for every state and for
@@ -1093,6 +1094,7 @@ Partial Public Class Hauptfenster
                                     Bem2 = "(libre) - 18 aspects"
                             End Select
                         Case 4 'Block
+                            PBoxSymbol.Image = PB_Sy5.BackgroundImage
                     End Select
 
                     ' This is the same call with the same fixed arguments as in the first loop,

@@ -143,7 +143,6 @@ Partial Public Class Hauptfenster
             Dim Nummer As Integer = CInt(Zeile.Cells(6).Value)
             Dim Datei As String = CStr(Zeile.Cells(5).Value)
             XMLWrite(NameDAT_Datei(CB_Usertabellen.SelectedIndex + 1), Symbolgruppe(Nummer), "Frei", "0")
-            XMLWrite(NameDAT_Datei(CB_Usertabellen.SelectedIndex + 1), Symbolgruppe(Nummer), "Zustand", CStr(Zeile.Cells(4).Value))
             XMLWrite(NameDAT_Datei(CB_Usertabellen.SelectedIndex + 1), Symbolgruppe(Nummer), "Bemerkung", Name & " " & Path.GetFileNameWithoutExtension(Datei))
             XMLWrite(Verlauf, Tabelle, Datei, Nummer.ToString)
             ProgBar()

@@ -24,6 +24,13 @@ Public Class LoeschenTests
             Assert.DoesNotContain("0100", Nummern(form.DGV_belegteSymbole))
             Assert.Contains("0468", Nummern(form.DGV_freieSymbole))
 
+            'freies Symbol mit Zustand 4 als erstes Löschen nach dem Start: überzeichnet aus der Vorlage von Zustand 5
+            Anhaken(form.DGV_freieSymbole, 588, 4)
+            Mit_Dialogen(Sub() form.Button_Clear.PerformClick(), AddressOf Ja)
+            Assert.Equal("1", XMLRead(Path.Combine(Tabelle, "Name.DAT"), "Symbol0588", "Frei", ""))
+            Assert.Equal(Color.White.ToArgb, TabelleTests.Zelle(Path.Combine(Tabelle, "Symbole28.png"), 588, 28).ToArgb)
+            Assert.Single(Directory.GetDirectories(Path.Combine(Tabelle, "..", "Backup")))
+
             Anhaken(form.DGV_belegteSymbole, 482, 4)
             Assert.True(form.Button_ResetAuswahl.Enabled)
             Mit_Dialogen(Sub() form.Button_Clear.PerformClick(), AddressOf Ja)
@@ -34,9 +41,7 @@ Public Class LoeschenTests
             Next
             Assert.Contains("0482", Nummern(form.DGV_freieSymbole))
             Assert.DoesNotContain("0482", Nummern(form.DGV_belegteSymbole))
-            Assert.Single(Directory.GetDirectories(Path.Combine(Tabelle, "..", "Backup")))
-            Dim Verlauf As String = Directory.GetFiles(Init.Verlaufordner, "SGE_Clear_*.VSL").Single()
-            Assert.Equal("einfaches Symbol", XMLRead(Verlauf, Tabelle, "0482", ""))
+            Assert.Contains(Directory.GetFiles(Init.Verlaufordner, "SGE_Clear_*.VSL"), Function(v) XMLRead(v, Tabelle, "0482", "") = "einfaches Symbol")
 
             'Freimeldung zurücksetzen: wieder belegt
             Anhaken(form.DGV_freieSymbole, 482, 6)
@@ -53,12 +58,13 @@ Public Class LoeschenTests
         Dim Tabelle As String = Nothing
         Dim form As Hauptfenster = TabelleTests.Mit_Tabelle_starten(Tabelle)
         Try
+            XMLWrite(Path.Combine(Tabelle, "Name.DAT"), "Symbol0588", "Zustand", "8")
             form.TS_Button_Clear.PerformClick()
             Dim Vorher As String = File.ReadAllText(Path.Combine(Tabelle, "Name.DAT"))
             Assert.Contains(Mit_Dialogen(Sub() form.Button_Clear.PerformClick(), AddressOf OK), Function(t) t.Contains("noch keine Symbole"))
             Assert.Equal(Vorher, File.ReadAllText(Path.Combine(Tabelle, "Name.DAT")))
             Assert.False(Directory.Exists(Path.Combine(Tabelle, "..", "Backup")))
-            'Zustand 4 hat keine Vorlage zum Überzeichnen: das Löschen bricht ab, die Blätter bleiben, das Fenster ist wieder bedienbar
+            'Zustand 8 hat keine Vorlage zum Überzeichnen: das Löschen bricht ab, die Blätter bleiben, das Fenster ist wieder bedienbar
             Anhaken(form.DGV_freieSymbole, 588, 4)
             Record.Exception(Sub() Mit_Dialogen(Sub() form.Button_Clear.PerformClick(), AddressOf Ja))
             Assert.Equal(5, Directory.GetFiles(Tabelle, "Symbole*.png").Length)
