@@ -66,7 +66,7 @@ Public Class LoeschenTests
             Assert.False(Directory.Exists(Path.Combine(Tabelle, "..", "Backup")))
             'Zustand 8 hat keine Vorlage zum Überzeichnen: das Löschen bricht ab, die Blätter bleiben, das Fenster ist wieder bedienbar
             Anhaken(form.DGV_freieSymbole, 588, 4)
-            Record.Exception(Sub() Mit_Dialogen(Sub() form.Button_Clear.PerformClick(), AddressOf Ja))
+            Assert.NotNull(Record.Exception(Sub() Mit_Dialogen(Sub() form.Button_Clear.PerformClick(), AddressOf Ja)))
             Assert.Equal(5, Directory.GetFiles(Tabelle, "Symbole*.png").Length)
             Assert.True(form.Enabled)
         Finally
